@@ -276,7 +276,7 @@ Partial Public Class FrmInvoice
 
         ' The machine name is passed only when PostcodeID starts with "I". Otherwise the argument
         ' is Nothing.
-        If Left(Settings.PostcodeID, 1) = "I" Then LblDbName = Environment.MachineName
+        If Strings.Left(Settings.PostcodeID, 1) = "I" Then LblDbName = Environment.MachineName
 
         ' Call web service method.
         Quote = Wsp.SearchForAddress(Settings.PostcodeID, LblDbName, "UK", SearchReq)
@@ -345,7 +345,7 @@ Partial Public Class FrmInvoice
 
         Dim LblDbName = Nothing
 
-        If Left(Settings.PostcodeID, 1) = "I" Then
+        If Strings.Left(Settings.PostcodeID, 1) = "I" Then
 
             LblDbName = Environment.MachineName
 
@@ -370,7 +370,7 @@ Partial Public Class FrmInvoice
                 ' second tab instead of the invoice address.
                 If Not ChkBoxDelAdd.Checked Then
 
-                    TxtCustCompName.Text = Left(.CompanyName, 50)
+                    TxtCustCompName.Text = Strings.Left(.CompanyName, 50)
                     TxtCustAddress.Text = TxtCustAddress.Text & TxtHouseNoName.Text & " " & .Line1 & vbNewLine
 
                     If Not .Line2 = vbNullString Then
@@ -401,7 +401,7 @@ Partial Public Class FrmInvoice
 
                 Else
 
-                    TxtCustDelCompName.Text = Left(.CompanyName, 50)
+                    TxtCustDelCompName.Text = Strings.Left(.CompanyName, 50)
                     TxtCustDelAddress.Text = TxtCustDelAddress.Text & TxtHouseNoName.Text & " " & .Line1 & vbNewLine
 
                     If Not .Line2 = vbNullString Then
@@ -456,7 +456,7 @@ Partial Public Class FrmInvoice
 
         Dim LblDbName = Nothing
 
-        If Left(Settings.PostcodeID, 1) = "I" Then
+        If Strings.Left(Settings.PostcodeID, 1) = "I" Then
 
             LblDbName = Environment.MachineName
 
@@ -472,7 +472,7 @@ Partial Public Class FrmInvoice
 
                 If Not ChkBoxDelAdd.Checked Then
 
-                    TxtCustCompName.Text = Left(.CompanyName, 50)
+                    TxtCustCompName.Text = Strings.Left(.CompanyName, 50)
                     ' Unlike PartPostCodeSearch, no house number is prefixed and the credit label
                     ' is not updated.
                     TxtCustAddress.Text = TxtCustAddress.Text & .Line1 & vbNewLine
@@ -503,7 +503,7 @@ Partial Public Class FrmInvoice
 
                 Else
 
-                    TxtCustDelCompName.Text = Left(.CompanyName, 50)
+                    TxtCustDelCompName.Text = Strings.Left(.CompanyName, 50)
                     TxtCustDelAddress.Text = TxtCustDelAddress.Text & .Line1 & vbNewLine
 
                     If Not .Line2 = vbNullString Then

@@ -58,7 +58,7 @@ Partial Public Class FrmPrintInv
         X = Split(InvText, ",")(0)
         Y = Split(InvText, ",")(1)
         ' A leading minus on Total gives the "Refund" heading whatever document type is selected.
-        If Left(Total, 1) = "-" Then
+        If Strings.Left(Total, 1) = "-" Then
             PDF.PDFPAGE_TextOut(X / 1.4, Y / 1.4, 0, "Refund")
         Else
 

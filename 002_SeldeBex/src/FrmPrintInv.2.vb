@@ -7,10 +7,6 @@ Partial Public Class FrmPrintInv
 
 #Region "Declarations"
 
-    Private CustTax2 As String
-    Private CustTax3 As String
-    Private QtyTotal As Integer
-    Private Row As Object
     Public Shared InvNo As Object
     Public Shared CustAccNo As Object
     Public Shared CustCompName As Object

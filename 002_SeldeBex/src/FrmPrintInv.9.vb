@@ -266,15 +266,13 @@ Partial Public Class FrmPrintInv
             e.Graphics.DrawLine(Pens.Black, 50, 369, 778, 369)
 
 
-            With Settings
-                .Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & .Database)
-                .Sql = "SELECT [Sell], [Inc Sell], [Discount Amount], [Tax Total 1], [Tax Total 2], [Tax Total 3], [Discount Percent], [Invoice Text] FROM [tbInvoice] WHERE [Id]=?"
-                .Cmd = New OleDbCommand(.Sql, .Con)
+                Settings.Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Settings.Database)
+                Settings.Sql = "SELECT [Sell], [Inc Sell], [Discount Amount], [Tax Total 1], [Tax Total 2], [Tax Total 3], [Discount Percent], [Invoice Text] FROM [tbInvoice] WHERE [Id]=?"
+                Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
                 ' OLE DB parameters are positional, so the "?" name is ignored and order alone
                 ' binds the value.
-                .Cmd.Parameters.AddWithValue("?", CInt(FrmInvoice.InvIdNo))
-                .Con.Open()
-            End With
+                Settings.Cmd.Parameters.AddWithValue("?", CInt(FrmInvoice.InvIdNo))
+                Settings.Con.Open()
 
             Dim DiscAmount As Double = 0.0
             Dim TaxTotal1 As Object = 0
@@ -429,13 +427,11 @@ Partial Public Class FrmPrintInv
 
             ' The item reader opened here stays open after this page ends. Continuation pages keep
             ' reading from it, and the connection is closed only once every row has been read.
-            With Settings
-                .Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & .Database)
-                .Sql = "SELECT [VAT Percent], [Stock Code], [Description], [Quantity], [Sell] FROM [tbInvoicePart] WHERE [DocumentId]=? ORDER BY [Id] ASC"
-                .Cmd = New OleDbCommand(.Sql, .Con)
-                .Cmd.Parameters.AddWithValue("?", CInt(FrmInvoice.InvIdNo))
-                .Con.Open()
-            End With
+                Settings.Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Settings.Database)
+                Settings.Sql = "SELECT [VAT Percent], [Stock Code], [Description], [Quantity], [Sell] FROM [tbInvoicePart] WHERE [DocumentId]=? ORDER BY [Id] ASC"
+                Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
+                Settings.Cmd.Parameters.AddWithValue("?", CInt(FrmInvoice.InvIdNo))
+                Settings.Con.Open()
             Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
         End If
 

@@ -91,7 +91,7 @@ Partial Public Class FrmStock
                     ' gives a 180x80 area at (10,10). The margin boxes are not used here.
                     Call PrintEANBarCode(TxtBarcode.Text, PicBoxBarcode, 10, 10, PicBoxBarcode.Width - 20, PicBoxBarcode.Height - 20, Nothing)
                 Catch
-                    MsgBox(Err.Description, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, Application.ProductName)
+                    MsgBox(Err.Description, MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, Application.ProductName)
                 End Try
 
             End If

@@ -1,0 +1,31 @@
+Public Class FrmBrowser
+    Inherits Form
+    Friend WithEvents WebBrowser As WebBrowser
+End Class
+Public Class FrmClock
+    Inherits Form
+End Class
+Public Class FrmEPoSGuide
+    Inherits Form
+End Class
+Public Class FrmPassword
+    Inherits Form
+End Class
+Public Class FrmRegister
+    Inherits Form
+    Friend WithEvents LblSIVersion As Label
+    Public Sub RegisterSoftware()
+    End Sub
+End Class
+Module NewUpdateDB
+    Public Sub Check_ForNewTablesColumns()
+    End Sub
+End Module
+Module New_DataBaseModule
+    Public Sub New_DataBase()
+    End Sub
+End Module
+Partial Class FrmFaults
+    Private Sub InitializeComponent()
+    End Sub
+End Class
