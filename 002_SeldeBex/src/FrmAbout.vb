@@ -8,7 +8,7 @@ Imports Microsoft.Win32
 
 Partial Public NotInheritable Class FrmAbout
 
-    Private ProductSerialNumber As String = Nothing
+    Friend ProductSerialNumber As String = Nothing
     Private UnlockCode As String = "000000"
 
     Private Sub Frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

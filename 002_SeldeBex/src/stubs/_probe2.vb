@@ -11,12 +11,6 @@ End Class
 Public Class FrmPassword
     Inherits Form
 End Class
-Public Class FrmRegister
-    Inherits Form
-    Friend WithEvents LblSIVersion As Label
-    Public Sub RegisterSoftware()
-    End Sub
-End Class
 Module NewUpdateDB
     Public Sub Check_ForNewTablesColumns()
     End Sub

@@ -1,0 +1,165 @@
+Imports System.Collections.Concurrent
+Imports System.IO
+Imports System.Linq
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs every test body on one thread, as the program runs on one: WinForms default instances
+''' (FrmMain, FrmInvoice …) belong to the thread that made them. While a body runs, a timer
+''' answers the modal dialogs it opens: message boxes (text kept in Messages) and the forms a
+''' test names with OnDialog.
+''' </summary>
+Public Module Ui
+
+    Public ReadOnly Home As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private ReadOnly Handlers As New List(Of KeyValuePair(Of String, Func(Of Form, Boolean)))
+    Private UiThread As Thread
+    Private Failure As Exception
+    Public MessageAnswer As MsgBoxResult = MsgBoxResult.Yes
+
+    ''' <summary>Runs the body on the UI thread and rethrows what it or an event handler threw.</summary>
+    Public Sub Run(ByVal body As Action)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(AddressOf Loop_) With {.IsBackground = True}
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+        End If
+        Dim done As New ManualResetEventSlim
+        Dim err As Exception = Nothing
+        Work.Add(Sub()
+                     Try
+                         Messages.Clear() : Handlers.Clear() : Failure = Nothing : MessageAnswer = MsgBoxResult.Yes
+                         body()
+                         If Failure IsNot Nothing Then err = Failure
+                     Catch ex As Exception
+                         err = ex
+                     Finally
+                         done.Set()
+                     End Try
+                 End Sub)
+        If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI body did not finish; messages: " & String.Join(" | ", Messages))
+        If err IsNot Nothing Then Throw New Exception(err.Message & " | messages: " & String.Join(" | ", Messages), err)
+    End Sub
+
+    Private Sub Loop_()
+        AddHandler Application.ThreadException, Sub(s, e) If Failure Is Nothing Then Failure = e.Exception
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 60}
+        AddHandler t.Tick, AddressOf Answer
+        t.Start()
+        For Each a In Work.GetConsumingEnumerable()
+            a()
+        Next
+    End Sub
+
+    ''' <summary>The next modal form whose type name is formName is passed to act (once).</summary>
+    Public Sub OnDialog(ByVal formName As String, ByVal act As Action(Of Form))
+        Handlers.Add(New KeyValuePair(Of String, Func(Of Form, Boolean))(formName, Function(f)
+                                                                                      act(f)
+                                                                                      Return True
+                                                                                  End Function))
+    End Sub
+
+    Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = AnswerFor(f)
+                Continue For
+            End If
+            Dim h = Handlers.FirstOrDefault(Function(p) p.Key = f.GetType().Name)
+            If h.Value IsNot Nothing Then
+                Handlers.Remove(h)
+                Try
+                    h.Value.Invoke(f)
+                Catch ex As Exception
+                    If Failure Is Nothing Then Failure = ex
+                End Try
+            End If
+        Next
+    End Sub
+
+    ' Yes/No and OK/Cancel boxes get MessageAnswer (Yes or OK by default); a box without that button gets its first one.
+    Private Function AnswerFor(ByVal box As Form) As DialogResult
+        Dim wanted As DialogResult = CType(MessageAnswer, DialogResult)
+        Dim buttons = box.Controls.OfType(Of Button)().Select(Function(b) b.DialogResult).ToList()
+        If buttons.Contains(wanted) Then Return wanted
+        If wanted = DialogResult.Yes AndAlso buttons.Contains(DialogResult.OK) Then Return DialogResult.OK
+        If wanted = DialogResult.No AndAlso buttons.Contains(DialogResult.Cancel) Then Return DialogResult.Cancel
+        Return If(buttons.Count > 0, buttons(0), DialogResult.OK)
+    End Function
+
+    ''' <summary>Lets queued window messages, timers and paints run for about ms milliseconds.</summary>
+    Public Sub Pump(Optional ByVal ms As Integer = 100)
+        Dim until = Date.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While Date.Now < until
+    End Sub
+
+    ''' <summary>Calls a form's Private event handler or method by name, as its control would.</summary>
+    Public Function Invoke(ByVal target As Object, ByVal name As String, ParamArray args As Object()) As Object
+        Dim m = target.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).
+            First(Function(x) x.Name = name AndAlso x.GetParameters().Length = args.Length)
+        Try
+            Return m.Invoke(If(m.IsStatic, Nothing, target), args)
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+End Module
+
+''' <summary>Starts the program as its user does, from a fresh home folder, and logs in.</summary>
+Public Module Program
+
+    ''' <summary>The program's default instances, as its own code reaches them.</summary>
+    Friend ReadOnly Property Forms As SeldeBex.My.MyProject.MyForms
+        Get
+            Return SeldeBex.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public ReadOnly Property Main As SeldeBex.FrmMain
+        Get
+            Return Forms.FrmMain
+        End Get
+    End Property
+
+    Public ReadOnly ExeFolder As String = Path.GetDirectoryName(GetType(SeldeBex.FrmMain).Assembly.Location)
+
+    ''' <summary>Closes every open screen and removes the program's files from the test home.</summary>
+    Public Sub FreshHome()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        Directory.CreateDirectory(Home)
+        For Each f In Directory.GetFiles(Home)
+            File.SetAttributes(f, FileAttributes.Normal)
+            File.Delete(f)
+        Next
+    End Sub
+
+    ''' <summary>Shows the main window (first run copies the demo database) and logs in at the login box.</summary>
+    Public Sub Start(Optional ByVal user As String = "ADMIN", Optional ByVal password As String = "1234")
+        OnDialog("FrmLogin", Sub(f)
+                                 Dim login = DirectCast(f, SeldeBex.FrmLogin)
+                                 login.TxtUsername.Text = user
+                                 login.TxtPassword.Text = password
+                                 login.BtnLogin.PerformClick()
+                             End Sub)
+        Main.Show()
+        Pump()
+    End Sub
+
+    ''' <summary>FreshHome, then Start with the administrator.</summary>
+    Public Sub StartFresh()
+        FreshHome()
+        Start()
+    End Sub
+
+End Module
