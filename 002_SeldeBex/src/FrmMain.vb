@@ -171,7 +171,7 @@ Public Class FrmMain
                     TSBStock.CheckState = CheckState.Checked
                 Case "FrmRMA"
                     TSBRMA.CheckState = CheckState.Checked
-                Case "FrmFault"
+                Case "FrmFaults"
                     TSBFaultReporting.CheckState = CheckState.Checked
                 Case "FrmContacts"
                     TSBContacts.CheckState = CheckState.Checked

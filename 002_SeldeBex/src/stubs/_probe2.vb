@@ -25,7 +25,3 @@ Module New_DataBaseModule
     Public Sub New_DataBase()
     End Sub
 End Module
-Partial Class FrmFaults
-    Private Sub InitializeComponent()
-    End Sub
-End Class
