@@ -62,6 +62,14 @@ Public Module Ui
                                                                                   End Function))
     End Sub
 
+    ''' <summary>The next VB InputBox (a plain Form with a TextBox) is answered with text; Nothing cancels it.</summary>
+    Public Sub OnInputBox(ByVal answer As String)
+        OnDialog("Form", Sub(f)
+                             If answer IsNot Nothing Then f.Controls.OfType(Of TextBox)().First().Text = answer
+                             f.DialogResult = If(answer Is Nothing, DialogResult.Cancel, DialogResult.OK)
+                         End Sub)
+    End Sub
+
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible Then Continue For
@@ -78,6 +86,10 @@ Public Module Ui
                 Catch ex As Exception
                     If Failure Is Nothing Then Failure = ex
                 End Try
+            ElseIf f.GetType() Is GetType(Form) AndAlso f.Modal Then
+                ' An InputBox nobody expected: keep its prompt and cancel it.
+                Messages.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                f.DialogResult = DialogResult.Cancel
             End If
         Next
     End Sub
