@@ -37,7 +37,10 @@ Public Class WebService
     ''' </summary>
     Public Sub New()
         MyBase.New
-        Me.Url = "http://www.simplylookupadmin.co.uk/WebService.asmx"
+        ' The address comes from the key PostcodeWebServiceUrl in the running program's config file, if given.
+        Dim ConfiguredUrl As String = System.Configuration.ConfigurationManager.AppSettings("PostcodeWebServiceUrl")
+        If ConfiguredUrl = Nothing Then ConfiguredUrl = "http://www.simplylookupadmin.co.uk/WebService.asmx"
+        Me.Url = ConfiguredUrl
         If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
             Me.UseDefaultCredentials = true
             Me.useDefaultCredentialsSetExplicitly = false
