@@ -201,7 +201,6 @@ Partial Public Class FrmFaults
             DtgItemsList.Rows.Add(rowTwo)
         End If
 
-        Me.CmbBoxInvNo.Text = "0"
         Me.LblInfo.Text = Nothing
 
         Me.TcFaults.SelectedIndex = 1
@@ -236,7 +235,7 @@ Partial Public Class FrmFaults
                 Exit Sub                                                'Exit if open and don't tab through to next line.
             End If
 
-            Call Load_TVcategory()                                      'Populate the treeview with Category list.
+            Call Load_TVcategory(TvCategories)                          'Populate the treeview with Category list.
             PnlDescription.Visible = False
             PnlCategory.Location = New Point(45, (93 + (RowIdx * 17) - DtgItemsList.VerticalScrollingOffset))
             PnlCategory.Visible = True
@@ -264,7 +263,8 @@ Partial Public Class FrmFaults
         DtgItemsList.Rows.Add(rowz)
     End Sub
 
-    Public Sub Load_TVcategory()
+    ' Shared, and given the tree to fill, so the RMA screen builds its category tree the same way.
+    Public Shared Sub Load_TVcategory(ByVal TvCategories As TreeView)
         '                    LOAD CATEGORY LIST               '
         Dim i As Integer = -1
         Dim RtnCat, Cat, subcat, SubIdx As String

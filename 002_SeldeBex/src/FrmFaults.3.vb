@@ -511,10 +511,15 @@ Partial Public Class FrmFaults
         End Select
 
         'Reset search filters
+        Dim Filter As String = FilterFaultsBy, Chosen As String = CmbBoxFilters.Text
         CmbBoxSearch.SelectedIndex = 0
         ' Clearing the search text lets the print caption show the filter name rather than a stale
         ' search.
         TxtSearchText.Text = Nothing
+        ' Clearing the search boxes runs their own handlers, which replace the filter with a search
+        ' and the caption with "Select a filter": put both back.
+        FilterFaultsBy = Filter
+        CmbBoxFilters.Text = Chosen
 
         'Search DB
         Load_FaultList()

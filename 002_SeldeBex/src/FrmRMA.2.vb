@@ -130,17 +130,16 @@ Partial Public Class FrmRMA
             Exit Sub
         End If
         'ITEM FROM PO
-        Dim PoSnStkCode As String = Nothing
+        Dim PoSnStkCode As String = ""
         ' Clearing the ids first stops an earlier search's invoice or PO from surviving a search
         ' that finds nothing.
         InvIdNo = Nothing
         POIdNo = Nothing
         Sql = "SELECT * FROM [tbPO] WHERE [Serial Numbers] LIKE ?"
         Cmd = New OleDbCommand(Sql, Con)
-        ' Inside a Jet LIKE pattern the brackets form a character list, so this query can match
-        ' rows that do not hold the serial as stored text. The Contains check below confirms the
-        ' literal "[serial]" form.
-        Cmd.Parameters.AddWithValue("?", "%[" & TxtSerialNo.Text & "]%")
+        ' Inside a Jet LIKE pattern a bracket opens a character list, so the opening bracket is
+        ' written as the list "[[]" to match the literal "[serial]" form.
+        Cmd.Parameters.AddWithValue("?", "%[[]" & TxtSerialNo.Text & "]%")
         Con.Open()
         Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
         If Reader.Read Then
@@ -183,9 +182,10 @@ Partial Public Class FrmRMA
         End If
 
         'ITEM FROM INVOICE
+        PoSnStkCode = ""
         Sql = "SELECT * FROM [tbInvoice] WHERE [Serial Numbers] LIKE ?"
         Cmd = New OleDbCommand(Sql, Con)
-        Cmd.Parameters.AddWithValue("?", "%[" & TxtSerialNo.Text & "]%")
+        Cmd.Parameters.AddWithValue("?", "%[[]" & TxtSerialNo.Text & "]%")
         Con.Open()
         Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
         If Reader.Read Then
@@ -249,16 +249,16 @@ Partial Public Class FrmRMA
     Public Sub ChkInvDate()
         On Error Resume Next
 
-        ' This uses the current culture to turn the text into a date. If that fails, InvDate stays
-        ' at its default year 1, which also shows the item as out of warranty.
+        ' This uses the current culture to turn the text into a date, as the box was filled. If that
+        ' fails, InvDate stays at its default year 1, which also shows the item as out of warranty.
         Dim InvDate As Date = TxtInvDate.Text
         Dim WarrantyDate As Date
         Dim TodayDate As Date
         If Settings.Country = "United States ($)" = True Then
-            WarrantyDate = Format(InvDate.AddYears(1), "MM/dd/yyyy")
+            WarrantyDate = InvDate.AddYears(1)
             TodayDate = Format(Date.Today, "MM/dd/yyyy")
         Else
-            WarrantyDate = Format(InvDate.AddYears(1), "dd/MM/yyyy")
+            WarrantyDate = InvDate.AddYears(1)
             TodayDate = Format(Date.Today, "dd/MM/yyyy")
         End If
         ' The warranty ends one year after the invoice date. On the first anniversary itself the

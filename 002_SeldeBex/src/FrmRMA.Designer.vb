@@ -310,6 +310,8 @@ Partial Class FrmRMA
         '
         'DtgDescription
         '
+        Me.DtgDescription.AllowUserToAddRows = false
+        Me.DtgDescription.AllowUserToDeleteRows = false
         Me.DtgDescription.AllowUserToResizeColumns = false
         Me.DtgDescription.AllowUserToResizeRows = false
         Me.DtgDescription.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left)  _
@@ -326,6 +328,7 @@ Partial Class FrmRMA
         Me.DtgDescription.DefaultCellStyle = DataGridViewCellStyle3
         Me.DtgDescription.Location = New System.Drawing.Point(1, 1)
         Me.DtgDescription.Name = "DtgDescription"
+        Me.DtgDescription.ReadOnly = true
         Me.DtgDescription.RowTemplate.Height = 18
         Me.DtgDescription.Size = New System.Drawing.Size(364, 110)
         Me.DtgDescription.TabIndex = 0
