@@ -17,14 +17,6 @@ Public Class FrmRegister
     Public Sub RegisterSoftware()
     End Sub
 End Class
-Module NewUpdateDB
-    Public Sub Check_ForNewTablesColumns()
-    End Sub
-End Module
-Module New_DataBaseModule
-    Public Sub New_DataBase()
-    End Sub
-End Module
 Partial Class FrmFaults
     Private Sub InitializeComponent()
     End Sub
