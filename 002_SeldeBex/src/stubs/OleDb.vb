@@ -181,12 +181,6 @@ Namespace Global.System.Data.OleDb
             Return res
         End Function
 
-        Public Function ExecuteScalar() As Object
-            Using r = ExecuteReader()
-                Return If(r.Read() AndAlso r.FieldCount > 0, r.GetValue(0), Nothing)
-            End Using
-        End Function
-
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
@@ -207,11 +201,6 @@ Namespace Global.System.Data.OleDb
         Public ReadOnly Property FieldCount As Integer
             Get
                 Return Names.Length
-            End Get
-        End Property
-        Public ReadOnly Property HasRows As Boolean
-            Get
-                Return Rows.Count > 0
             End Get
         End Property
         Public ReadOnly Property IsClosed As Boolean
@@ -247,26 +236,8 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
-        Public Function IsDBNull(i As Integer) As Boolean
-            Return TypeOf GetValue(i) Is DBNull
-        End Function
         Public Function GetString(i As Integer) As String
             Return DirectCast(GetValue(i), String)
-        End Function
-        Public Function GetInt32(i As Integer) As Integer
-            Return DirectCast(GetValue(i), Integer)
-        End Function
-        Public Function GetDecimal(i As Integer) As Decimal
-            Return DirectCast(GetValue(i), Decimal)
-        End Function
-        Public Function GetDouble(i As Integer) As Double
-            Return DirectCast(GetValue(i), Double)
-        End Function
-        Public Function GetBoolean(i As Integer) As Boolean
-            Return DirectCast(GetValue(i), Boolean)
-        End Function
-        Public Function GetDateTime(i As Integer) As Date
-            Return DirectCast(GetValue(i), Date)
         End Function
 
         Public Sub Close()
@@ -489,7 +460,7 @@ Namespace Global.System.Data.OleDb
                     Continue For
                 End If
                 sb.Append(" "c)
-                Select Case tok(0)
+                Select Case If(tok = "'" OrElse tok = """", " "c, tok(0))
                     Case "["c
                         Dim f = Find(tok), n = Bare(tok)
                         sb.Append(If(f IsNot Nothing AndAlso n.Contains("."), Quote(f(0)) & "." & Quote(f(1)), Quote(n)))
