@@ -355,7 +355,7 @@ Namespace Global.System.Data.OleDb
         Private Const Stamp = "yyyy-MM-dd HH:mm:ss"
         Private Shared ReadOnly Tokens As New Regex("'[^']*(?:''[^']*)*'|""[^""]*(?:""""[^""]*)*""|\[[^\]]*\]|#[^#]*#|\d+(?:\.\d+)?|[A-Za-z_@$][\w$]*|<>|<=|>=|\S", RegexOptions.Singleline)
         Private Shared ReadOnly Compare As String() = {"=", "<>", "<", ">", "<=", ">=", "LIKE"}
-        Private Shared ReadOnly EndOfTables As String() = {"WHERE", "ORDER", "GROUP", "HAVING", "SET", "VALUES", "(", ")", "INNER", "LEFT", "RIGHT", "ON", "UNION"}
+        Private Shared ReadOnly EndOfTables As String() = {"WHERE", "ORDER", "GROUP", "HAVING", "SET", "VALUES"}
 
         ''' <summary>[name]: SQLite would take an unknown "name" for a string.</summary>
         Friend Shared Function Quote(name As String) As String
@@ -367,7 +367,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Private Shared Function Bare(tok As String) As String
-            Return If(tok.StartsWith("[") OrElse tok.StartsWith(""""), tok.Substring(1, tok.Length - 2), tok)
+            Return If(tok.StartsWith("["), tok.Substring(1, tok.Length - 2), tok)
         End Function
 
         Private Shared Function IsName(tok As String) As Boolean
@@ -383,10 +383,10 @@ Namespace Global.System.Data.OleDb
             Dim t = Tokens.Matches(sql & "").Cast(Of Match).Select(Function(m) m.Value).ToList()
             Dim Tk = Function(k As Integer) If(k >= 0 AndAlso k < t.Count, t(k), "")
             Dim U = Function(k As Integer) Tk(k).ToUpperInvariant()
-            ' The tables the statement names: after FROM / INTO / UPDATE / JOIN, comma separated.
+            ' The tables the statement names: after FROM / INTO / UPDATE, comma separated.
             Dim tables As New List(Of String)
             For i = 0 To t.Count - 1
-                If Not {"FROM", "INTO", "UPDATE", "JOIN"}.Contains(U(i)) Then Continue For
+                If Not {"FROM", "INTO", "UPDATE"}.Contains(U(i)) Then Continue For
                 Dim k = i + 1
                 While k < t.Count AndAlso IsName(t(k)) AndAlso Not EndOfTables.Contains(U(k))
                     tables.Add(Bare(t(k)))
@@ -437,14 +437,11 @@ Namespace Global.System.Data.OleDb
             Dim inList = U(0) = "SELECT", lvl = 0, itemStart = 1
             For i = 0 To t.Count - 1
                 Dim tok = t(i), up = U(i)
-                If inList AndAlso lvl = 0 AndAlso (tok = "," OrElse up = "FROM") AndAlso hints IsNot Nothing AndAlso itemStart < i Then
+                If inList AndAlso lvl = 0 AndAlso (tok = "," OrElse up = "FROM") AndAlso itemStart < i Then
                     ' End of a select-list item: note its type, and name a lone [tb.col] "tb.col" when another table has col too (as Jet does).
                     Dim item = t.GetRange(itemStart, i - itemStart)
-                    If item.Count = 1 AndAlso item(0) = "*" Then
-                        hints.Clear() : hints = Nothing
-                    Else
-                        hints.Add(If(item.Select(TypeOfName).FirstOrDefault(Function(x) x <> ""), ""))
-                    End If
+                    If hints IsNot Nothing AndAlso item.SequenceEqual({"*"}) Then hints.Clear() : hints = Nothing
+                    If hints IsNot Nothing Then hints.Add(If(item.Select(TypeOfName).FirstOrDefault(Function(x) x <> ""), ""))
                     Dim f = If(item.Count = 1, Find(item(0)), Nothing)
                     If f IsNot Nothing AndAlso Bare(item(0)).Contains(".") AndAlso tables.Where(Function(x) con.ColumnType(x, f(1)) <> "").Count > 1 Then sb.Append(" AS " & Quote(f(0) & "." & f(1)))
                     itemStart = i + 1
@@ -454,7 +451,7 @@ Namespace Global.System.Data.OleDb
                 If tok = ")" Then lvl -= 1
                 If up = "TOP" AndAlso (U(i - 1) = "SELECT" OrElse U(i - 1) = "DISTINCT") Then
                     limit = t(i + 1) : itemStart = i + 2 : i += 1 : Continue For
-                ElseIf (up = "DISTINCT" AndAlso U(i - 1) = "SELECT") Then
+                ElseIf up = "DISTINCT" AndAlso U(i - 1) = "SELECT" Then
                     itemStart = i + 1
                 ElseIf tok = "*" AndAlso U(i - 1) = "DELETE" Then
                     Continue For
