@@ -1,33 +1,13 @@
-Imports System.Data.OleDb
 Imports System.Drawing.Printing
 
 ''' <summary>The RMA screen and the fault screen (issue 11), each job as its user does it.</summary>
 Public Class RmaTests
 
-    ' Runs SQL on the program's database; a SELECT gives its rows.
-    Private Shared Function Db(ByVal sql As String, ParamArray args As Object()) As DataTable
-        Dim t As New DataTable
-        Dim con As New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & SeldeBex.Settings.Database)
-        Dim cmd As New OleDbCommand(sql, con)
-        For Each v In args
-            cmd.Parameters.AddWithValue("?", v)
-        Next
-        If sql.StartsWith("SELECT") Then
-            Dim a As New OleDbDataAdapter(cmd)
-            a.Fill(t)
-        Else
-            con.Open()
-            cmd.ExecuteNonQuery()
-            con.Close()
-        End If
-        Return t
-    End Function
-
     ' A category with one item, for the pickers.
     Private Shared Sub AddItem()
-        Db("INSERT INTO [tbCategories] ([Description]) VALUES ('PUMPS')")
-        Db("INSERT INTO [tbCategories] ([Description]) VALUES ('PUMPS\WATER')")
-        Db("INSERT INTO [tbProdDesc] ([Stock Code], [Description], [Category], [Cost], [In Stock], [Discontinued]) VALUES ('WP1', 'Water pump', 'PUMPS\WATER', 10, 5, 0)")
+        Db.Execute(Nothing, "INSERT INTO [tbCategories] ([Description]) VALUES ('PUMPS')")
+        Db.Execute(Nothing, "INSERT INTO [tbCategories] ([Description]) VALUES ('PUMPS\WATER')")
+        Db.Execute(Nothing, "INSERT INTO [tbProdDesc] ([Stock Code], [Description], [Category], [Cost], [In Stock], [Discontinued]) VALUES ('WP1', 'Water pump', 'PUMPS\WATER', 10, 5, 0)")
     End Sub
 
     Private Shared Function Node(ByVal tree As TreeView, ByVal path As String) As TreeNode
@@ -39,7 +19,7 @@ Public Class RmaTests
         Dim pages = 0
         Dim count As PrintPageEventHandler = Sub(s, e) pages += 1
         AddHandler doc.PrintPage, count
-        OnDialog("PrintDialog", Sub(f) f.DialogResult = DialogResult.OK)
+        OnDialog("DialogForm", Sub(f) f.DialogResult = DialogResult.OK)
         OnDialog("PrintPreviewDialog", Sub(f)
                                            Pump(1500)
                                            f.Close()
@@ -65,8 +45,8 @@ Public Class RmaTests
     Public Sub RmaListFiltersAndOpens()
         Ui.Run(Sub()
                    StartFresh()
-                   Db("INSERT INTO [tbReturns] ([RMA Number], [Accepted Date], [Creator], [Status], [Overview], [Customer Company Name]) VALUES (7, ?, 'System Administrator', 'FAULTY', 'No power', 'Acme')", Date.Today)
-                   Db("INSERT INTO [tbReturns] ([RMA Number], [Accepted Date], [Creator], [Status], [Overview]) VALUES (8, ?, 'Someone', 'TESTING', 'Noisy')", Date.Today.AddDays(-3))
+                   Db.Execute(Nothing, "INSERT INTO [tbReturns] ([RMA Number], [Accepted Date], [Creator], [Status], [Overview], [Customer Company Name]) VALUES (7, ?, 'System Administrator', 'FAULTY', 'No power', 'Acme')", Date.Today)
+                   Db.Execute(Nothing, "INSERT INTO [tbReturns] ([RMA Number], [Accepted Date], [Creator], [Status], [Overview]) VALUES (8, ?, 'Someone', 'TESTING', 'Noisy')", Date.Today.AddDays(-3))
                    Dim f = OpenRma()
                    Assert.Equal(2, f.DtgRMAList.Rows.Count)
                    f.CmbBoxFilters.SelectedIndex = 1
@@ -75,7 +55,7 @@ Public Class RmaTests
                    Assert.Equal("7", f.DtgRMAList.Item("RMA Number", 0).Value.ToString)
                    f.CmbBoxFilters.SelectedIndex = 5
                    Assert.Equal("8", f.DtgRMAList.Item("RMA Number", 0).Value.ToString)
-                   Db("INSERT INTO [tbReturns] ([RMA Number], [Status]) VALUES (9, 'TESTING')")
+                   Db.Execute(Nothing, "INSERT INTO [tbReturns] ([RMA Number], [Status]) VALUES (9, 'TESTING')")
                    f.BtnRefresh.PerformClick()
                    Assert.Equal(2, f.DtgRMAList.Rows.Count)
                    f.DtgRMAList.CurrentCell = f.DtgRMAList.Item("RMA Number", 1)
@@ -92,7 +72,7 @@ Public Class RmaTests
         Ui.Run(Sub()
                    StartFresh()
                    AddItem()
-                   Db("UPDATE [tbHouseKeeping] SET [Next RMA Number]=41")
+                   Db.Execute(Nothing, "UPDATE [tbHouseKeeping] SET [Next RMA Number]=41")
                    Dim f = OpenRma()
                    f.BtnNewRMA.PerformClick()
                    Assert.Equal("- Now Serial Number -", f.TxtSerialNo.Text)
@@ -110,14 +90,14 @@ Public Class RmaTests
                    f.CmbBoxStatus.Text = "BOOKED IN"
                    f.TxtSerialNo.Text = "SN9"
                    f.BtnSaveRMA.PerformClick()
-                   Dim r = Db("SELECT * FROM [tbReturns]").Rows
+                   Dim r = Db.Query(Nothing, "SELECT * FROM [tbReturns]").Rows
                    Assert.Equal(1, r.Count)
                    Assert.Equal(41, CInt(r(0)("RMA Number")))
                    Assert.Equal("WP1", r(0)("Stock Code"))
                    Assert.Equal("Water pump", r(0)("Description"))
                    Assert.Equal("System Administrator", r(0)("Creator"))
                    Assert.Equal(Date.Today, CDate(r(0)("Accepted Date")))
-                   Assert.Equal(42, CInt(Db("SELECT [Next RMA Number] FROM [tbHouseKeeping]").Rows(0)(0)))
+                   Assert.Equal(42, CInt(Db.Query(Nothing, "SELECT [Next RMA Number] FROM [tbHouseKeeping]").Rows(0)(0)))
                    Assert.Equal("41", f.LblRtnNo.Text)
                    Assert.True(f.BtnPrnRMA.Enabled)
                    Assert.Equal(1, f.DtgRMAList.Rows.Count)
@@ -125,20 +105,20 @@ Public Class RmaTests
                    f.CmbBoxStatus.Text = "REPLACED"
                    Invoke(f, "RMA_Edited", f.CmbBoxStatus, EventArgs.Empty)
                    f.BtnSaveRMA.PerformClick()
-                   r = Db("SELECT * FROM [tbReturns]").Rows
+                   r = Db.Query(Nothing, "SELECT * FROM [tbReturns]").Rows
                    Assert.Equal(1, r.Count)
                    Assert.Equal("REPLACED", r(0)("Status"))
                    ' Cancel a new one: nothing is written.
                    f.BtnNewRMA.PerformClick()
                    f.BtnCanSavRMA.PerformClick()
                    Assert.Equal("-", f.LblRtnNo.Text)
-                   Assert.Equal(1, Db("SELECT * FROM [tbReturns]").Rows.Count)
+                   Assert.Equal(1, Db.Query(Nothing, "SELECT * FROM [tbReturns]").Rows.Count)
                    ' Delete the saved one.
                    f.DtgRMAList.CurrentCell = f.DtgRMAList.Item("RMA Number", 0)
                    Invoke(f, "DtgRMAList_CellDoubleClick", f.DtgRMAList, New DataGridViewCellEventArgs(1, 0))
                    f.BtnDelRMA.PerformClick()
                    Assert.Contains("Delete RMA 41?", Messages)
-                   Assert.Equal(0, Db("SELECT * FROM [tbReturns]").Rows.Count)
+                   Assert.Equal(0, Db.Query(Nothing, "SELECT * FROM [tbReturns]").Rows.Count)
                    Assert.Equal(0, f.TcRMA.SelectedIndex)
                End Sub)
     End Sub
@@ -147,14 +127,14 @@ Public Class RmaTests
     Public Sub SerialSearchFindsPurchaseAndSaleAndChecksWarranty()
         Ui.Run(Sub()
                    StartFresh()
-                   Db("INSERT INTO [tbContacts] ([Company Name], [Account Number], [Contact Name]) VALUES ('Acme', 'AC1', 'Ann')")
+                   Db.Execute(Nothing, "INSERT INTO [tbContacts] ([Company Name], [Account Number], [Contact Name]) VALUES ('Acme', 'AC1', 'Ann')")
                    ' The first rows hold other serials made of the same characters: only the bracketed serial counts.
-                   Db("INSERT INTO [tbPO] ([PO Number], [Company Name], [Document Date], [Serial Numbers]) VALUES (300, 'Other', ?, '[S1]')", Date.Today)
-                   Db("INSERT INTO [tbPO] ([PO Number], [Company Name], [Document Date], [Serial Numbers]) VALUES (301, 'Parts Ltd', ?, '[X1]' || char(10) || '[SN12]')", Date.Today.AddYears(-2))
-                   Db("INSERT INTO [tbInvoice] ([Invoice Number], [Company Name], [Account Number], [Document Date], [Serial Numbers]) VALUES (500, 'Other', 'X', ?, '[N2]')", Date.Today)
-                   Db("INSERT INTO [tbInvoice] ([Invoice Number], [Company Name], [Account Number], [Document Date], [Serial Numbers]) VALUES (501, 'Acme', 'AC1', ?, '[SN12]')", Date.Today.AddYears(-2))
-                   Dim inv = CInt(Db("SELECT [Id] FROM [tbInvoice] WHERE [Invoice Number]=501").Rows(0)(0))
-                   Db("INSERT INTO [tbInvoicePart] ([DocumentId], [Stock Code], [Cost], [Sell], [Quantity]) VALUES (?, 'WP1', 10, 25, 1)", inv)
+                   Db.Execute(Nothing, "INSERT INTO [tbPO] ([PO Number], [Company Name], [Document Date], [Serial Numbers]) VALUES (300, 'Other', ?, '[S1]')", Date.Today)
+                   Db.Execute(Nothing, "INSERT INTO [tbPO] ([PO Number], [Company Name], [Document Date], [Serial Numbers]) VALUES (301, 'Parts Ltd', ?, ?)", Date.Today.AddYears(-2), "[X1]" & vbNewLine & "[SN12]")
+                   Db.Execute(Nothing, "INSERT INTO [tbInvoice] ([Invoice Number], [Company Name], [Account Number], [Document Date], [Serial Numbers]) VALUES (500, 'Other', 'X', ?, '[N2]')", Date.Today)
+                   Db.Execute(Nothing, "INSERT INTO [tbInvoice] ([Invoice Number], [Company Name], [Account Number], [Document Date], [Serial Numbers]) VALUES (501, 'Acme', 'AC1', ?, '[SN12]')", Date.Today.AddYears(-2))
+                   Dim inv = CInt(Db.Query(Nothing, "SELECT [Id] FROM [tbInvoice] WHERE [Invoice Number]=501").Rows(0)(0))
+                   Db.Execute(Nothing, "INSERT INTO [tbInvoicePart] ([DocumentId], [Stock Code], [Cost], [Sell], [Quantity]) VALUES (?, 'WP1', 10, 25, 1)", inv)
                    Dim f = OpenRma()
                    f.BtnNewRMA.PerformClick()
                    f.TxtStkCode.Text = "WP1"
@@ -168,12 +148,14 @@ Public Class RmaTests
                    Assert.Equal("ITEM OUT OF WARRANTY", f.LblInfo.Text)
                    Assert.Empty(Messages)
                    ' A serial sold within the year is in warranty; one bought on no PO says so.
-                   Db("UPDATE [tbInvoice] SET [Document Date]=? WHERE [Invoice Number]=501", Date.Today.AddMonths(-6))
-                   Db("UPDATE [tbPO] SET [Serial Numbers]='' WHERE [PO Number]=301")
+                   Db.Execute(Nothing, "UPDATE [tbInvoice] SET [Document Date]=? WHERE [Invoice Number]=501", Date.Today.AddMonths(-6))
+                   Db.Execute(Nothing, "UPDATE [tbPO] SET [Serial Numbers]='' WHERE [PO Number]=301")
+                   f.TcRMADetails.SelectedIndex = 0
                    f.BtnSearch.PerformClick()
                    Assert.Equal("", f.LblInfo.Text)
                    Assert.Equal({"Serial number not found in any PO"}, Messages.ToArray)
                    f.TxtSerialNo.Text = "NONE"
+                   f.TcRMADetails.SelectedIndex = 0
                    f.BtnSearch.PerformClick()
                    Assert.Contains("Serial number not found in any Invoice", Messages)
                End Sub)
@@ -184,7 +166,7 @@ Public Class RmaTests
         Ui.Run(Sub()
                    StartFresh()
                    For i = 1 To 60
-                       Db("INSERT INTO [tbReturns] ([RMA Number], [Status], [Overview]) VALUES (?, 'TESTING', 'Item')", i)
+                       Db.Execute(Nothing, "INSERT INTO [tbReturns] ([RMA Number], [Status], [Overview]) VALUES (?, 'TESTING', 'Item')", i)
                    Next
                    Dim f = OpenRma()
                    Assert.Equal(2, PrintPages(f.PrnRMAList, f.BtnPrnRMAList))
@@ -200,7 +182,7 @@ Public Class RmaTests
         Ui.Run(Sub()
                    StartFresh()
                    AddItem()
-                   Db("INSERT INTO [tbInvoice] ([Invoice Number], [Account Number]) VALUES (5001, 'AC1')")
+                   Db.Execute(Nothing, "INSERT INTO [tbInvoice] ([Invoice Number], [Account Number]) VALUES (5001, 'AC1')")
                    Dim f = OpenFaults()
                    f.BtnNewFault.PerformClick()
                    f.TxtShortDesc.Text = "Pump fails"
@@ -224,13 +206,13 @@ Public Class RmaTests
                    Invoke(f, "DtgDescription_DoubleClick", f.DtgDescription, EventArgs.Empty)
                    Assert.Equal("WP1", f.DtgItemsList.Item("Stock Code", 0).Value)
                    f.BtnSaveFault.PerformClick()
-                   Dim r = Db("SELECT * FROM [tbFault]").Rows
+                   Dim r = Db.Query(Nothing, "SELECT * FROM [tbFault]").Rows
                    Assert.Equal(1, r.Count)
                    Assert.Equal(1, CInt(r(0)("Fault Number")))
                    Assert.Equal("5001", r(0)("Invoice Number").ToString)
                    Assert.Equal("Allocated", r(0)("Status"))
-                   Assert.Equal(2, CInt(Db("SELECT [Next Fault Number] FROM [tbHouseKeeping]").Rows(0)(0)))
-                   Dim p = Db("SELECT * FROM [tbFaultPart]").Rows
+                   Assert.Equal(2, CInt(Db.Query(Nothing, "SELECT [Next Fault Number] FROM [tbHouseKeeping]").Rows(0)(0)))
+                   Dim p = Db.Query(Nothing, "SELECT * FROM [tbFaultPart]").Rows
                    Assert.Equal(1, p.Count)
                    Assert.Equal("PUMPS\WATER", p(0)("Category"))
                    Assert.Equal(1, CInt(p(0)("Quantity")))
@@ -242,10 +224,10 @@ Public Class RmaTests
                    f.TxtSpareInfo.Text = "seal kit"
                    Invoke(f, "Fault_Edited", f.TxtSpareInfo, New KeyEventArgs(Keys.A))
                    f.BtnSaveFault.PerformClick()
-                   Assert.Equal("seal kit", Db("SELECT [SpareInfo] FROM [tbFault]").Rows(0)(0))
-                   Assert.Equal(1, Db("SELECT * FROM [tbFaultPart]").Rows.Count)
+                   Assert.Equal("seal kit", Db.Query(Nothing, "SELECT [SpareInfo] FROM [tbFault]").Rows(0)(0))
+                   Assert.Equal(1, Db.Query(Nothing, "SELECT * FROM [tbFaultPart]").Rows.Count)
                    f.BtnDelFault.PerformClick()
-                   Assert.Equal(0, Db("SELECT * FROM [tbFault]").Rows.Count + Db("SELECT * FROM [tbFaultPart]").Rows.Count)
+                   Assert.Equal(0, Db.Query(Nothing, "SELECT * FROM [tbFault]").Rows.Count + Db.Query(Nothing, "SELECT * FROM [tbFaultPart]").Rows.Count)
                End Sub)
     End Sub
 
@@ -253,8 +235,8 @@ Public Class RmaTests
     Public Sub FaultFiltersAndSearches()
         Ui.Run(Sub()
                    StartFresh()
-                   Db("INSERT INTO [tbFault] ([Fault Number], [Accepted Date], [Reported By], [Description], [Status]) VALUES (1, ?, 'System Administrator', 'Pump noisy', 'Allocated')", Date.Today)
-                   Db("INSERT INTO [tbFault] ([Fault Number], [Accepted Date], [Reported By], [Description], [Status]) VALUES (2, ?, 'Bob', 'Screen dead', 'In progress')", Date.Today.AddDays(-5))
+                   Db.Execute(Nothing, "INSERT INTO [tbFault] ([Fault Number], [Accepted Date], [Reported By], [Description], [Status]) VALUES (1, ?, 'System Administrator', 'Pump noisy', 'Allocated')", Date.Today)
+                   Db.Execute(Nothing, "INSERT INTO [tbFault] ([Fault Number], [Accepted Date], [Reported By], [Description], [Status]) VALUES (2, ?, 'Bob', 'Screen dead', 'In progress')", Date.Today.AddDays(-5))
                    Dim f = OpenFaults()
                    Assert.Equal(2, f.DtgFaultList.Rows.Count)
                    f.CmbBoxFilters.SelectedIndex = 1
@@ -283,7 +265,7 @@ Public Class RmaTests
         Ui.Run(Sub()
                    StartFresh()
                    For i = 1 To 60
-                       Db("INSERT INTO [tbFault] ([Fault Number], [Description], [Status], [Reported Fault], [Conclusion]) VALUES (?, 'Fault', 'Allocated', 'Dead', 'Fixed')", i)
+                       Db.Execute(Nothing, "INSERT INTO [tbFault] ([Fault Number], [Description], [Status], [Reported Fault], [Conclusion]) VALUES (?, 'Fault', 'Allocated', 'Dead', 'Fixed')", i)
                    Next
                    Dim f = OpenFaults()
                    Assert.Equal(2, PrintPages(f.PrnFaultList, f.BtnPrnFauList))

@@ -243,6 +243,7 @@ Partial Public Class FrmFaults
         End If
                                                 '                    SHOW DESCRIPTION DTG PANEL            '
         If ColIdx = "2" Then
+            PnlDescription.Visible = True                               'Shown first: a hidden grid remakes its columns when shown, losing their settings.
             Call Load_DtgDescription()                                  'Populates DtgDescription, using current category.
             PnlDescription.Location = New Point(145, (93 + (RowIdx * 17) - DtgItemsList.VerticalScrollingOffset))
             PnlDescription.Visible = True                               'Shows panel.

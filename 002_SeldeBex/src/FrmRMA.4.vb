@@ -246,7 +246,9 @@ Partial Public Class FrmRMA
         If TvCategories.SelectedNode Is Nothing Then Exit Sub
         TxtCategory.Text = TvCategories.SelectedNode.FullPath
         PnlCategory.Visible = False
-        ' Then offer the items of that category.
+        ' Then offer the items of that category (the panel is shown first: a hidden grid makes its
+        ' columns again when it is shown, losing the settings below).
+        PnlDescription.Visible = True
         Dim DtaTbl As New DataTable
         Settings.Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Settings.Database)
         Dim DtaAdapter As New OleDbDataAdapter("SELECT [Id], [Stock Code], [Description] FROM [tbProdDesc] WHERE [Category]=? ORDER BY [Description] Asc", Settings.Con)
@@ -256,7 +258,6 @@ Partial Public Class FrmRMA
         DtgDescription.Columns("Id").Visible = False
         DtgDescription.Columns("Stock Code").HeaderText = "Item Code"
         DtgDescription.Columns("Description").Width = 228
-        PnlDescription.Visible = True
         DtgDescription.Focus()
     End Sub
 

@@ -390,7 +390,11 @@ CREATE TABLE [tbReturns] (
   [Invoice Number] INT DEFAULT 0,
   [Supplier Company Name] TEXT COLLATE NOCASE,
   [Supplier Account Number] TEXT COLLATE NOCASE,
-  [PO Number] INT DEFAULT 0);
+  [PO Number] INT DEFAULT 0,
+  [CustomerId] INT DEFAULT 0,
+  [Invoice Date] DATETIME,
+  [SupplierId] INT DEFAULT 0,
+  [PO Date] DATETIME);
 
 CREATE TABLE [tbFault] (
   [Id] INTEGER PRIMARY KEY AUTOINCREMENT,
