@@ -75,6 +75,7 @@ Public Class FrmCustQuo
             CustAddress = Dr.Item("CustAddress").ToString
             AccNo = Dr.Item("AccNo").ToString
             QuoText = Dr.Item("QuoText").ToString
+            DateDue = Dr.Item("DateDue").ToString
         End If
 
         Con.Close()

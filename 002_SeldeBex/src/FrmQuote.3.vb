@@ -44,13 +44,6 @@ Partial Public Class FrmQuote
         TxtCustPo.BackColor = Color.FromArgb(255, 255, 192)
         TxtToWhere.BackColor = Color.FromArgb(255, 255, 192)
 
-        TxtToWhere.Text = ""
-
-        'Zero quote total vat
-        Total = 0 'Total of all item totals and VAT
-        VATTotal = 0
-        Cost = 0
-
         'Exit sub if datagrid is empty
         If Me.DtgQuoteList.BindingContext.Item(DtgQuoteList.DataSource, DtgQuoteList.DataMember).Count = 0 Then
             Exit Sub
@@ -60,96 +53,26 @@ Partial Public Class FrmQuote
         TxtQuoNo.Text = (CStr(DtgQuoteList.Item(1, DtgQuoteList.CurrentCell.RowIndex).Value))
         AccNo = (CStr(DtgQuoteList.Item(7, DtgQuoteList.CurrentCell.RowIndex).Value))
 
+        Load_Quote()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the saved quote QuoIdNo (number in TxtQuoNo, customer AccNo) with its lines, totals and state.
+    ''' </summary>
+    Sub Load_Quote()
+        On Error Resume Next
+        TxtToWhere.Text = ""
+
+        'Zero quote total vat
+        Total = 0 'Total of all item totals and VAT
+        VATTotal = 0
+        Cost = 0
+
         'Create dataTable and it's columns for documents linked invoice details
         Dim i, j, StoreQty As Integer
         Dim VATPer, StockCode, Category, Description, Location, Qty, CostUnit, Sell, Weight
         Dim SORow() As String
-        ' Columns are rebuilt on every open. The order they are added in here must match the array
-        ' built for each line below: 15 data columns, then the two button columns.
-        With DtgQuoDetails
-            .Columns.Clear()
-            .Columns.Add("VAT Percent", "" & Settings.TaxBand1Name & "%")
-            .Columns("VAT Percent").Width = "40"
-            .Columns("VAT Percent").ReadOnly = True
-            .Columns("VAT Percent").Visible = False
-            .Columns.Add("Stock Code", "Item Code")
-            .Columns.Add("Category", "Category")
-            Dim DescCell As New DataGridViewTextBoxColumn
-            With DescCell
-                .Name = "Description"
-                .HeaderText = "Description"
-                .MaxInputLength = 55
-                .Width = 225
-            End With
-            DtgQuoDetails.Columns.Add(DescCell)
-            .Columns.Add("Quantity", "Quantity")
-            .Columns("Quantity").Width = "58"
-            .Columns.Add("Cost", "Cost Unit")
-            .Columns("Cost").Width = "62"
-            .Columns("Cost").Visible = False
-            .Columns.Add("CostTotal", "Cost Net")
-            .Columns("CostTotal").Width = "62"
-            .Columns("CostTotal").ReadOnly = True
-            .Columns("CostTotal").Visible = False
-            .Columns.Add("Sell", "Unit")
-            .Columns("Sell").Width = "62"
-            .Columns.Add("SellTotal", "Net")
-            .Columns("SellTotal").Width = "62"
-            .Columns("SellTotal").ReadOnly = True
-            .Columns.Add("MinusVAT", "-VAT")
-            .Columns("MinusVAT").Visible = False
-            .Columns.Add("IncVAT", "+" & Settings.TaxBand1Name & "")
-            .Columns("IncVAT").Width = "62"
-            .Columns("IncVAT").ReadOnly = True
-
-            If Settings.Country = "Canadian ($)" Then
-                .Columns("IncVAT").HeaderText = "+TAX"
-            End If
-
-            .Columns.Add("StoreQty", "StoreQty")
-            .Columns("StoreQty").Visible = False
-            .Columns.Add("Location", "Location")
-            .Columns("Location").Visible = False
-            .Columns.Add("CostVAT", "CostVAT")
-            .Columns("CostVAT").Visible = False
-            .Columns.Add("Weight", "Weight")
-            .Columns("Weight").Visible = False
-
-            ' Column 4 is Quantity: VAT Percent 0, Stock Code 1, Category 2, Description 3,
-            ' Quantity 4.
-            .Columns(4).DefaultCellStyle.Font = New System.Drawing.Font(DefaultFont, System.Drawing.FontStyle.Italic)
-
-            Dim BtnItemInfo As New DataGridViewButtonColumn
-            With BtnItemInfo
-                .Name = "ItemInfo"
-                .HeaderText = ""
-                .Text = " ?"
-                .DefaultCellStyle.Font = New System.Drawing.Font("Arial", 6)
-                .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                .ToolTipText = "Item Information"
-                .UseColumnTextForButtonValue = True
-                .Width = 17
-            End With
-            DtgQuoDetails.Columns.Add(BtnItemInfo)
-
-            Dim BtnLastPrice As New DataGridViewButtonColumn
-            With BtnLastPrice
-                .Name = "LastPrice"
-                .HeaderText = ""
-                .Text = (" " & Settings.CurrencySymbol)
-                .DefaultCellStyle.Font = New System.Drawing.Font("Arial", 6)
-                .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                .ToolTipText = "Customers Last Price"
-                .UseColumnTextForButtonValue = True
-                .Width = 17
-            End With
-            DtgQuoDetails.Columns.Add(BtnLastPrice)
-
-            'stop sort
-            For j = 0 To .Columns.Count - 1
-                .Columns(j).SortMode = DataGridViewColumnSortMode.NotSortable
-            Next
-        End With
+        Load_QuoColumns()
 
         'get TAX RATES
         Settings.Sql = "SELECT [Contact Name], [Email Address], [Credit Limit], [TAX RATE 1], [TAX RATE 2], [TAX RATE 3], [TAX Exempt], [Country] FROM [tbContacts] WHERE [Account Number]=?"
@@ -185,6 +108,7 @@ Partial Public Class FrmQuote
             'Harcoded in as these wont change, used to be linked to document
             Settings.Sql = "SELECT [Rate 1], [Rate 2], [Rate 3] FROM [tbHouseKeeping]"
             Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
+            Settings.Con.Open()
             Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
             If Settings.Reader.Read Then
                 ' From here on USCanTax1 to USCanTax3 hold the house-wide rates, not the
@@ -193,6 +117,7 @@ Partial Public Class FrmQuote
                 Settings.USCanTax2 = Settings.Reader.Item("Rate 2").ToString
                 Settings.USCanTax3 = Settings.Reader.Item("Rate 3").ToString
             End If
+            Settings.Con.Close()
         End If
 
 
@@ -290,9 +215,9 @@ Partial Public Class FrmQuote
             ChkBoxPrinted.Checked = CBool(Settings.Reader.Item("Printed").ToString)
             ' SellNum and Status are stored as item positions, so both combo boxes must keep their
             ' items in the same order.
+            DtgQuoDetails.ReadOnly = True
             CmbBoxBand.SelectedIndex = (Settings.Reader.Item("SellNum").ToString)
             TxtQuoText.Text = (Settings.Reader.Item("Quote Text").ToString)
-            DtgQuoDetails.ReadOnly = True
             CmbBoxStatus.SelectedIndex = (Settings.Reader.Item("Status").ToString)
             IncCost = String.Format("{0:c}", Settings.Reader.Item("Inc Cost")).ToString 'net cost total incl tax
 
@@ -322,9 +247,6 @@ Partial Public Class FrmQuote
         ' gives 20, which is 25.00%.
         TxtProfit.Text = String.Format("{0:c}", Double.Parse(CDbl(TxtNet.Text) - CDbl(TxtCost.Text))).ToString
         If TxtNet.Text.StartsWith("-") Then
-            TxtProfit.Text = (CDbl(TxtCost.Text) - CDbl(Replace(TxtNet.Text, "-", "")))
-            TxtProfit.Text = "-" & (Split(String.Format("{0:c}", TxtProfit.Text, "-"), " "))(1)
-
             TxtProfPercent.Text = FormatNumber((CDbl(TxtProfit.Text) / CDbl(TxtCost.Text)) * 100, 2).ToString & "%"
             HScrollProf.Value = 0
         Else
@@ -375,6 +297,99 @@ Partial Public Class FrmQuote
             BtnSaveQuo.Enabled = False
             BtnCanSavQuo.Enabled = False
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Builds the empty quote lines grid: the same columns for a saved quote and a new one.
+    ''' </summary>
+    Sub Load_QuoColumns()
+        Dim j As Integer
+        ' Columns are rebuilt on every open. The order they are added in here must match the array
+        ' built for each line below: 15 data columns, then the two button columns.
+        With DtgQuoDetails
+            .Columns.Clear()
+            .Columns.Add("VAT Percent", "" & Settings.TaxBand1Name & "%")
+            .Columns("VAT Percent").Width = "40"
+            .Columns("VAT Percent").ReadOnly = True
+            .Columns("VAT Percent").Visible = False
+            .Columns.Add("Stock Code", "Item Code")
+            .Columns.Add("Category", "Category")
+            Dim DescCell As New DataGridViewTextBoxColumn
+            With DescCell
+                .Name = "Description"
+                .HeaderText = "Description"
+                .MaxInputLength = 55
+                .Width = 225
+            End With
+            DtgQuoDetails.Columns.Add(DescCell)
+            .Columns.Add("Quantity", "Quantity")
+            .Columns("Quantity").Width = "58"
+            .Columns.Add("Cost", "Cost Unit")
+            .Columns("Cost").Width = "62"
+            .Columns("Cost").Visible = False
+            .Columns.Add("CostTotal", "Cost Net")
+            .Columns("CostTotal").Width = "62"
+            .Columns("CostTotal").ReadOnly = True
+            .Columns("CostTotal").Visible = False
+            .Columns.Add("Sell", "Unit")
+            .Columns("Sell").Width = "62"
+            .Columns.Add("SellTotal", "Net")
+            .Columns("SellTotal").Width = "62"
+            .Columns("SellTotal").ReadOnly = True
+            .Columns.Add("MinusVAT", "-VAT")
+            .Columns("MinusVAT").Visible = False
+            .Columns.Add("IncVAT", "+" & Settings.TaxBand1Name & "")
+            .Columns("IncVAT").Width = "62"
+            .Columns("IncVAT").ReadOnly = True
+
+            If Settings.Country = "Canadian ($)" Then
+                .Columns("IncVAT").HeaderText = "+TAX"
+            End If
+
+            .Columns.Add("StoreQty", "StoreQty")
+            .Columns("StoreQty").Visible = False
+            .Columns.Add("Location", "Location")
+            .Columns("Location").Visible = False
+            .Columns.Add("CostVAT", "CostVAT")
+            .Columns("CostVAT").Visible = False
+            .Columns.Add("Weight", "Weight")
+            .Columns("Weight").Visible = False
+
+            ' Column 4 is Quantity: VAT Percent 0, Stock Code 1, Category 2, Description 3,
+            ' Quantity 4.
+            .Columns(4).DefaultCellStyle.Font = New System.Drawing.Font(DefaultFont, System.Drawing.FontStyle.Italic)
+
+            Dim BtnItemInfo As New DataGridViewButtonColumn
+            With BtnItemInfo
+                .Name = "ItemInfo"
+                .HeaderText = ""
+                .Text = " ?"
+                .DefaultCellStyle.Font = New System.Drawing.Font("Arial", 6)
+                .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                .ToolTipText = "Item Information"
+                .UseColumnTextForButtonValue = True
+                .Width = 17
+            End With
+            DtgQuoDetails.Columns.Add(BtnItemInfo)
+
+            Dim BtnLastPrice As New DataGridViewButtonColumn
+            With BtnLastPrice
+                .Name = "LastPrice"
+                .HeaderText = ""
+                .Text = (" " & Settings.CurrencySymbol)
+                .DefaultCellStyle.Font = New System.Drawing.Font("Arial", 6)
+                .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                .ToolTipText = "Customers Last Price"
+                .UseColumnTextForButtonValue = True
+                .Width = 17
+            End With
+            DtgQuoDetails.Columns.Add(BtnLastPrice)
+
+            'stop sort
+            For j = 0 To .Columns.Count - 1
+                .Columns(j).SortMode = DataGridViewColumnSortMode.NotSortable
+            Next
+        End With
     End Sub
 
     Private Sub BtnNewQuo_Click(sender As System.Object, e As System.EventArgs) Handles BtnNewQuo.Click

@@ -233,6 +233,8 @@ L0:
 
             If Settings.Reader.Read Then
                 Rate = Settings.Reader.Item(CurrencyBand).ToString
+            Else
+                Rate = DtgQuoDetails.Item("Sell", Counter).Value
             End If
             ' A row with no stock code ends the refresh. Rows after it keep their old prices, and
             ' Rate is not written to it.
@@ -295,7 +297,7 @@ L0:
         Dim SQLstring As String
         ' When DisplayInStockItems is set, only items with stock above zero are listed;
         ' discontinued items are never listed.
-        If Settings.DisplayInStockItems = Nothing Then
+        If Settings.DisplayInStockItems = False Then
             SQLstring = "SELECT [Stock Code], [Description], [Cost], [In Stock], [VAT Rate], [Location], [Sell], " & _
               "[Sell2], [Sell3], [Id], [Category], [Special Offer], [Link ID 1], [Reorder Level], [Weight] " & _
               "FROM tbProdDesc " & _
