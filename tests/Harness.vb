@@ -71,21 +71,26 @@ Public Module Ui
     End Sub
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible Then Continue For
-            If f.GetType().Name = "MessageBoxForm" Then
-                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                f.DialogResult = AnswerFor(f)
-                Continue For
-            End If
+        Dim open = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
+        ' Message boxes first; a form is acted on only in a tick with none open (not while its Load still runs).
+        Dim boxes = open.Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+        For Each f In boxes
+            Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+            AnswerButton(f).PerformClick()
+        Next
+        If boxes.Count > 0 Then Exit Sub
+        For Each f In open
             Dim h = Handlers.FirstOrDefault(Function(p) p.Key = f.GetType().Name)
             If h.Value IsNot Nothing Then
                 Handlers.Remove(h)
-                Try
-                    h.Value.Invoke(f)
-                Catch ex As Exception
-                    If Failure Is Nothing Then Failure = ex
-                End Try
+                ' Posted, not run inside this tick, so the dialogs the handler opens get answered too.
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    Try
+                                                        h.Value.Invoke(f)
+                                                    Catch ex As Exception
+                                                        If Failure Is Nothing Then Failure = ex
+                                                    End Try
+                                                End Sub))
             ElseIf f.GetType() Is GetType(Form) AndAlso f.Modal Then
                 ' An InputBox nobody expected: keep its prompt and cancel it.
                 Messages.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
@@ -95,13 +100,10 @@ Public Module Ui
     End Sub
 
     ' Yes/No and OK/Cancel boxes get MessageAnswer (Yes or OK by default); a box without that button gets its first one.
-    Private Function AnswerFor(ByVal box As Form) As DialogResult
-        Dim wanted As DialogResult = CType(MessageAnswer, DialogResult)
-        Dim buttons = box.Controls.OfType(Of Button)().Select(Function(b) b.DialogResult).ToList()
-        If buttons.Contains(wanted) Then Return wanted
-        If wanted = DialogResult.Yes AndAlso buttons.Contains(DialogResult.OK) Then Return DialogResult.OK
-        If wanted = DialogResult.No AndAlso buttons.Contains(DialogResult.Cancel) Then Return DialogResult.Cancel
-        Return If(buttons.Count > 0, buttons(0), DialogResult.OK)
+    Private Function AnswerButton(ByVal box As Form) As Button
+        Dim buttons = box.Controls.OfType(Of Button)().ToList()
+        Dim wanted = {MessageAnswer.ToString(), If(MessageAnswer = MsgBoxResult.No, "Cancel", "OK")}
+        Return If(buttons.FirstOrDefault(Function(b) wanted.Contains(b.Text.Replace("&", ""))), buttons.First())
     End Function
 
     ''' <summary>Lets queued window messages, timers and paints run for about ms milliseconds.</summary>
@@ -144,15 +146,24 @@ Public Module Program
 
     Public ReadOnly ExeFolder As String = Path.GetDirectoryName(GetType(SeldeBex.FrmMain).Assembly.Location)
 
-    ''' <summary>Closes every open screen and removes the program's files from the test home.</summary>
+    ''' <summary>
+    ''' Closes every open screen and puts a fresh copy of the demo database and settings file, as
+    ''' the program ships them, into the test home: the first start's copy, which here would read
+    ''' from the test host's folder (StartTests runs the real first start in its own process).
+    ''' </summary>
     Public Sub FreshHome()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
+        ' The program's global state starts afresh, as in a new process.
+        GetType(SeldeBex.FrmMain).Assembly.GetType("SeldeBex.Settings").TypeInitializer.Invoke(Nothing, Nothing)
         Directory.CreateDirectory(Home)
         For Each f In Directory.GetFiles(Home)
             File.SetAttributes(f, FileAttributes.Normal)
             File.Delete(f)
+        Next
+        For Each f In {"SeldeBex Database.sid", "SI Settings.inf"}
+            File.Copy(Path.Combine(ExeFolder, f), Path.Combine(Home, f))
         Next
     End Sub
 

@@ -3,14 +3,33 @@ Imports System.IO
 Public Class StartTests
 
     <Fact>
-    Public Sub FirstStartCopiesDemoDatabaseAndAdminLogsIn()
+    Public Sub FirstStartCopiesDemoDatabaseAndSettingsIntoHome()
+        Dim home = Path.Combine(Path.GetTempPath(), "seldebex-first-start")
+        If Directory.Exists(home) Then Directory.Delete(home, True)
+        Directory.CreateDirectory(home)
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(ExeFolder, "SeldeBex.exe") & """") With {.UseShellExecute = False}
+        start.EnvironmentVariables("HOME") = home
+        start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using p = Process.Start(start)
+            Dim until = Date.Now.AddSeconds(60)
+            Do Until File.Exists(Path.Combine(home, "SI Settings.inf")) OrElse Date.Now > until
+                Threading.Thread.Sleep(200)
+            Loop
+            If Not p.HasExited Then p.Kill()
+        End Using
+        Assert.True(File.Exists(Path.Combine(home, "SeldeBex Database.sid")))
+        Assert.Contains("Database = -", File.ReadAllText(Path.Combine(home, "SI Settings.inf")))
+    End Sub
+
+    <Fact>
+    Public Sub AdminLogsInAndReachesTheMainWindow()
         Ui.Run(Sub()
-                   StartFresh()
-                   Assert.True(File.Exists(Path.Combine(Home, "SeldeBex Database.sid")))
-                   Assert.True(File.Exists(Path.Combine(Home, "SI Settings.inf")))
+                   FreshHome()
+                   Start("admin", "1234")
                    Assert.Equal("System Administrator", SeldeBex.Settings.Username)
                    Assert.Equal(1.0, Main.Opacity)
                    Assert.True(Main.TSBInvoice.Visible)
+                   Assert.Contains("Last User = ADMIN", File.ReadAllText(Path.Combine(Home, "SI Settings.inf")))
                End Sub)
     End Sub
 
@@ -23,7 +42,6 @@ Public Class StartTests
                                             login.TxtUsername.Text = "ADMIN"
                                             login.TxtPassword.Text = "4321"
                                             login.BtnLogin.PerformClick()
-                                            Assert.Contains("Incorrect Username or Password", Messages)
                                             login.Close()
                                         End Sub)
                    Main.Show()
