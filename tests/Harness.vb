@@ -70,6 +70,16 @@ Public Module Ui
                          End Sub)
     End Sub
 
+    ''' <summary>The next Open/Save file dialog gets fileName typed in and its Open/Save button pressed; Nothing cancels it.</summary>
+    Public Sub OnFileDialog(ByVal fileName As String)
+        OnDialog("DialogForm", Sub(f)
+                                   Dim buttons = f.Controls.OfType(Of Button)()
+                                   If fileName Is Nothing Then buttons.First(Function(b) b.Text = "Cancel").PerformClick() : Exit Sub
+                                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                   buttons.First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                               End Sub)
+    End Sub
+
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         Dim open = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
         ' Message boxes first; a form is acted on only in a tick with none open (not while its Load still runs).
@@ -183,6 +193,39 @@ Public Module Program
     Public Sub StartFresh()
         FreshHome()
         Start()
+    End Sub
+
+End Module
+
+''' <summary>
+''' Reads and writes a database through the program's own OleDb (the Jet stand-in in SeldeBex.exe;
+''' its types share their names with System.Data's, so they are reached late-bound here).
+''' </summary>
+Public Module Db
+
+    Private ReadOnly ProgramAssembly As Reflection.Assembly = GetType(SeldeBex.FrmMain).Assembly
+
+    Private Function Command(ByVal file As String, ByVal sql As String, ByVal values As Object()) As Object
+        Dim con = Activator.CreateInstance(ProgramAssembly.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OleDb.4.0;data source=" & If(file, SeldeBex.Settings.Database))
+        Dim cmd = Activator.CreateInstance(ProgramAssembly.GetType("System.Data.OleDb.OleDbCommand"), sql, con)
+        For Each v In values
+            cmd.Parameters.AddWithValue("?", v)
+        Next
+        Return cmd
+    End Function
+
+    ''' <summary>Rows of a SELECT on file (Nothing: the database in use), values for its ? in order.</summary>
+    Public Function Query(ByVal file As String, ByVal sql As String, ParamArray values As Object()) As DataTable
+        Dim table As New DataTable
+        Activator.CreateInstance(ProgramAssembly.GetType("System.Data.OleDb.OleDbDataAdapter"), Command(file, sql, values)).Fill(table)
+        Return table
+    End Function
+
+    Public Sub Execute(ByVal file As String, ByVal sql As String, ParamArray values As Object())
+        Dim cmd = Command(file, sql, values)
+        cmd.Connection.Open()
+        cmd.ExecuteNonQuery()
+        cmd.Connection.Close()
     End Sub
 
 End Module
