@@ -409,7 +409,9 @@ Partial Public Class FrmQuote
         CustPreInv()
         Select Case CmbBoxBand.Text
             Case Nothing, "0", "1", "2"
-                CmbBoxBand.SelectedIndex = Val(CmbBoxBand.Text)
+                Dim Band As Integer = Val(CmbBoxBand.Text)
+                CmbBoxBand.Text = Nothing
+                CmbBoxBand.SelectedIndex = Band
         End Select
         SetCustColour(If(OnStop = True, Color.Red, Color.FromArgb(255, 255, 192)))
         CheckCredLim()
@@ -511,10 +513,10 @@ Partial Public Class FrmQuote
             PnlCategory.Visible = True
             TvCategories.Focus()
         ElseIf Column = 3 Then
-            Load_DtgDescription()
-            TxtSearchDescription.Text = Nothing
             PnlDescription.Location = PnlLocation
             PnlDescription.Visible = True
+            Load_DtgDescription()
+            TxtSearchDescription.Text = Nothing
             DtgDescription.Focus()
         End If
 

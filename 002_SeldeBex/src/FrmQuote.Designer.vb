@@ -543,7 +543,7 @@ Partial Class FrmQuote
         Me.DtgQuoDetails.DefaultCellStyle = DataGridViewCellStyle5
         Me.DtgQuoDetails.Location = New System.Drawing.Point(1, 152)
         Me.DtgQuoDetails.Name = "DtgQuoDetails"
-        Me.DtgQuoDetails.RowTemplate.Height = 17
+        Me.DtgQuoDetails.RowTemplate.Height = 18
         Me.DtgQuoDetails.Size = New System.Drawing.Size(999, 398)
         Me.DtgQuoDetails.TabIndex = 4
         '
