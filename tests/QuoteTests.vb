@@ -142,6 +142,27 @@ Public Class QuoteTests
     End Sub
 
     <Fact>
+    Public Sub CostViewProfitBarSetsNetAndLineDeleteUpdatesTotals()
+        Ui.Run(Sub()
+                   Dim q = SavedQuote()
+                   Invoke(q, "DtgQuoDetails_KeyDown", q.DtgQuoDetails, New KeyEventArgs(Keys.F2))
+                   Assert.True(q.DtgQuoDetails.Columns("Cost").Visible And q.GrpBoxCost.Visible)
+                   Invoke(q, "DtgQuoDetails_KeyDown", q.DtgQuoDetails, New KeyEventArgs(Keys.F2))
+                   q.BtnProfQuoTotals.PerformClick()
+                   Assert.True(q.GrpBoxCost.Visible And q.HScrollProf.Visible)
+                   Invoke(q, "HScrollProf_Scroll", q.HScrollProf, New ScrollEventArgs(ScrollEventType.ThumbPosition, 100))
+                   Assert.Equal(Money(54), q.TxtNet.Text)
+                   q.BtnSetMainNet.PerformClick()
+                   Assert.Equal(Money(54), q.TxtNetTotal.Text)
+                   Assert.Equal(13.5, CDbl(q.DtgQuoDetails.Item("Sell", 0).Value))
+                   Assert.True(q.BtnSaveQuo.Enabled)
+                   Click(q, 0, 1)
+                   q.DtgQuoDetails.Rows.RemoveAt(1)
+                   Assert.Equal(Money(27), q.TxtNetTotal.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DeleteQuotePutsStockBack()
         Ui.Run(Sub()
                    Dim q = SavedQuote()
@@ -415,6 +436,12 @@ Public Class QuoteTests
                    SeldeBex.Settings.DisplayInStockItems = "True"
                    Invoke(q, "TimerSearch_Tick", q.TimerSearch, EventArgs.Empty)
                    Assert.Equal(0, q.DtgDescription.RowCount)
+                   ' In the US the house rates are read back when a quote opens.
+                   Dim country = SeldeBex.Settings.Country
+                   SeldeBex.Settings.Country = "United States ($)"
+                   OpenFromList(q, 0)
+                   Assert.Equal("20", SeldeBex.Settings.USCanTax1)
+                   SeldeBex.Settings.Country = country
                    ' A negative net shows the loss on cost.
                    Db("UPDATE [tbQuote] SET [Sell]=-100, [Cost]=50")
                    OpenFromList(q, 0)
