@@ -14,12 +14,12 @@ Partial Public Class FrmPO
 
             ' TaxBand1 is overwritten with the sum of the three bands, and the line maths later
             ' uses TaxBand1 alone. Bands of 6, 2 and 1 give a rate of 9.
-            Settings.TaxBand1 = Val(Settings.TaxBand1) + Val(Settings.TaxBand2) + Val(Settings.TaxBand3)
+            Settings.TaxBand1 = HouseTaxRate()
 
         ElseIf Settings.Country = "Canadian ($)" Then
 
             LblTaxName.Text = "TAXES:"
-            Settings.TaxBand1 = Val(Settings.TaxBand1) + Val(Settings.TaxBand2) + Val(Settings.TaxBand3)
+            Settings.TaxBand1 = HouseTaxRate()
 
             LblPostZip.Text = "Postcode:"
             LblPostZip2.Text = "Postcode:"

@@ -219,7 +219,7 @@ Partial Public Class FrmPO
         'Fill in data Grid Object
         With DtgPayments
             .DataSource = ds.Tables(0)
-            .Columns("ID").Visible = False
+            .Columns("Id").Visible = False
             .Columns("Machine").Width = "65"
             .Columns("Machine").Visible = False
             .Columns("Amount").Width = "80"
@@ -265,7 +265,7 @@ Partial Public Class FrmPO
             Dim doubRemaining As Double
             doubRemaining = Replace(LblAmountDue.Text, Settings.CurrencySymbol, Nothing)
             Dim doubAmountPaid As Double
-            doubAmountPaid = Replace(TxtAmountPaid.Text, Settings.CurrencySymbol, Nothing)
+            If TxtAmountPaid.Text <> Nothing Then doubAmountPaid = Replace(TxtAmountPaid.Text, Settings.CurrencySymbol, Nothing)
 
 
             If doubRemaining < doubAmountPaid Then
@@ -282,6 +282,7 @@ Partial Public Class FrmPO
 
         If TxtAmountPaid.Text = Nothing Or LstBoxPaymentMethods.SelectedItems.Count = 0 Then
             MsgBox("Amount not entered or Payment method not selected")
+            Exit Sub
         Else
 
             strSQL.Append("INSERT INTO [tbPayments] ([Method], [MachineId], [Paydate], [Amount], [POId], [PONumber], [ChequeNumber], [ContactId], [Contact Type])")
@@ -359,7 +360,7 @@ Partial Public Class FrmPO
         Dim answer As MsgBoxResult
         Dim grdRow As Object
         grdRow = DtgPayments.Rows(DtgPayments.CurrentCell.RowIndex).Index
-        PayID = DtgPayments.Item("ID", grdRow).FormattedValue
+        PayID = DtgPayments.Item("Id", grdRow).FormattedValue
 
         answer = MsgBox("Delete payment?", MsgBoxStyle.YesNo)
         If answer = MsgBoxResult.No Then Exit Sub
@@ -545,7 +546,7 @@ Partial Public Class FrmPO
         Dim Paid As String
         Paid = Nothing
         If Settings.Reader.Read() Then
-            PA = String.Format("{0:c}", Settings.Reader.Item("Paid"))
+            Paid = String.Format("{0:c}", Settings.Reader.Item("Paid"))
         End If
         Settings.Con.Close()
 

@@ -254,10 +254,10 @@ Start:  Dim CheckStock As Integer
             On Error GoTo 0
             If CheckStock = Nothing Then CheckStock = "0"
 
-            ' Only stock-controlled products get their received quantity added back to In Stock.
-            ' For example, In Stock 5 with Received 3 becomes 8.
+            ' Only stock-controlled products get their received quantity taken back out of In
+            ' Stock. For example, In Stock 8 with Received 3 becomes 5.
             If StockControlled = True Then
-                CheckStock = CheckStock + DtgPODetails.Item("Received", RowIndex).Value
+                CheckStock = CheckStock - DtgPODetails.Item("Received", RowIndex).Value
 
                 Sql = "UPDATE [tbProdDesc] SET [In Stock]=?" & " WHERE [Stock Code]=?"
                 Cmd = New OleDbCommand(Sql, Con)

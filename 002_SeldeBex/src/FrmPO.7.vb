@@ -39,7 +39,7 @@ Partial Public Class FrmPO
             .Columns("In Stock").HeaderText = "In"
             .Columns("In Stock").DisplayIndex = 7 'Change column position (start at 0)
             .Columns("In Stock").Width = CInt("40")
-            .Columns("Vat Rate").Visible = False
+            .Columns("VAT Rate").Visible = False
             .Columns("Category").Visible = False
             .Columns("Id").Visible = False
             .Columns("Reorder Level").Visible = False
@@ -597,11 +597,11 @@ L0:
         'Add blank row to grid (due to starting from 0 row equal to total row number)
         If FFTextInBox.Length = 0 Then Exit Sub
 
-        ' The placeholder row is dropped, or else a trailing blank line (no VAT Percent, Sell
+        ' The placeholder row is dropped, or else a trailing blank line (no VAT Percent, Cost
         ' "0.00") is dropped, so the text line takes its place.
         If DtgPODetails.Item("Category", 0).Value = "- - Click Here 1st - -" Then
             DtgPODetails.Rows.RemoveAt(0)
-        ElseIf DtgPODetails.Item("VAT Percent", DtgRowCount - 2).Value = Nothing And DtgPODetails.Item("Sell", DtgRowCount - 2).Value = "0.00" Then
+        ElseIf DtgPODetails.Item("VAT Percent", DtgRowCount - 2).Value = Nothing And DtgPODetails.Item("Cost", DtgRowCount - 2).Value = "0.00" Then
             DtgPODetails.Rows.RemoveAt(DtgRowCount - 2)
         End If
 

@@ -15,9 +15,9 @@ Partial Public Class FrmPO
         If DtgPODetails.RowCount = 0 Then Exit Sub
 
         If DtgPODetails("Category", 0).Value = "- - Click Here 1st - -" Then DtgPODetails.Rows.RemoveAt(0)
-        ' Drops row r - 2 when its VAT Percent is empty and Sell is "0.00"; with one row the index
-        ' is -1 and this line is skipped.
-        If DtgPODetails("VAT Percent", r - 2).Value = Nothing And DtgPODetails("Sell", r - 2).Value = "0.00" Then DtgPODetails.Rows.RemoveAt(r - 2)
+        ' Drops row r - 2 when its VAT Percent is empty and Cost is "0.00" (the empty line at the
+        ' bottom); with one row the index is -1 and this line is skipped.
+        If DtgPODetails("VAT Percent", r - 2).Value = Nothing And DtgPODetails("Cost", r - 2).Value = "0.00" Then DtgPODetails.Rows.RemoveAt(r - 2)
 
         With DtgPODetails.Rows
             ' Empty row first, then the BLANK line, both in grid column order.

@@ -836,7 +836,7 @@ Public Class FrmPrintPO
         PDF.PDFPAGE_SetActiveFont("Arial", False, False, False, False, 12, 0)
         X = Split(PCustAddress, ",")(0)
         Y = Split(PCustAddress, ",")(1)
-        ' The customer address is drawn as a text box. The postcode and country are then placed by
+        ' The supplier address is drawn as a text box. The postcode is then placed by
         ' counting CustAddressLines at 19 print units per line. For example, 4 lines at Y 200 put
         ' the postcode at (200 + 76) / 1.4 ≈ 197.1.
         PDF.PDFPAGE_UnicodeTextOutBox(X / 1.4, Y / 1.4, 14, 500, 500, CustAddress)
@@ -848,7 +848,6 @@ Public Class FrmPrintPO
         Next
 
         PDF.PDFPAGE_TextOut(X / 1.4, ((Y + (AddLines * 19)) / 1.4), 0, CustPostCode)
-        PDF.PDFPAGE_TextOut(X / 1.4, ((Y + ((AddLines + 1) * 19)) / 1.4), 0, CustCountry)
 
 
         'Draw 1st line.

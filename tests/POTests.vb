@@ -1,0 +1,349 @@
+Imports System.Data.OleDb
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text
+
+''' <summary>
+''' Purchase orders (issue 9): FrmPO from the toolbar, its print form FrmPrintPO, and the PO header
+''' layout FrmCustPO. Each test starts fresh with a supplier SUP1, a customer CUS1 and three stock
+''' items: W1 "Widget cable" 2.50 (stock-controlled, 5 in stock), W2 "Widget plug" 4.00
+''' (stock-controlled, none in stock), W3 "Widget manual" 10.00 (zero rate, not stock-controlled).
+''' </summary>
+Public Class POTests
+
+    Private Shared ReadOnly Property PO As SeldeBex.FrmPO
+        Get
+            Return Forms.FrmPO
+        End Get
+    End Property
+
+    ''' <summary>Runs SQL through the program's own OleDb: a SELECT gives its first value.</summary>
+    Private Shared Function Q(ByVal sql As String, ParamArray args As Object()) As Object
+        Using c As New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & SeldeBex.Settings.Database)
+            c.Open()
+            Dim cmd As New OleDbCommand(sql, c)
+            For Each a In args
+                cmd.Parameters.AddWithValue("?", a)
+            Next
+            If sql.StartsWith("SELECT") Then Return cmd.ExecuteScalar()
+            Return cmd.ExecuteNonQuery()
+        End Using
+    End Function
+
+    Private Shared Sub Setup(Optional ByVal creditLimit As Decimal = 0)
+        StartFresh()
+        Dim contact = "INSERT INTO [tbContacts] ([Account Number], [Company Name], [Contact Name], [Invoice Address], [Invoice PostCode], [Email Address], [Credit Limit], [Country]) VALUES (?,?,?,?,?,?,?,?)"
+        Q(contact, "SUP1", "Acme Supplies", "Sam Supplier", "1 Mill Lane" & vbCrLf & "Leeds", "LS1 1AA", "sam@acme.test", creditLimit, "England")
+        Q(contact, "CUS1", "Bell Retail", "Bea Bell", "2 High St", "YO1 2BB", "bea@bell.test", 0, "Wales")
+        Q("INSERT INTO [tbCategories] ([Description]) VALUES ('Parts')")
+        Q("INSERT INTO [tbCategories] ([Description]) VALUES ('Parts\Cables')")
+        Dim item = "INSERT INTO [tbProdDesc] ([Stock Code], [Category], [Description], [Cost], [VAT Rate], [In Stock], [Reorder Level], [Stock Controlled], [Discontinued]) VALUES (?,?,?,?,?,?,?,?,0)"
+        Q(item, "W1", "Parts\Cables", "Widget cable", 2.5, 1, 5, 2, -1)
+        Q(item, "W2", "Parts", "Widget plug", 4, 1, 0, 1, -1)
+        Q(item, "W3", "Parts", "Widget manual", 10, 0, 0, 0, 0)
+        Main.TSBPO.PerformClick()
+        Pump()
+    End Sub
+
+    Private Shared Sub Click(ByVal col As Integer, ByVal row As Integer)
+        PO.DtgPODetails.CurrentCell = PO.DtgPODetails(col, row)
+        Invoke(PO, "DtgPODetails_CellClick", PO.DtgPODetails, New DataGridViewCellEventArgs(col, row))
+    End Sub
+
+    ''' <summary>Types into a cell and presses Enter, which has moved the grid a row down first.</summary>
+    Private Shared Sub Enter(ByVal col As Integer, ByVal row As Integer, ByVal value As String)
+        PO.DtgPODetails(col, row).Value = value
+        PO.DtgPODetails.CurrentCell = PO.DtgPODetails(col, row + 1)
+        Invoke(PO, "DtgPODetails_KeyDown", PO.DtgPODetails, New KeyEventArgs(Keys.Enter))
+        Invoke(PO, "DtgPODetails_KeyUp", PO.DtgPODetails, New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    ''' <summary>Clicks a line's description, searches the items and double-clicks the first found.</summary>
+    Private Shared Sub Pick(ByVal row As Integer, ByVal search As String)
+        Click(3, row)
+        Assert.True(PO.PnlDescription.Visible)
+        PO.TxtSearchDescription.Text = search
+        Invoke(PO, "TimerSearch_Tick", PO.TimerSearch, EventArgs.Empty)
+        PO.DtgDescription.CurrentCell = PO.DtgDescription("Description", 0)
+        Invoke(PO, "DtgDescription_DoubleClick", PO.DtgDescription, EventArgs.Empty)
+    End Sub
+
+    Private Shared Sub Supplier(ByVal accountNumber As String)
+        PO.TxtSuppAccno.Text = accountNumber
+        Invoke(PO, "TxtSuppAccno_KeyUp", PO.TxtSuppAccno, New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    ''' <summary>New PO to SUP1: 2 x W1 and 1 x W2 (net 9.00, VAT 1.80), saved.</summary>
+    Private Shared Sub NewPO()
+        PO.BtnNewPO.PerformClick()
+        Supplier("SUP1")
+        Pick(0, "cable")
+        Click(4, 0)
+        Enter(4, 0, "2")
+        Pick(1, "plug")
+        PO.BtnSavePO.PerformClick()
+    End Sub
+
+    Private Shared Sub OpenFromList(ByVal row As Integer)
+        PO.DtgPOList.CurrentCell = PO.DtgPOList(1, row)
+        Invoke(PO, "DtgPOList_CellDoubleClick", PO.DtgPOList, New DataGridViewCellEventArgs(1, row))
+    End Sub
+
+    <Fact>
+    Public Sub NewPOIsNumberedAndSavedAsOpeningReadsItBack()
+        Ui.Run(Sub()
+                   Setup()
+                   PO.BtnNewPO.PerformClick()
+                   Supplier("SUP1")
+                   Assert.Equal("Acme Supplies", PO.TxtSuppCompName.Text)
+                   Pick(0, "cable")
+                   Assert.Equal("W1", PO.DtgPODetails("Stock Code", 0).Value)
+                   Click(4, 0)
+                   Enter(4, 0, "2")
+                   Assert.Equal("5", PO.DtgPODetails("CostTotal", 0).Value)
+                   ' category tree, then the stock code typed into the new line
+                   Click(2, 1)
+                   Assert.True(PO.PnlCategory.Visible)
+                   PO.TvCategories.SelectedNode = PO.TvCategories.Nodes(0).Nodes(0)
+                   Invoke(PO, "TvCategory_DoubleClick", PO.TvCategories, EventArgs.Empty)
+                   Assert.Equal("Parts\Cables", PO.DtgPODetails("Category", 1).Value)
+                   Click(1, 1)
+                   Enter(1, 1, "W3")
+                   Assert.Equal("Widget manual", PO.DtgPODetails("Description", 1).Value)
+                   Assert.Equal("£15.00", PO.TxtNetTotal.Text)
+                   Assert.Equal("£16.00", PO.TxtTotal.Text)
+                   Click(1, 2)
+                   Enter(1, 2, "NOPE")
+                   Assert.Contains("Item code NOPE not found", Messages)
+                   PO.DtgPODetails("Stock Code", 2).Value = ""
+                   PO.TxtSerials.Text = "[SN1]"
+                   PO.BtnDateTime.PerformClick()
+                   PO.BtnSavePO.PerformClick()
+
+                   Assert.Equal("1", PO.TxtPONo.Text)
+                   Assert.Equal(2, CInt(Q("SELECT [Next PO Number] FROM [tbHouseKeeping]")))
+                   Assert.Equal(16D, Q("SELECT [Inc Cost] FROM [tbPO] WHERE [PO Number]=1"))
+                   Assert.Equal(1D, Q("SELECT [Tax] FROM [tbPO] WHERE [PO Number]=1"))
+                   Assert.Equal(2, CInt(Q("SELECT COUNT(*) FROM [tbPOPart]")))
+                   Assert.False(PO.BtnSavePO.Enabled)
+
+                   PO.BtnNewPO.PerformClick()
+                   OpenFromList(0)
+                   Assert.Equal("Acme Supplies", PO.TxtSuppCompName.Text)
+                   Assert.Equal("[SN1]", PO.TxtSerials.Text)
+                   Assert.Contains(Date.Today.Year.ToString, PO.TxtPONotes.Text)
+                   Assert.Equal("£16.00", PO.TxtTotal.Text)
+                   Assert.Equal("W3", PO.DtgPODetails("Stock Code", 1).Value)
+                   Assert.Equal("3", PO.LblPOQty.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReceivingRaisesStockOnceAndLockingNeedsAllReceived()
+        Ui.Run(Sub()
+                   Setup()
+                   NewPO()
+                   Click(5, 0)
+                   Enter(5, 0, "2")
+                   PO.BtnSavePO.PerformClick()
+                   Assert.Equal(7, CInt(Q("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'")))
+                   PO.BtnLockPO.PerformClick()
+                   Assert.Contains("Received quantity must match Ordered quantity" & vbNewLine & "before you can lock this Purchase Order", Messages)
+                   ' saved again unchanged, and once more after reopening: no second rise
+                   Click(6, 0)
+                   PO.BtnSavePO.PerformClick()
+                   OpenFromList(0)
+                   Assert.Equal("2", PO.DtgPODetails("StoreQty", 0).Value)
+                   Click(5, 1)
+                   Enter(5, 1, "1")
+                   PO.BtnSavePO.PerformClick()
+                   Assert.Equal(7, CInt(Q("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'")))
+                   Assert.Equal(1, CInt(Q("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W2'")))
+
+                   PO.BtnLockPO.PerformClick()
+                   Assert.True(CBool(Q("SELECT [Posted] FROM [tbPO] WHERE [PO Number]=1")))
+                   Assert.True(PO.DtgPODetails.ReadOnly)
+                   Assert.Equal("P O LOCKED", PO.LblInfo.Text)
+                   PO.BtnLockPO.PerformClick()
+                   Assert.False(CBool(Q("SELECT [Posted] FROM [tbPO] WHERE [PO Number]=1")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingAPOTakesReceivedStockBackOut()
+        Ui.Run(Sub()
+                   Setup()
+                   NewPO()
+                   Click(5, 0)
+                   Enter(5, 0, "2")
+                   PO.BtnSavePO.PerformClick()
+                   SeldeBex.Settings.Restrictions = "O"
+                   PO.BtnDelPO.PerformClick()
+                   Assert.Contains("Sorry System Administrator. Insufficient Privileges.", Messages)
+                   SeldeBex.Settings.Restrictions = "A"
+                   PO.BtnDelPO.PerformClick()
+                   Assert.Equal(5, CInt(Q("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'")))
+                   Assert.Equal(0, CInt(Q("SELECT COUNT(*) FROM [tbPO]")))
+                   Assert.Equal(0, CInt(Q("SELECT COUNT(*) FROM [tbPOPart]")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PaymentsMarkThePOPaidAndComeOffTheSupplierBalance()
+        Ui.Run(Sub()
+                   Setup()
+                   NewPO()
+                   PO.TcPODetails.SelectedIndex = 4
+                   Invoke(PO, "TcPODetails_Click", PO.TcPODetails, EventArgs.Empty)
+                   Assert.Equal("£10.80", PO.LblAmountDue.Text)
+                   ' no method chosen: nothing recorded, not marked part paid
+                   PO.TxtAmountPaid.Text = "5"
+                   PO.BtnEnterPayment.PerformClick()
+                   Assert.Contains("Amount not entered or Payment method not selected", Messages)
+                   Assert.False(CBool(Q("SELECT [Part Paid] FROM [tbPO]")))
+
+                   PO.LstBoxPaymentMethods.SelectedItem = "Cash"
+                   PO.TxtAmountPaid.Text = "5"
+                   PO.BtnEnterPayment.PerformClick()
+                   Assert.True(CBool(Q("SELECT [Part Paid] FROM [tbPO]")))
+                   Assert.Equal("£5.80", PO.LblAccBal.Text)
+                   PO.BtnCopyAmount.PerformClick()
+                   Assert.Equal("£5.80", PO.TxtAmountPaid.Text)
+                   PO.TxtAmountPaid.Text = "£20.00"
+                   PO.BtnEnterPayment.PerformClick()
+                   Assert.Contains("Change £14.2", Messages)
+                   Assert.True(CBool(Q("SELECT [Paid] FROM [tbPO]")))
+                   Assert.Equal("Paid", PO.ChkBoxPaid.Text)
+                   Assert.Equal("£0.00", PO.LblAccBal.Text)
+                   Assert.Equal(10.8D, Q("SELECT SUM([Amount]) FROM [tbPayments] WHERE [POId]=? AND [Contact Type]='SUPPLIER'", SeldeBex.FrmPO.POIdNo))
+
+                   PO.DtgPayments.CurrentCell = PO.DtgPayments("Amount", 1)
+                   Invoke(PO, "DtgPayments_CellClick", PO.DtgPayments, New DataGridViewCellEventArgs(0, 1))
+                   PO.BtnRemovePayment.PerformClick()
+                   Assert.Equal(1, CInt(Q("SELECT COUNT(*) FROM [tbPayments]")))
+                   Assert.Equal("Part Paid", PO.ChkBoxPaid.Text)
+                   Assert.False(CBool(Q("SELECT [Paid] FROM [tbPO]")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BlankAndFreeTextLinesKeepTheLastItem()
+        Ui.Run(Sub()
+                   Setup()
+                   SeldeBex.Settings.FreeFormTextBut = "True"
+                   Main.TSBPO.PerformClick()
+                   PO.BtnNewPO.PerformClick()
+                   Supplier("SUP1")
+                   Pick(0, "cable")
+                   Click(4, 0)
+                   PO.BtnTextSpace.PerformClick()
+                   OnInputBox("Deliver to the back door")
+                   PO.BtnFFText.PerformClick()
+                   Assert.Equal("W1", PO.DtgPODetails("Stock Code", 0).Value)
+                   Assert.Equal("BLANK LINE", PO.DtgPODetails("Category", 2).Value)
+                   Assert.Equal("Deliver to the back door", PO.DtgPODetails("Description", 3).Value)
+                   PO.BtnSavePO.PerformClick()
+                   Assert.Equal(3, CInt(Q("SELECT COUNT(*) FROM [tbPOPart]")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ListFiltersAndViewCount()
+        Ui.Run(Sub()
+                   Setup()
+                   Dim header = "INSERT INTO [tbPO] ([PO Number], [Company Name], [Account Number], [Document Date], [Cost], [Inc Cost], [Tax], [Paid]) VALUES (?,?,?,?,10,12,2,?)"
+                   Q(header, 7, "Acme Supplies", "SUP1", Date.Today, -1)
+                   Q(header, 8, "Other Ltd", "OTH1", Date.Today.AddDays(-3), 0)
+                   PO.BtnRefresh.PerformClick()
+                   Assert.Equal(2, PO.DtgPOList.RowCount)
+                   PO.CmbBoxFilters.SelectedIndex = 1
+                   Assert.Equal(7, CInt(PO.DtgPOList("PO Number", 0).Value))
+                   Assert.Equal(1, PO.DtgPOList.RowCount)
+                   OnInputBox("8")
+                   PO.CmbBoxFilters.SelectedIndex = 3
+                   Assert.Equal(8, CInt(PO.DtgPOList("PO Number", 0).Value))
+                   OnInputBox("SUP1")
+                   PO.CmbBoxFilters.SelectedIndex = 6
+                   Assert.Equal(7, CInt(PO.DtgPOList("PO Number", 0).Value))
+                   PO.CmbBoxFilters.SelectedIndex = 2
+                   Assert.Equal(1, PO.DtgPOList.RowCount)
+                   PO.CmbBoxViewList.SelectedItem = "Last 100"
+                   Assert.Contains("PO Results X = 100", File.ReadAllText(Path.Combine(Home, "SI Settings.inf")))
+               End Sub)
+    End Sub
+
+    ''' <summary>A one-message SMTP listener on 127.0.0.1; the task gives the message as sent.</summary>
+    Private Shared Function SmtpOnce(ByRef port As Integer) As Threading.Tasks.Task(Of String)
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        port = CType(listener.LocalEndpoint, IPEndPoint).Port
+        Return Threading.Tasks.Task.Run(Function()
+                                            Dim data As New StringBuilder, inData = False
+                                            Using client = listener.AcceptTcpClient(), stream = client.GetStream(), r As New StreamReader(stream), w As New StreamWriter(stream) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                                w.WriteLine("220 test")
+                                                Do
+                                                    Dim line = r.ReadLine()
+                                                    If line Is Nothing Then Exit Do
+                                                    If inData Then
+                                                        If line = "." Then inData = False : w.WriteLine("250 ok") Else data.AppendLine(line)
+                                                    ElseIf line.StartsWith("DATA") Then
+                                                        inData = True : w.WriteLine("354 go")
+                                                    ElseIf line.StartsWith("QUIT") Then
+                                                        w.WriteLine("221 bye") : Exit Do
+                                                    Else
+                                                        w.WriteLine("250 ok")
+                                                    End If
+                                                Loop
+                                            End Using
+                                            listener.Stop()
+                                            Return data.ToString()
+                                        End Function)
+    End Function
+
+    Private Shared Function PdfText(ByVal pdf As String) As String
+        Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return text
+    End Function
+
+    <Fact>
+    Public Sub EmailSendsThePOAsPdfWithoutTheDeliveryCountryUnderTheSupplier()
+        Ui.Run(Sub()
+                   Setup()
+                   PO.BtnNewPO.PerformClick()
+                   Supplier("SUP1")
+                   PO.TxtCustAccno.Text = "CUS1"
+                   Pick(0, "cable")
+                   PO.BtnSavePO.PerformClick()
+                   OpenFromList(0)
+                   Assert.Equal("Wales", SeldeBex.FrmPO.CustCountry)
+                   Dim port As Integer
+                   Dim mail = SmtpOnce(port)
+                   SeldeBex.Settings.SMTP = "127.0.0.1"
+                   SeldeBex.Settings.SMTPPort = port
+                   PO.BtnEmailSupp.PerformClick()
+                   PO.TxtFromEmail.Text = "buyer@us.test"
+                   PO.BtnSendEmail.PerformClick()
+                   Assert.True(mail.Wait(20000))
+                   Assert.Contains("Email and PDF purchase order attachment sent to Acme Supplies", Messages)
+                   Dim message = mail.Result
+                   Assert.Contains("Subject: PO number 1", message)
+                   Assert.Contains("sam@acme.test", message)
+                   ' the attachment: base64 lines after its part header, up to the closing boundary
+                   Dim part = message.Substring(message.IndexOf("PO number - 1.pdf"))
+                   part = part.Substring(part.IndexOf(vbCrLf & vbCrLf) + 4)
+                   part = part.Substring(0, part.IndexOf("--"))
+                   Dim pdf = Path.Combine(Home, "mailed.pdf")
+                   File.WriteAllBytes(pdf, Convert.FromBase64String(part.Replace(vbCrLf, "")))
+                   Dim text = PdfText(pdf)
+                   Assert.Contains("Purchase Order", text)
+                   Assert.Contains("Acme Supplies", text)
+                   Assert.Contains("Widget cable", text)
+                   Assert.DoesNotContain("Wales", text)
+                   Assert.Contains("Purchase Order emailed to Acme Supplies", CStr(Q("SELECT [Notes] FROM [tbPO]")))
+               End Sub)
+    End Sub
+
+End Class
