@@ -11,11 +11,3 @@ End Class
 Public Class FrmPassword
     Inherits Form
 End Class
-Module NewUpdateDB
-    Public Sub Check_ForNewTablesColumns()
-    End Sub
-End Module
-Module New_DataBaseModule
-    Public Sub New_DataBase()
-    End Sub
-End Module
