@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -18,21 +17,56 @@ Public Class POTests
         End Get
     End Property
 
-    ''' <summary>Runs SQL through the program's own OleDb: a SELECT gives its first value.</summary>
+    ''' <summary>Runs SQL through the program's own OleDb (late-bound: its types share System.Data's names); a SELECT gives its first value.</summary>
     Private Shared Function Q(ByVal sql As String, ParamArray args As Object()) As Object
-        Using c As New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & SeldeBex.Settings.Database)
-            c.Open()
-            Dim cmd As New OleDbCommand(sql, c)
+        Dim stubs = GetType(SeldeBex.FrmMain).Assembly
+        Dim c As Object = Activator.CreateInstance(stubs.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OleDb.4.0;data source=" & SeldeBex.Settings.Database)
+        c.Open()
+        Try
+            Dim cmd As Object = Activator.CreateInstance(stubs.GetType("System.Data.OleDb.OleDbCommand"), sql, c)
             For Each a In args
                 cmd.Parameters.AddWithValue("?", a)
             Next
-            If sql.StartsWith("SELECT") Then Return cmd.ExecuteScalar()
-            Return cmd.ExecuteNonQuery()
-        End Using
+            If Not sql.StartsWith("SELECT") Then Return cmd.ExecuteNonQuery()
+            Dim r = cmd.ExecuteReader()
+            Return If(r.Read(), r(0), Nothing)
+        Finally
+            c.Close()
+        End Try
     End Function
 
+    ' Without a window manager nothing sets the X root's _NET_ACTIVE_WINDOW, so Form.ActiveForm
+    ' (which FrmMain's toolbar code reads) stays Nothing; this sets it to the main window.
+    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XDefaultRootWindow(ByVal display As IntPtr) As IntPtr
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XInternAtom(ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XChangeProperty(ByVal display As IntPtr, ByVal window As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal count As Integer) As Integer
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XFlush(ByVal display As IntPtr) As Integer
+    End Function
+
+    Private Shared Sub ActivateMain()
+        Dim d = XOpenDisplay(IntPtr.Zero), h = Main.Handle
+        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), XInternAtom(d, "WINDOW", False), 32, 0, h, 1)
+        XFlush(d)
+        Pump()
+    End Sub
+
     Private Shared Sub Setup(Optional ByVal creditLimit As Decimal = 0)
-        StartFresh()
+        ' The demo files are put in place first: under dotnet test Application.StartupPath (where
+        ' the first start copies them from) is the test host's folder, and the build's is the
+        ' code base of the (shadow-copied) program.
+        FreshHome()
+        Dim built = Path.GetDirectoryName(New Uri(GetType(SeldeBex.FrmMain).Assembly.CodeBase).LocalPath)
+        For Each f In {"SeldeBex Database.sid", "SI Settings.inf"}
+            File.Copy(Path.Combine(built, f), Path.Combine(Home, f))
+        Next
+        Dim inf = Path.Combine(Home, "SI Settings.inf")
+        File.WriteAllText(inf, File.ReadAllText(inf).Replace("Database = -", "Database = " & Home & "\SeldeBex Database.sid"))
+        Start()
         Dim contact = "INSERT INTO [tbContacts] ([Account Number], [Company Name], [Contact Name], [Invoice Address], [Invoice PostCode], [Email Address], [Credit Limit], [Country]) VALUES (?,?,?,?,?,?,?,?)"
         Q(contact, "SUP1", "Acme Supplies", "Sam Supplier", "1 Mill Lane" & vbCrLf & "Leeds", "LS1 1AA", "sam@acme.test", creditLimit, "England")
         Q(contact, "CUS1", "Bell Retail", "Bea Bell", "2 High St", "YO1 2BB", "bea@bell.test", 0, "Wales")
@@ -42,6 +76,7 @@ Public Class POTests
         Q(item, "W1", "Parts\Cables", "Widget cable", 2.5, 1, 5, 2, -1)
         Q(item, "W2", "Parts", "Widget plug", 4, 1, 0, 1, -1)
         Q(item, "W3", "Parts", "Widget manual", 10, 0, 0, 0, 0)
+        ActivateMain()
         Main.TSBPO.PerformClick()
         Pump()
     End Sub
