@@ -97,7 +97,8 @@ Public Module Ui
     ' Yes/No and OK/Cancel boxes get MessageAnswer (Yes or OK by default); a box without that button gets its first one.
     Private Function AnswerFor(ByVal box As Form) As DialogResult
         Dim wanted As DialogResult = CType(MessageAnswer, DialogResult)
-        Dim buttons = box.Controls.OfType(Of Button)().Select(Function(b) b.DialogResult).ToList()
+        ' Mono's message box buttons carry no DialogResult (Yes: None, No: Cancel); their text names it.
+        Dim buttons = box.Controls.OfType(Of Button)().Select(Function(b) CType([Enum].Parse(GetType(DialogResult), b.Text.Replace("&", "")), DialogResult)).ToList()
         If buttons.Contains(wanted) Then Return wanted
         If wanted = DialogResult.Yes AndAlso buttons.Contains(DialogResult.OK) Then Return DialogResult.OK
         If wanted = DialogResult.No AndAlso buttons.Contains(DialogResult.Cancel) Then Return DialogResult.Cancel

@@ -152,8 +152,12 @@ Public Class POTests
                    Enter(1, 2, "NOPE")
                    Assert.Contains("Item code NOPE not found", Messages)
                    PO.DtgPODetails("Stock Code", 2).Value = ""
-                   PO.TxtSerials.Text = "[SN1]"
+                   PO.TcPODetails.SelectedIndex = 3
+                   PO.TxtEnterSerialNo.Text = "SN1"
+                   PO.BtnEntSerialNo.PerformClick()
+                   PO.TcPODetails.SelectedIndex = 2
                    PO.BtnDateTime.PerformClick()
+                   PO.TcPODetails.SelectedIndex = 0
                    PO.BtnSavePO.PerformClick()
 
                    Assert.Equal("1", PO.TxtPONo.Text)
@@ -166,7 +170,7 @@ Public Class POTests
                    PO.BtnNewPO.PerformClick()
                    OpenFromList(0)
                    Assert.Equal("Acme Supplies", PO.TxtSuppCompName.Text)
-                   Assert.Equal("[SN1]", PO.TxtSerials.Text)
+                   Assert.Equal("[SN1]", PO.TxtSerials.Text.Trim())
                    Assert.Contains(Date.Today.Year.ToString, PO.TxtPONotes.Text)
                    Assert.Equal("£16.00", PO.TxtTotal.Text)
                    Assert.Equal("W3", PO.DtgPODetails("Stock Code", 1).Value)
@@ -234,7 +238,7 @@ Public Class POTests
                    Assert.Equal("£10.80", PO.LblAmountDue.Text)
                    ' no method chosen: nothing recorded, not marked part paid
                    PO.TxtAmountPaid.Text = "5"
-                   PO.BtnEnterPayment.PerformClick()
+                   Invoke(PO, "TxtAmountPaid_KeyDown", PO.TxtAmountPaid, New KeyEventArgs(Keys.Enter))
                    Assert.Contains("Amount not entered or Payment method not selected", Messages)
                    Assert.False(CBool(Q("SELECT [Part Paid] FROM [tbPO]")))
 
@@ -368,10 +372,10 @@ Public Class POTests
                    Assert.Contains("sam@acme.test", message)
                    ' the attachment: base64 lines after its part header, up to the closing boundary
                    Dim part = message.Substring(message.IndexOf("PO number - 1.pdf"))
-                   part = part.Substring(part.IndexOf(vbCrLf & vbCrLf) + 4)
+                   part = part.Substring(part.IndexOf(Environment.NewLine & Environment.NewLine))
                    part = part.Substring(0, part.IndexOf("--"))
                    Dim pdf = Path.Combine(Home, "mailed.pdf")
-                   File.WriteAllBytes(pdf, Convert.FromBase64String(part.Replace(vbCrLf, "")))
+                   File.WriteAllBytes(pdf, Convert.FromBase64String(part.Replace(Environment.NewLine, "")))
                    Dim text = PdfText(pdf)
                    Assert.Contains("Purchase Order", text)
                    Assert.Contains("Acme Supplies", text)

@@ -184,6 +184,8 @@ Partial Public Class FrmPO
         End If
         With DtgPODetails
 
+            ' No current cell first: a grid whose current row was removed keeps no new row on Mono.
+            .CurrentCell = Nothing
             .Columns.Clear()
 
             ' The header follows the band name, so a name of "VAT" gives "VAT%".

@@ -18,7 +18,8 @@ Partial Public Class FrmPO
         'Declare Grid Object-DtgPODetails
         With DtgPODetails
 
-            'Clear Columns
+            'Clear Columns (no current cell first: a grid whose current row was removed keeps no new row on Mono)
+            .CurrentCell = Nothing
             .Columns.Clear()
             .DataSource = Nothing
 

@@ -201,7 +201,9 @@ Partial Public Class FrmPO
         Con.Open()
         If POIdNo = 0 Then
             Cmd = New OleDbCommand("SELECT [Next PO Number] FROM [tbHouseKeeping]", Con)
-            TxtPONo.Text = Val(Cmd.ExecuteScalar() & "")
+            Reader = Cmd.ExecuteReader()
+            If Reader.Read Then TxtPONo.Text = Val(Reader(0).ToString)
+            Reader.Close()
             Cmd = New OleDbCommand("UPDATE [tbHouseKeeping] SET [Next PO Number]=?", Con)
             Cmd.Parameters.AddWithValue("?", Val(TxtPONo.Text) + 1)
             Cmd.ExecuteNonQuery()
@@ -222,7 +224,9 @@ Partial Public Class FrmPO
         If POIdNo = 0 Then
             Cmd = New OleDbCommand("SELECT [Id] FROM [tbPO] WHERE [PO Number]=?", Con)
             Cmd.Parameters.AddWithValue("?", Val(TxtPONo.Text))
-            POIdNo = Cmd.ExecuteScalar()
+            Reader = Cmd.ExecuteReader()
+            If Reader.Read Then POIdNo = Reader("Id")
+            Reader.Close()
         End If
 
         Cmd = New OleDbCommand("DELETE FROM [tbPOPart] WHERE [DocumentId]=" & POIdNo & "", Con)
@@ -253,6 +257,8 @@ Partial Public Class FrmPO
         Next
         Con.Close()
 
+        ' No current cell while rows go: Mono's grid otherwise loses its new row for good.
+        DtgPODetails.CurrentCell = Nothing
         For Each Line As DataGridViewRow In Unsaved
             DtgPODetails.Rows.Remove(Line)
         Next
