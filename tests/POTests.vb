@@ -340,8 +340,8 @@ Public Class POTests
                                         End Function)
     End Function
 
-    Private Shared Function PdfText(ByVal pdf As String) As String
-        Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    Private Shared Function PdfText(ByVal pdf As String, Optional ByVal mode As String = "-layout") As String
+        Dim p = Process.Start(New ProcessStartInfo("pdftotext", mode & " """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim text = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
         Return text
@@ -382,6 +382,134 @@ Public Class POTests
                    Assert.Contains("Widget cable", text)
                    Assert.DoesNotContain("Wales", text)
                    Assert.Contains("Purchase Order emailed to Acme Supplies", CStr(Q("SELECT [Notes] FROM [tbPO]")))
+               End Sub)
+    End Sub
+
+    ''' <summary>Answers the next Mono common dialog (print, save file): types a file name if given, then presses the button.</summary>
+    Private Shared Sub OnCommonDialog(ByVal button As String, Optional ByVal fileName As String = Nothing)
+        OnDialog("DialogForm", Sub(f)
+                                   If fileName IsNot Nothing Then f.Controls.OfType(Of ComboBox)().First(Function(c) c.Text.Contains("PO number")).Text = fileName
+                                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
+                               End Sub)
+    End Sub
+
+    ''' <summary>Renders the next print preview's document to pages and closes the preview; gives the page count.</summary>
+    Private Shared Function OnPreview() As List(Of Integer)
+        Dim pages As New List(Of Integer)
+        OnDialog("PrintPreviewDialog", Sub(f)
+                                           Dim render As New Drawing.Printing.PreviewPrintController
+                                           Dim doc = DirectCast(f, PrintPreviewDialog).Document
+                                           doc.PrintController = render
+                                           doc.Print()
+                                           pages.Add(render.GetPreviewPageInfo().Length)
+                                           f.Close()
+                                       End Sub)
+        Return pages
+    End Function
+
+    Private Shared Function PrintForm() As SeldeBex.FrmPrintPO
+        PO.TcPODetails.SelectedIndex = 0
+        PO.BtnPrnPO.PerformClick()
+        Return Application.OpenForms.OfType(Of SeldeBex.FrmPrintPO)().Last()
+    End Function
+
+    <Fact>
+    Public Sub PrintPOPickingListAndFilteredList()
+        Ui.Run(Sub()
+                   Setup()
+                   NewPO()
+                   Dim print = PrintForm()
+                   OnCommonDialog("OK")
+                   Dim pages = OnPreview()
+                   print.RadButPO.Checked = True
+                   print.BtnPrint.PerformClick()
+                   Assert.Equal(1, pages.Single())
+                   Assert.True(CBool(Q("SELECT [Printed] FROM [tbPO]")))
+                   Assert.Equal("PO PRINTED", PO.LblInfo.Text)
+
+                   print = PrintForm()
+                   OnCommonDialog("OK")
+                   pages = OnPreview()
+                   print.RadButPickItems.Checked = True
+                   print.BtnPrint.PerformClick()
+                   Assert.Equal(1, pages.Single())
+
+                   PO.TcPO.SelectedIndex = 0
+                   OnCommonDialog("OK")
+                   pages = OnPreview()
+                   PO.BtnPrnPOList.PerformClick()
+                   Assert.Equal(1, pages.Single())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HeaderLayoutIsSavedAndThePdfFollowsIt()
+        Ui.Run(Sub()
+                   Setup()
+                   NewPO()
+                   Main.TSMIPurchaseOrder.PerformClick()
+                   Dim layout = Forms.FrmCustPO
+                   layout.LblPOText.Location = New Drawing.Point(400, 150)
+                   layout.LblItem.Text = "PO Text"
+                   layout.BtnRight.PerformClick()
+                   layout.BtnSave.PerformClick()
+                   Assert.Contains("PO header saved", Messages)
+                   Assert.Equal("401,150", Q("SELECT [POText] FROM [tbCustPOHeader]"))
+
+                   Dim print = PrintForm()
+                   Dim pdf = Path.Combine(Home, "saved po.pdf")
+                   OnCommonDialog("Save", pdf)
+                   print.RadButPDF.Checked = True
+                   print.BtnPrint.PerformClick()
+                   Dim box = Text.RegularExpressions.Regex.Match(PdfText(pdf, "-bbox"), "xMin=""([\d.]+)"" yMin=""([\d.]+)""[^>]*>Purchase<")
+                   Assert.Equal(401 / 1.4, Double.Parse(box.Groups(1).Value, Globalization.CultureInfo.InvariantCulture), 0)
+                   Assert.Contains("Widget cable", PdfText(pdf))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CreditLimitWarningFlashes()
+        Ui.Run(Sub()
+                   Setup(creditLimit:=5)
+                   NewPO()
+                   Assert.Equal("CREDIT LIMIT REACHED", PO.LblInfo.Text)
+                   Assert.True(PO.TimerCredLim.Enabled)
+                   Dim before = PO.LblAccBal.ForeColor
+                   Invoke(PO, "TimerCredLim_Tick", PO.TimerCredLim, EventArgs.Empty)
+                   Assert.NotEqual(before, PO.LblAccBal.ForeColor)
+                   Invoke(PO, "TimerCredLim_Tick", PO.TimerCredLim, EventArgs.Empty)
+                   Assert.Equal(before, PO.LblAccBal.ForeColor)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UsTaxRateDoesNotGrowWhenTheScreenReopens()
+        Ui.Run(Sub()
+                   Setup()
+                   SeldeBex.Settings.Country = "United States ($)"
+                   Main.TSBPO.PerformClick()
+                   Main.TSBPO.PerformClick()
+                   Assert.Equal(25, Val(SeldeBex.Settings.TaxBand1))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ItemInfoColourGuideAndCancel()
+        Ui.Run(Sub()
+                   Setup()
+                   PO.BtnNewPO.PerformClick()
+                   Supplier("SUP1")
+                   Pick(0, "plug")
+                   Assert.Equal(Drawing.Color.FromArgb(242, 87, 49), PO.DtgPODetails.Rows(0).DefaultCellStyle.BackColor)
+                   Click(10, 0)
+                   Assert.Equal("W2", SeldeBex.FrmStock.StockCode)
+                   Assert.True(Application.OpenForms.OfType(Of SeldeBex.FrmStock)().Any())
+                   PO.BtnColourLegend.PerformClick()
+                   Assert.True(Forms.FrmPOColGuide.Visible)
+                   PO.BtnCanSavPO.PerformClick()
+                   Assert.Equal(0, PO.TcPO.SelectedIndex)
+                   Assert.False(PO.BtnSavePO.Enabled)
+                   Assert.Equal(0, CInt(Q("SELECT COUNT(*) FROM [tbPO]")))
                End Sub)
     End Sub
 
