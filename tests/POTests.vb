@@ -275,7 +275,6 @@ Public Class POTests
                    PO.BtnNewPO.PerformClick()
                    Supplier("SUP1")
                    Pick(0, "cable")
-                   Click(4, 0)
                    PO.BtnTextSpace.PerformClick()
                    OnInputBox("Deliver to the back door")
                    PO.BtnFFText.PerformClick()
@@ -309,6 +308,22 @@ Public Class POTests
                    Assert.Equal(1, PO.DtgPOList.RowCount)
                    PO.CmbBoxViewList.SelectedItem = "Last 100"
                    Assert.Contains("PO Results X = 100", File.ReadAllText(Path.Combine(Home, "SI Settings.inf")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpeningAPOFromAFreshListShowsItsStoredTotals()
+        Ui.Run(Sub()
+                   Setup()
+                   Q("INSERT INTO [tbPO] ([PO Number], [Company Name], [Account Number], [Document Date], [Cost], [Inc Cost], [Tax], [ContactId]) VALUES (1, 'Acme Supplies', 'SUP1', ?, 9, 10.8, 1.8, 1)", Date.Today)
+                   Dim part = "INSERT INTO [tbPOPart] ([DocumentId], [Stock Code], [Category], [Description], [Quantity], [Received], [Cost], [VAT Percent]) VALUES (1,?,'Parts',?,?,0,?,20)"
+                   Q(part, "W1", "Widget cable", 2, 2.5)
+                   Q(part, "W2", "Widget plug", 1, 4)
+                   PO.BtnRefresh.PerformClick()
+                   OpenFromList(0)
+                   Assert.Equal("£10.80", PO.TxtTotal.Text)
+                   Assert.Equal("3", PO.LblPOQty.Text)
+                   Assert.Equal("PO No", PO.DtgPrePO.Columns(0).HeaderText)
                End Sub)
     End Sub
 

@@ -3,6 +3,16 @@ Imports System.Data.OleDb
 Partial Public Class FrmPO
 
     ''' <summary>
+    ''' Mono makes a grid's window only when its tab is first shown, and then binds it again and drops
+    ''' and re-adds its new row: the headers set on the supplier's earlier POs are lost and RowsRemoved
+    ''' works the totals out again from all but the last line. The windows are made here, before any
+    ''' PO is loaded.
+    ''' </summary>
+    Private Sub FrmPO_Load_Grids(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim Made As Long = DtgPODetails.Handle.ToInt64 + DtgPrePO.Handle.ToInt64 + DtgPayments.Handle.ToInt64
+    End Sub
+
+    ''' <summary>
     ''' Enter in the Item Code column: the line above (Enter has moved down a row) is filled from the
     ''' item with that stock code.
     ''' </summary>
@@ -35,7 +45,7 @@ Partial Public Class FrmPO
 
         Dim Column As Integer = DtgPODetails.CurrentCell.ColumnIndex
         Dim RowNo As Integer = DtgPODetails.CurrentCell.RowIndex
-        Dim PnlTop As Integer = 191 + (RowNo * 17) - DtgPODetails.VerticalScrollingOffset
+        Dim PnlTop As Integer = 174 + ((RowNo + 1) * DtgPODetails.RowTemplate.Height) - DtgPODetails.VerticalScrollingOffset
 
         If Column <> 2 And Column <> 3 Then
             PnlCategory.Visible = False

@@ -498,7 +498,7 @@ Partial Class FrmPO
         Me.DtgPODetails.DefaultCellStyle = DataGridViewCellStyle7
         Me.DtgPODetails.Location = New System.Drawing.Point(1, 152)
         Me.DtgPODetails.Name = "DtgPODetails"
-        Me.DtgPODetails.RowTemplate.Height = 17
+        Me.DtgPODetails.RowTemplate.Height = 18
         Me.DtgPODetails.Size = New System.Drawing.Size(999, 416)
         Me.DtgPODetails.TabIndex = 4
         '
@@ -1629,7 +1629,7 @@ Partial Class FrmPO
         Me.DtgPayments.Location = New System.Drawing.Point(190, 7)
         Me.DtgPayments.Name = "DtgPayments"
         Me.DtgPayments.RowHeadersVisible = False
-        Me.DtgPayments.RowTemplate.Height = 17
+        Me.DtgPayments.RowTemplate.Height = 18
         Me.DtgPayments.Size = New System.Drawing.Size(427, 74)
         Me.DtgPayments.TabIndex = 24
         '
