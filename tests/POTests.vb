@@ -17,22 +17,11 @@ Public Class POTests
         End Get
     End Property
 
-    ''' <summary>Runs SQL through the program's own OleDb (late-bound: its types share System.Data's names); a SELECT gives its first value.</summary>
+    ''' <summary>Runs SQL through the program's own OleDb (Db); a SELECT gives its first value.</summary>
     Private Shared Function Q(ByVal sql As String, ParamArray args As Object()) As Object
-        Dim stubs = GetType(SeldeBex.FrmMain).Assembly
-        Dim c As Object = Activator.CreateInstance(stubs.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OleDb.4.0;data source=" & SeldeBex.Settings.Database)
-        c.Open()
-        Try
-            Dim cmd As Object = Activator.CreateInstance(stubs.GetType("System.Data.OleDb.OleDbCommand"), sql, c)
-            For Each a In args
-                cmd.Parameters.AddWithValue("?", a)
-            Next
-            If Not sql.StartsWith("SELECT") Then Return cmd.ExecuteNonQuery()
-            Dim r = cmd.ExecuteReader()
-            Return If(r.Read(), r(0), Nothing)
-        Finally
-            c.Close()
-        End Try
+        If Not sql.StartsWith("SELECT") Then Db.Execute(Nothing, sql, args) : Return Nothing
+        Dim rows = Db.Query(Nothing, sql, args).Rows
+        Return If(rows.Count = 0, Nothing, rows(0)(0))
     End Function
 
     ' Without a window manager nothing sets the X root's _NET_ACTIVE_WINDOW, so Form.ActiveForm
@@ -56,17 +45,7 @@ Public Class POTests
     End Sub
 
     Private Shared Sub Setup(Optional ByVal creditLimit As Decimal = 0)
-        ' The demo files are put in place first: under dotnet test Application.StartupPath (where
-        ' the first start copies them from) is the test host's folder, and the build's is the
-        ' code base of the (shadow-copied) program.
-        FreshHome()
-        Dim built = Path.GetDirectoryName(New Uri(GetType(SeldeBex.FrmMain).Assembly.CodeBase).LocalPath)
-        For Each f In {"SeldeBex Database.sid", "SI Settings.inf"}
-            File.Copy(Path.Combine(built, f), Path.Combine(Home, f))
-        Next
-        Dim inf = Path.Combine(Home, "SI Settings.inf")
-        File.WriteAllText(inf, File.ReadAllText(inf).Replace("Database = -", "Database = " & Home & "\SeldeBex Database.sid"))
-        Start()
+        StartFresh()
         Dim contact = "INSERT INTO [tbContacts] ([Account Number], [Company Name], [Contact Name], [Invoice Address], [Invoice PostCode], [Email Address], [Credit Limit], [Country]) VALUES (?,?,?,?,?,?,?,?)"
         Q(contact, "SUP1", "Acme Supplies", "Sam Supplier", "1 Mill Lane" & vbCrLf & "Leeds", "LS1 1AA", "sam@acme.test", creditLimit, "England")
         Q(contact, "CUS1", "Bell Retail", "Bea Bell", "2 High St", "YO1 2BB", "bea@bell.test", 0, "Wales")
@@ -400,12 +379,9 @@ Public Class POTests
                End Sub)
     End Sub
 
-    ''' <summary>Answers the next Mono common dialog (print, save file): types a file name if given, then presses the button.</summary>
-    Private Shared Sub OnCommonDialog(ByVal button As String, Optional ByVal fileName As String = Nothing)
-        OnDialog("DialogForm", Sub(f)
-                                   If fileName IsNot Nothing Then f.Controls.OfType(Of ComboBox)().First(Function(c) c.Text.Contains("PO number")).Text = fileName
-                                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
-                               End Sub)
+    ''' <summary>The next print dialog gets OK.</summary>
+    Private Shared Sub OnPrintDialog()
+        OnDialog("DialogForm", Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
     End Sub
 
     ''' <summary>Renders the next print preview's document to pages and closes the preview; gives the page count.</summary>
@@ -434,7 +410,7 @@ Public Class POTests
                    Setup()
                    NewPO()
                    Dim print = PrintForm()
-                   OnCommonDialog("OK")
+                   OnPrintDialog()
                    Dim pages = OnPreview()
                    print.RadButPO.Checked = True
                    print.BtnPrint.PerformClick()
@@ -443,14 +419,14 @@ Public Class POTests
                    Assert.Equal("PO PRINTED", PO.LblInfo.Text)
 
                    print = PrintForm()
-                   OnCommonDialog("OK")
+                   OnPrintDialog()
                    pages = OnPreview()
                    print.RadButPickItems.Checked = True
                    print.BtnPrint.PerformClick()
                    Assert.Equal(1, pages.Single())
 
                    PO.TcPO.SelectedIndex = 0
-                   OnCommonDialog("OK")
+                   OnPrintDialog()
                    pages = OnPreview()
                    PO.BtnPrnPOList.PerformClick()
                    Assert.Equal(1, pages.Single())
@@ -473,7 +449,7 @@ Public Class POTests
 
                    Dim print = PrintForm()
                    Dim pdf = Path.Combine(Home, "saved po.pdf")
-                   OnCommonDialog("Save", pdf)
+                   OnFileDialog(pdf)
                    print.RadButPDF.Checked = True
                    print.BtnPrint.PerformClick()
                    Dim box = Text.RegularExpressions.Regex.Match(PdfText(pdf, "-bbox"), "xMin=""([\d.]+)"" yMin=""([\d.]+)""[^>]*>Purchase<")
