@@ -84,7 +84,6 @@ Partial Public Class FrmPO
             If Reader.Read Then
                 FrmStock.ItemIdNo = Reader("Id")
                 FrmStock.StockCode = DtgPODetails.Item("Stock Code", RowNo).Value.ToString
-                Con.Close()
                 Dim StockForm As New FrmStock
                 StockForm.MdiParent = FrmMain
                 StockForm.TcStock.SelectedIndex = 1
@@ -239,7 +238,8 @@ Partial Public Class FrmPO
             Reader.Close()
         End If
 
-        Cmd = New OleDbCommand("DELETE FROM [tbPOPart] WHERE [DocumentId]=" & POIdNo & "", Con)
+        Cmd = New OleDbCommand("DELETE FROM [tbPOPart] WHERE [DocumentId]=?", Con)
+        Cmd.Parameters.AddWithValue("?", POIdNo)
         Cmd.ExecuteNonQuery()
 
         Dim Unsaved As New List(Of DataGridViewRow)
