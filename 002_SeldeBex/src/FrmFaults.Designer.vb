@@ -1035,7 +1035,7 @@ Partial Class FrmFaults
         Me.DtgItemsList.Location = New System.Drawing.Point(3, 53)
         Me.DtgItemsList.Name = "DtgItemsList"
         Me.DtgItemsList.RowHeadersWidth = 41
-        Me.DtgItemsList.RowTemplate.Height = 17
+        Me.DtgItemsList.RowTemplate.Height = 18
         Me.DtgItemsList.Size = New System.Drawing.Size(987, 559)
         Me.DtgItemsList.TabIndex = 4
         '
