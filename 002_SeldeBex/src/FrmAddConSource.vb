@@ -9,6 +9,10 @@ Imports System.Data.OleDb
 Public Class FrmAddConSource
 
     Dim Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
+    ''' <summary>
+    ''' The contacts screen's source box this list was opened from.
+    ''' </summary>
+    Public SourceBox As ComboBox
 
 #Region "Load Contact Source"
 
@@ -96,11 +100,14 @@ Public Class FrmAddConSource
     End Sub
 
     ''' <summary>
-    ''' This only sets the contacts form's band box. The clicked entry is not read.
+    ''' The clicked source goes into the source box of the contact the list was opened from, and
+    ''' that contact can be saved.
     ''' </summary>
     Private Sub LstBoxSource_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LstBoxSource.DoubleClick
 
-        FrmContacts.CmbBoxBand.Text = "2"
+        If SourceBox Is Nothing Or LstBoxSource.SelectedItem Is Nothing Then Exit Sub
+        SourceBox.Text = LstBoxSource.SelectedItem
+        CType(SourceBox.FindForm, FrmContacts).ResetButtonsToSave()
 
     End Sub
 End Class

@@ -117,6 +117,7 @@ Partial Public Class FrmContacts
         BtnSaveCust.Enabled = False
         ' The manual account number option is shown only while editing and is hidden again here.
         ChkBoxManAccNo.Visible = False
+        ChkBoxManAccNo.Checked = False
         ' In Visual Basic a string compared with Nothing equals the empty string, so an empty
         ' account box counts as no record loaded and Print and Delete stay disabled.
         If TxtCustAccNo.Text = Nothing Then
@@ -216,7 +217,7 @@ Partial Public Class FrmContacts
                 End If
             Next
         End If
-        If TxtCustAccNo.Text = "PAI001" Then
+        If TxtOtherAccNo.Text = "PAI001" Then
             MsgBox("Can not delete contact '" & TxtOtherCompName.Text & "'")
             Exit Sub
         End If
@@ -328,6 +329,8 @@ Partial Public Class FrmContacts
         End If
 
         If TCCustInfo.SelectedIndex = 3 Then
+            ' The unpaid total is the amount due the accounts tab works out.
+            CustAccountsInfo()
             CustUnpaidInfo()
         End If
 
@@ -398,7 +401,7 @@ Partial Public Class FrmContacts
     End Sub
 
     Private Sub TcContacts_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TcContacts.SelectedIndexChanged
-        If TcContacts.TabIndex = 3 Then
+        If TcContacts.SelectedIndex = 3 Then
             TxtSearchCompName.Focus()
         End If
     End Sub

@@ -129,9 +129,17 @@ Partial Public Class FrmContacts
         ' the form opens on a given account.
         Load_Band()
 
+        LblUserTitle1.Text = Settings.UserTitle1
+        LblUserTitle2.Text = Settings.UserTitle2
+        LblUserTitle3.Text = Settings.UserTitle3
+        LblUserTitle4.Text = Settings.UserTitle4
+        LblUserTitle5.Text = Settings.UserTitle5
+        LblUserTitle6.Text = Settings.UserTitle6
+        ChkboxUserInfo7.Text = Settings.UserTitle7
+
         ' A waiting customer account number wins over a supplier one. It is cleared once used, so
-        ' later loads do not jump to it again. Exiting here skips the user titles, contact filter
-        ' and credit-limit setup below.
+        ' later loads do not jump to it again. The search box lists that one account. Exiting here
+        ' skips the contact filter and credit-limit setup below.
         If Not CustAccNo = Nothing Then
             TxtSearchAccNo.Text = CustAccNo
             CustAccNo = Nothing
@@ -143,14 +151,6 @@ Partial Public Class FrmContacts
             SuppAccno = Nothing
             Exit Sub
         End If
-
-        LblUserTitle1.Text = Settings.UserTitle1
-        LblUserTitle2.Text = Settings.UserTitle2
-        LblUserTitle3.Text = Settings.UserTitle3
-        LblUserTitle4.Text = Settings.UserTitle4
-        LblUserTitle5.Text = Settings.UserTitle5
-        LblUserTitle6.Text = Settings.UserTitle6
-        ChkboxUserInfo7.Text = Settings.UserTitle7
 
         CmbBoxContFilter.SelectedIndex = 0
         ' Formats zero as currency in the current culture and keeps the first character, e.g.
@@ -168,6 +168,9 @@ Partial Public Class FrmContacts
         ' FilterContactsBy holds the whole SELECT statement. It must return every column named
         ' below, or the lookup by name finds no column and the property access fails.
         DA = New OleDbDataAdapter("" & FilterContactsBy & "", Con)
+        For Each Value As Object In FilterValues
+            DA.SelectCommand.Parameters.AddWithValue("?", Value)
+        Next
         DA.Fill(dt)
         DtgContactList.DataSource = dt
         DtgContactList.Columns("Id").Visible = False

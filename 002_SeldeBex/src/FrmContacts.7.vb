@@ -165,12 +165,9 @@ Partial Public Class FrmContacts
             'looks up tax rate values and if they are true enters them in the QuoteForm checkboxes
             'also enters a value
             'added for countries who use double tax
-            USCanTax1 = Reader.Item("TAX RATE 1").ToString
-            QuoteForm.ChkBoxTax1.Checked = USCanTax1
-            USCanTax2 = Reader.Item("TAX RATE 2").ToString
-            QuoteForm.ChkBoxTax2.Checked = USCanTax2
-            USCanTax3 = Reader.Item("TAX RATE 3").ToString
-            QuoteForm.ChkBoxTax3.Checked = USCanTax3
+            QuoteForm.ChkBoxTax1.Checked = Reader.Item("TAX RATE 1").ToString
+            QuoteForm.ChkBoxTax2.Checked = Reader.Item("TAX RATE 2").ToString
+            QuoteForm.ChkBoxTax3.Checked = Reader.Item("TAX RATE 3").ToString
             'checks if this customer is on stop
             CustOnStop = Reader.Item("On Stop").ToString
             'finds out which country this customer is from and adds it to the field for Footnotes
@@ -179,8 +176,8 @@ Partial Public Class FrmContacts
         Con.Close()
         QuoteForm.GrpBoxTax.Visible = False
         If Country = "United States ($)" Then
-            ' Val takes the leading numeric part of each value and gives 0 where there is none.
-            TaxBand1 = Val(USCanTax1) + Val(USCanTax2) + Val(USCanTax3)
+            ' USCanTax1 to 3 keep the house rates; the band is the sum of those ticked for the customer.
+            TaxBand1 = If(QuoteForm.ChkBoxTax1.Checked, Val(USCanTax1), 0) + If(QuoteForm.ChkBoxTax2.Checked, Val(USCanTax2), 0) + If(QuoteForm.ChkBoxTax3.Checked, Val(USCanTax3), 0)
         End If
         QuoteForm.CustPreInv()
         On Error Resume Next
@@ -277,12 +274,9 @@ Partial Public Class FrmContacts
             'looks up tax rate values and if they are true enters them in the InvoiceForm checkboxes
             'also enters a value
             'added for countries who use double tax
-            USCanTax1 = Reader.Item("TAX RATE 1").ToString
-            InvoiceForm.ChkBoxTax1.Checked = USCanTax1
-            USCanTax2 = Reader.Item("TAX RATE 2").ToString
-            InvoiceForm.ChkBoxTax2.Checked = USCanTax2
-            USCanTax3 = Reader.Item("TAX RATE 3").ToString
-            InvoiceForm.ChkBoxTax3.Checked = USCanTax3
+            InvoiceForm.ChkBoxTax1.Checked = Reader.Item("TAX RATE 1").ToString
+            InvoiceForm.ChkBoxTax2.Checked = Reader.Item("TAX RATE 2").ToString
+            InvoiceForm.ChkBoxTax3.Checked = Reader.Item("TAX RATE 3").ToString
             'checks if this customer is on stop
             CustOnStop = Reader.Item("On Stop").ToString
             'enters the delivery details
@@ -296,7 +290,7 @@ Partial Public Class FrmContacts
         Con.Close()
         InvoiceForm.GrpBoxTax.Visible = False
         If Country = "United States ($)" Then
-            TaxBand1 = Val(USCanTax1) + Val(USCanTax2) + Val(USCanTax3)
+            TaxBand1 = If(InvoiceForm.ChkBoxTax1.Checked, Val(USCanTax1), 0) + If(InvoiceForm.ChkBoxTax2.Checked, Val(USCanTax2), 0) + If(InvoiceForm.ChkBoxTax3.Checked, Val(USCanTax3), 0)
         End If
 
         InvoiceForm.CustPreInv()

@@ -124,24 +124,21 @@ Partial Public Class FrmContacts
                 NewQuoPage.LblCredLim.Text = String.Format("{0:c}", Double.Parse(Reader("Credit Limit"))).ToString
                 FrmQuote.TAXExempt = Reader.Item("TAX Exempt").ToString
                 FrmQuote.PopupNotes.Checked = Reader.Item("Popup Notes").ToString
-                Settings.USCanTax1 = Reader.Item("TAX RATE 1").ToString
                 ' Assigning the string to Checked converts it to Boolean. Text that is not "True",
                 ' "False" or a number raises an error.
-                NewQuoPage.ChkBoxTax1.Checked = Settings.USCanTax1
-                Settings.USCanTax2 = Reader.Item("TAX RATE 2").ToString
-                NewQuoPage.ChkBoxTax2.Checked = Settings.USCanTax2
-                Settings.USCanTax3 = Reader.Item("TAX RATE 3").ToString
-                NewQuoPage.ChkBoxTax3.Checked = Settings.USCanTax3
+                NewQuoPage.ChkBoxTax1.Checked = Reader.Item("TAX RATE 1").ToString
+                NewQuoPage.ChkBoxTax2.Checked = Reader.Item("TAX RATE 2").ToString
+                NewQuoPage.ChkBoxTax3.Checked = Reader.Item("TAX RATE 3").ToString
                 StopCust = Reader.Item("On Stop").ToString
                 FrmQuote.CustCountry = Reader.Item("Country").ToString
             End If
             Con.Close()
             NewQuoPage.GrpBoxTax.Visible = False
             If Settings.Country = "United States ($)" Then
-                ' Val reads the leading number of each string and treats text without one as 0. So
-                ' "6.25", "1" and "" give a TaxBand1 of 7.25. This sum is only made when the
-                ' country setting is exactly "United States ($)".
-                Settings.TaxBand1 = Val(Settings.USCanTax1) + Val(Settings.USCanTax2) + Val(Settings.USCanTax3)
+                ' The house rates of the taxes ticked for this customer, e.g. 6.25 and 1 give a
+                ' TaxBand1 of 7.25. This sum is only made when the country setting is exactly
+                ' "United States ($)".
+                Settings.TaxBand1 = If(NewQuoPage.ChkBoxTax1.Checked, Val(Settings.USCanTax1), 0) + If(NewQuoPage.ChkBoxTax2.Checked, Val(Settings.USCanTax2), 0) + If(NewQuoPage.ChkBoxTax3.Checked, Val(Settings.USCanTax3), 0)
             End If
 
             NewQuoPage.CustPreInv()
@@ -275,12 +272,9 @@ Partial Public Class FrmContacts
                 NewInvPage.LblCredLim.Text = String.Format("{0:c}", Double.Parse(Reader("Credit Limit"))).ToString
                 FrmInvoice.TAXExempt = Reader.Item("TAX Exempt").ToString
                 FrmInvoice.PopupNotes.Checked = Reader.Item("Popup Notes").ToString
-                Settings.USCanTax1 = Reader.Item("TAX RATE 1").ToString
-                NewInvPage.ChkBoxTax1.Checked = Settings.USCanTax1
-                Settings.USCanTax2 = Reader.Item("TAX RATE 2").ToString
-                NewInvPage.ChkBoxTax2.Checked = Settings.USCanTax2
-                Settings.USCanTax3 = Reader.Item("TAX RATE 3").ToString
-                NewInvPage.ChkBoxTax3.Checked = Settings.USCanTax3
+                NewInvPage.ChkBoxTax1.Checked = Reader.Item("TAX RATE 1").ToString
+                NewInvPage.ChkBoxTax2.Checked = Reader.Item("TAX RATE 2").ToString
+                NewInvPage.ChkBoxTax3.Checked = Reader.Item("TAX RATE 3").ToString
                 StopCust = Reader.Item("On Stop").ToString
                 NewInvPage.TxtCustDelCompName.Text = Reader.Item("Delivery Company Name").ToString
                 NewInvPage.TxtCustDelName.Text = Reader.Item("Delivery Contact Name").ToString
@@ -293,7 +287,7 @@ Partial Public Class FrmContacts
             Con.Close()
             NewInvPage.GrpBoxTax.Visible = False
             If Settings.Country = "United States ($)" Then
-                Settings.TaxBand1 = Val(Settings.USCanTax1) + Val(Settings.USCanTax2) + Val(Settings.USCanTax3)
+                Settings.TaxBand1 = If(NewInvPage.ChkBoxTax1.Checked, Val(Settings.USCanTax1), 0) + If(NewInvPage.ChkBoxTax2.Checked, Val(Settings.USCanTax2), 0) + If(NewInvPage.ChkBoxTax3.Checked, Val(Settings.USCanTax3), 0)
             End If
 
             NewInvPage.CustPreInv()

@@ -12,14 +12,14 @@ Partial Public Class FrmContacts
     ''' The list is rebuilt on every mouse press, so sources added through FrmAddConSource appear
     ''' without reopening this form. Clearing it first stops the rows being added twice.
     ''' </summary>
-    Private Sub CmbSuppSource_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles CmbBoxSuppSource.MouseDown
+    Private Sub CmbSuppSource_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles CmbBoxSuppSource.MouseDown, CmbBoxCustSource.MouseDown
 
         Dim SqlCommand As String
         Dim i As Integer
         Dim ans As String = Nothing
         Dim ls_cnt As Integer = -1
 
-        CmbBoxSuppSource.Items.Clear()
+        sender.Items.Clear()
 
         Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Settings.Database)
 
@@ -36,7 +36,7 @@ Partial Public Class FrmContacts
                 ans = Reader.Item(i)
             Next i
 
-            CmbBoxSuppSource.Items.Add(ans)
+            sender.Items.Add(ans)
             ls_cnt = ls_cnt + 1
 
         End While
@@ -49,11 +49,13 @@ Partial Public Class FrmContacts
         ' The form opens modeless, and the source lists pick up the new entry on their next mouse
         ' press.
         Dim ContSource As New FrmAddConSource
+        ContSource.SourceBox = CmbBoxCustSource
         ContSource.Show()
     End Sub
 
     Private Sub BtnAddSuppSource_Click(sender As System.Object, e As System.EventArgs) Handles BtnAddSuppSource.Click
         Dim ContSource As New FrmAddConSource
+        ContSource.SourceBox = CmbBoxSuppSource
         ContSource.Show()
     End Sub
 

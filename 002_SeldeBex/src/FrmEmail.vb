@@ -47,9 +47,12 @@ Public Class FrmEmail
         Dim msg As New System.Net.Mail.MailMessage(FromAddress, ReplyToAddress)
 
         ' Every customer goes in Bcc, so recipients don't see each other's addresses and only one
-        ' message is sent. If no customer qualified, EmailAddresses is Nothing, this line raises,
-        ' and control goes to L0.
-        msg.Bcc.Add(EmailAddresses)
+        ' message is sent. Bcc.Add takes one address at a time here, as the list is "; "
+        ' separated. If no customer qualified, EmailAddresses is Nothing, Split raises, and control
+        ' goes to L0.
+        For Each Address As String In EmailAddresses.Split(";"c)
+            If Address.Trim <> "" Then msg.Bcc.Add(Address.Trim)
+        Next
         msg.Subject = TxtSubject.Text
         ' Only the plain Text of the box is sent, so fonts, colours and bullets set with the
         ' toolbar do not appear in the email.
@@ -95,6 +98,7 @@ L0:
         Dim Result As Object = Nothing
         ' [Mail Shot]=-1 is the Access value for a ticked Yes/No field.
         Sql = "SELECT [Email Address] FROM [tbContacts] WHERE [Email Address]<>'' AND [Contact Type]='CUSTOMER' AND [Mail Shot]=-1 AND [On Stop]=0" 'get only certain fields
+        Con = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
         Cmd = New OleDb.OleDbCommand(Sql, Con)
         Con.Open()
         Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)

@@ -8,6 +8,10 @@ Public Class FrmLetter
     Dim InvAddress As String = Nothing
     Dim InvAddressTextBox = New TextBox
     Dim InvPostCode As String = Nothing
+    ''' <summary>
+    ''' True while the reader holds a customer whose letter is still to be printed.
+    ''' </summary>
+    Dim NextRow As Boolean = False
 
 
     ''' <summary>
@@ -57,6 +61,7 @@ Public Class FrmLetter
     Private Sub PrnLetter_PrintPage(sender As System.Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrnLetter.PrintPage
         Dim InvCounter
         Dim Line
+        Dim Opened As Boolean = ReloadPage
 
         'Load Your Company Logo from database
         If ReloadPage = False Then
@@ -74,6 +79,7 @@ Public Class FrmLetter
         ' If the reader from an earlier pass is closed, reopen the query so another pass starts
         ' again from the first customer.
         If Reader.IsClosed Then
+            Opened = True
             Con = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
             Sql = "SELECT [Company Name], [Contact Name], [Invoice Address], [Invoice PostCode] FROM [tbContacts] WHERE [Contact Type]=" & "'" & "CUSTOMER" & "'" & " AND [Mail Shot]=-1 AND [On Stop]=0 ORDER BY [Company Name] ASC"
             Cmd = New OleDb.OleDbCommand(Sql, Con)
@@ -83,7 +89,10 @@ Public Class FrmLetter
 
         ' Starts at 0 on every page, so each letter prints the message from its first character.
         Dim numChars As Integer
-        If Reader.Read() Then
+        ' A fresh query reads its first customer here; later customers are read ahead at the end
+        ' of the page before, so the last letter asks for no further (blank) page.
+        If Opened Then NextRow = Reader.Read()
+        If NextRow Then
             CustCompName = Reader.Item("Company Name").ToString
             CustContName = Reader.Item("Contact Name").ToString
             InvAddress = Reader.Item("Invoice Address").ToString
@@ -154,11 +163,14 @@ Public Class FrmLetter
             e.Graphics.DrawString(UrCompanyName, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 20, 1080)
 
 
-            ' A page is requested after every customer; the call that finds no more rows closes
-            ' the connection.
-            e.HasMorePages = True
+            ' Another page is requested only when there is another customer; after the last one
+            ' the query is closed, so a later pass opens it again.
+            NextRow = Reader.Read()
+            e.HasMorePages = NextRow
             ReloadPage = False
+            If Not NextRow Then Reader.Close() : Con.Close()
         Else
+            Reader.Close()
             Con.Close()
         End If
     End Sub
