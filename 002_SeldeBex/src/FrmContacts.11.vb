@@ -297,14 +297,14 @@ Partial Public Class FrmContacts
 
     Private Sub BtnSaveSupp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSaveSupp.Click
         ContactSaved(TxtSuppAccNo, SaveContact("SUPPLIER", TxtSuppAccNo.Text, False,
-            New String() {"Company Name", "Contact Name", "Invoice Address", "Invoice PostCode", "Telephone", "Fax", "Mobile", "Contact Direct Line", "Email Address", "Web Address", "Notes", "Contact Source", "Our Account Number", "Credit Limit", "On Stop"},
-            New Object() {TxtSuppCompName.Text, TxtSuppName.Text, TxtSuppAddress.Text, TxtSuppPostCode.Text, TxtSuppTelephone.Text, TxtSuppFax.Text, TxtSuppMobile.Text, TxtSuppDirectLine.Text, TxtSuppEmail.Text, TxtSuppWeb.Text, RTBSuppNotes.Text, CmbBoxSuppSource.Text, TxtOurAccNo.Text, TxtOurCredLim.Text, False}))
+            New String() {"Company Name", "Contact Name", "Invoice Address", "Invoice PostCode", "Telephone", "Fax", "Mobile", "Contact Direct Line", "Email Address", "Web Address", "Notes", "Contact Source", "Our Account Number", "Credit Limit"},
+            New Object() {TxtSuppCompName.Text, TxtSuppName.Text, TxtSuppAddress.Text, TxtSuppPostCode.Text, TxtSuppTelephone.Text, TxtSuppFax.Text, TxtSuppMobile.Text, TxtSuppDirectLine.Text, TxtSuppEmail.Text, TxtSuppWeb.Text, RTBSuppNotes.Text, CmbBoxSuppSource.Text, TxtOurAccNo.Text, TxtOurCredLim.Text}))
     End Sub
 
     Private Sub BtnSaveOther_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSaveOther.Click
         ContactSaved(TxtOtherAccNo, SaveContact("OTHER", TxtOtherAccNo.Text, False,
-            New String() {"Company Name", "Contact Name", "Invoice Address", "Invoice PostCode", "Telephone", "Fax", "Mobile", "Contact Direct Line", "Email Address", "Web Address", "Notes", "Employee", "On Stop"},
-            New Object() {TxtOtherCompName.Text, TxtOtherName.Text, TxtOtherAddress.Text, TxtOtherPostCode.Text, TxtOtherTelephone.Text, TxtOtherFax.Text, TxtOtherMobile.Text, TxtOtherDirectLine.Text, TxtOtherEmail.Text, TxtOtherWeb.Text, RTBOtherNotes.Text, ChkBoxEmployee.Checked, False}))
+            New String() {"Company Name", "Contact Name", "Invoice Address", "Invoice PostCode", "Telephone", "Fax", "Mobile", "Contact Direct Line", "Email Address", "Web Address", "Notes", "Employee"},
+            New Object() {TxtOtherCompName.Text, TxtOtherName.Text, TxtOtherAddress.Text, TxtOtherPostCode.Text, TxtOtherTelephone.Text, TxtOtherFax.Text, TxtOtherMobile.Text, TxtOtherDirectLine.Text, TxtOtherEmail.Text, TxtOtherWeb.Text, RTBOtherNotes.Text, ChkBoxEmployee.Checked}))
     End Sub
 #End Region
 
@@ -320,7 +320,7 @@ Partial Public Class FrmContacts
     Private Sub LoadExtraContacts(ByVal Grid As DataGridView, ByVal AccNo As String)
         Dim dt As New DataTable
         Dim ContactId As Integer = ContactIdOf(AccNo)
-        DA = New OleDbDataAdapter("SELECT [Id], [Name], [Position], [Telephone] FROM [tbExtraContacts] WHERE [ContactId]=? ORDER BY [Name] Asc", Con)
+        DA = New OleDbDataAdapter("SELECT [Id], [Contact Name], [Position], [Telephone] FROM [tbExtraContacts] WHERE [ContactId]=? ORDER BY [Contact Name] Asc", Con)
         DA.SelectCommand.Parameters.AddWithValue("?", ContactId)
         DA.Fill(dt)
         Grid.DataSource = dt
@@ -336,7 +336,7 @@ Partial Public Class FrmContacts
             Exit Sub
         End If
         Dim ContactId As Integer = ContactIdOf(Boxes(0).Text)
-        Sql = "INSERT INTO [tbExtraContacts] ([ContactId], [Name], [Position], [Telephone]) VALUES (?,?,?,?)"
+        Sql = "INSERT INTO [tbExtraContacts] ([ContactId], [Contact Name], [Position], [Telephone]) VALUES (?,?,?,?)"
         Cmd = New OleDbCommand(Sql, Con)
         Cmd.Parameters.AddWithValue("?", ContactId)
         For i As Integer = 1 To 3
@@ -357,7 +357,7 @@ Partial Public Class FrmContacts
     Private Sub BtnDelExtCon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnDelCustExtCon.Click, BtnDelSuppExtCon.Click
         Dim Grid As DataGridView = If(sender Is BtnDelSuppExtCon, DtgSuppExtraCon, DtgCustExtraCon)
         If Grid.CurrentRow Is Nothing Then Exit Sub
-        If MsgBox("Delete " & Grid.CurrentRow.Cells("Name").Value.ToString & "?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+        If MsgBox("Delete " & Grid.CurrentRow.Cells("Contact Name").Value.ToString & "?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
         Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Settings.Database)
         Cmd = New OleDbCommand("DELETE FROM [tbExtraContacts] WHERE [Id]=?", Con)
         Cmd.Parameters.AddWithValue("?", Grid.CurrentRow.Cells("Id").Value)
@@ -454,8 +454,8 @@ Partial Public Class FrmContacts
             If ContType <> "SUPPLIER" And ContType <> "OTHER" Then ContType = "CUSTOMER"
             Dim InvAddress As String = String.Join(vbCrLf, New String() {Address1, Address2, Address3, Address4, Address5, Address6}.Where(Function(Line) Line <> Nothing))
             If SaveContact(ContType, Nothing, False,
-                New String() {"Company Name", "Contact Name", "Invoice Address", "Invoice PostCode", "Telephone", "Fax", "Email Address", "User Info 1", "User Info 2", "User Info 3", "User Info 4", "User Info 5", "User Info 6", "On Stop", "Mail Shot", "SellNum"},
-                New Object() {CompContact, Contact, InvAddress, PostCode, Telephone, Fax, Email, UserInfo1, UserInfo2, UserInfo3, UserInfo4, UserInfo5, UserInfo6, False, False, "0"}) = Nothing Then Exit Do
+                New String() {"Company Name", "Contact Name", "Invoice Address", "Invoice PostCode", "Telephone", "Fax", "Email Address", "User Info 1", "User Info 2", "User Info 3", "User Info 4", "User Info 5", "User Info 6"},
+                New Object() {CompContact, Contact, InvAddress, PostCode, Telephone, Fax, Email, UserInfo1, UserInfo2, UserInfo3, UserInfo4, UserInfo5, UserInfo6}) = Nothing Then Exit Do
             Count += 1
         Loop
         Parser.Close()
