@@ -11,66 +11,38 @@ Imports SeldeBex
 ''' </summary>
 Public Class ContactsTests
 
+    ''' <summary>Runs SQL through the program's own OleDb (Db); a SELECT gives its first value.</summary>
     Private Shared Function Sql(ByVal text As String, ParamArray args As Object()) As Object
-        ' The program's own OleDb (its stand-in shares System.Data's namespace, so it is reached by name).
-        Dim asm = GetType(FrmMain).Assembly
-        Dim con As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OleDb.4.0;data source=" & Settings.Database)
-        Dim cmd As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbCommand"), text, con)
-        For Each a In args
-            cmd.Parameters.AddWithValue("?", a)
-        Next
-        con.Open()
-        Try
-            If Not text.StartsWith("SELECT") Then Return cmd.ExecuteNonQuery()
-            Dim r = cmd.ExecuteReader()
-            Return If(r.Read(), r(0), Nothing)
-        Finally
-            con.Close()
-        End Try
+        If Not text.StartsWith("SELECT") Then Db.Execute(Nothing, text, args) : Return Nothing
+        Dim rows = Db.Query(Nothing, text, args).Rows
+        Return If(rows.Count = 0, Nothing, rows(0)(0))
     End Function
 
-    Private Shared Clicker As Timer
+    ' Without a window manager nothing sets the X root's _NET_ACTIVE_WINDOW, so Form.ActiveForm
+    ' (which FrmMain.Current_ActiveMdiChild reads) stays Nothing; this sets it to the main window.
+    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XDefaultRootWindow(ByVal display As IntPtr) As IntPtr
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XInternAtom(ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XChangeProperty(ByVal display As IntPtr, ByVal window As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal count As Integer) As Integer
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XFlush(ByVal display As IntPtr) As Integer
+    End Function
 
-    ''' <summary>
-    ''' Mono's message box stays open when its DialogResult is set, so its button is pressed: the
-    ''' one the harness chose (Yes/OK, or No/Cancel with MessageAnswer = No).
-    ''' </summary>
-    Private Shared Sub PressMessageBoxButtons()
-        If Clicker IsNot Nothing Then Return
-        Clicker = New Timer With {.Interval = 100}
-        AddHandler Clicker.Tick, Sub()
-                                     For Each box In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm").ToList()
-                                         Messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
-                                         Dim wanted = If(MessageAnswer = MsgBoxResult.No, {DialogResult.No, DialogResult.Cancel}, {DialogResult.Yes, DialogResult.OK})
-                                         Dim buttons = box.Controls.OfType(Of Button)()
-                                         Dim b = If(buttons.FirstOrDefault(Function(x) wanted.Contains(x.DialogResult)), buttons.FirstOrDefault())
-                                         If b IsNot Nothing Then b.PerformClick()
-                                     Next
-                                 End Sub
-        Clicker.Start()
+    Private Shared Sub ActivateMain()
+        Dim d = XOpenDisplay(IntPtr.Zero), h = Main.Handle
+        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), XInternAtom(d, "WINDOW", False), 32, 0, h, 1)
+        XFlush(d)
+        Pump()
     End Sub
 
-    ''' <summary>
-    ''' A fresh demo database, the administrator's session as the login leaves it, and the contacts
-    ''' screen shown as the toolbar does. (The harness's start cannot be used yet: the first-run copy
-    ''' reads Application.StartupPath, the test host's folder here, and the first-run login repeats
-    ''' its database notice; so the login's results are set directly.)
-    ''' </summary>
+    ''' <summary>A fresh start, logged in as ADMIN, and the contacts screen from the toolbar.</summary>
     Private Shared Function OpenContacts() As FrmContacts
-        PressMessageBoxButtons()
-        FreshHome()
-        For Each name In {"SeldeBex Database.sid", "SI Settings.inf"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), Path.Combine(Home, name))
-        Next
-        Settings.Database = Path.Combine(Home, "SeldeBex Database.sid")
-        Settings.Username = "System Administrator"
-        Settings.Restrictions = "A"
-        Settings.Country = "United Kingdom (£)"
-        Settings.AltDTGColours = "True"
-        Settings.SMTPAuth = "False"
-        FrmContacts.FromForm = Nothing
-        Forms.FrmContacts.Show()
-        Forms.FrmContacts.Activate()
+        StartFresh()
+        ActivateMain()
+        Main.TSBContacts.PerformClick()
         Pump()
         Return Forms.FrmContacts
     End Function
