@@ -330,4 +330,166 @@ Public Class ContactsTests
                End Sub)
     End Sub
 
+    ''' <summary>A customer ACM001 and a supplier BOL001, seeded as saved contacts.</summary>
+    Private Shared Sub Seed()
+        Dim ins = "INSERT INTO [tbContacts] ([Account Number], [Contact Type], [Company Name], [Contact Name], [Invoice Address], [Invoice PostCode], [Telephone], [Credit Limit]) VALUES (?,?,?,?,?,?,?,0)"
+        Sql(ins, "ACM001", "CUSTOMER", "Acme Widgets", "Ann Smith", "1 High Street", "LS1 1AA", "0113 1")
+        Sql(ins, "BOL001", "SUPPLIER", "Bolt Supplies", "Bob Jones", "2 Mill Lane", "YO1 2BB", "0190 2")
+    End Sub
+
+    ''' <summary>Chooses an account in the picker the last button opened, as a double-click on its row does.</summary>
+    Private Shared Sub Pick(ByVal acc As String, Optional ByVal filter As Integer = -1)
+        Pump()
+        Dim picker = Application.OpenForms.OfType(Of FrmContacts)().Last()
+        Assert.NotSame(Forms.FrmContacts, picker)
+        If filter >= 0 Then picker.CmbBoxContFilter.SelectedIndex = filter
+        Show(picker, acc)
+        Pump()
+        Assert.True(picker.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub PickersHandTheChosenContactToQuotePoRmaAndFault()
+        Ui.Run(Sub()
+                   StartFresh()
+                   Seed()
+                   ActivateMain()
+                   Main.TSBQuote.PerformClick()
+                   Dim q = Forms.FrmQuote
+                   q.BtnNewQuo.PerformClick()
+                   q.BtnCustomers.PerformClick()
+                   Pick("ACM001")
+                   Assert.Equal("ACM001", q.TxtCustAccno.Text)
+                   Assert.Equal("Acme Widgets", q.TxtCustCompName.Text)
+                   Main.TSBPO.PerformClick()
+                   Dim po = Forms.FrmPO
+                   po.BtnNewPO.PerformClick()
+                   po.BtnSuppliers.PerformClick()
+                   Pick("BOL001")
+                   Assert.Equal("Bolt Supplies", po.TxtSuppCompName.Text)
+                   po.TcPODetails.SelectedTab = po.TcpDelAdd
+                   po.BtnCustomers.PerformClick()
+                   ' The delivery picker opens on the suppliers (FrmPO's choice); the user switches the list to customers.
+                   Pick("ACM001", 1)
+                   Assert.Equal("1 High Street", po.TxtCustDelAddress.Text)
+                   Main.TSBRMA.PerformClick()
+                   Dim rma = Forms.FrmRMA
+                   rma.BtnNewRMA.PerformClick()
+                   rma.TcRMADetails.SelectedTab = rma.TcpCustDetails
+                   rma.BtnCustContacts.PerformClick()
+                   Pick("ACM001")
+                   Assert.Equal("Acme Widgets", rma.TxtCustCompName.Text)
+                   rma.TcRMADetails.SelectedTab = rma.TcpSuppDetails
+                   rma.BtnSuppContacts.PerformClick()
+                   Pick("BOL001")
+                   Assert.Equal("BOL001", rma.TxtSuppAccno.Text)
+                   Main.TSBFaultReporting.PerformClick()
+                   Dim fault = Forms.FrmFaults
+                   fault.BtnNewFault.PerformClick()
+                   fault.BtnCustomer.PerformClick()
+                   Pick("ACM001")
+                   Assert.Equal("Acme Widgets", fault.TxtCustCompName.Text)
+                   fault.BtnAllocTo.PerformClick()
+                   Pick("BOL001")
+                   Assert.Equal("Bolt Supplies", fault.TxtAllocTo.Text)
+                   Main.TSBInvoice.PerformClick()
+                   Dim inv = Forms.FrmInvoice
+                   ' New invoice is still a skeleton in main, so its customer button is pressed through its handler.
+                   Invoke(inv, "BtnCustomers_Click", inv.BtnCustomers, EventArgs.Empty)
+                   Pick("ACM001")
+                   Assert.Equal("Acme Widgets", inv.TxtCustCompName.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AccountInfoOpensTheContactOnItsAccount()
+        Ui.Run(Sub()
+                   StartFresh()
+                   Seed()
+                   ActivateMain()
+                   Main.TSBQuote.PerformClick()
+                   Dim q = Forms.FrmQuote
+                   q.BtnNewQuo.PerformClick()
+                   q.TxtCustAccno.Text = "ACM001"
+                   Invoke(q, "TxtCustAccno_KeyUp", q.TxtCustAccno, New KeyEventArgs(Keys.Enter))
+                   q.BtnAccInfo.PerformClick()
+                   Dim shown = Application.OpenForms.OfType(Of FrmContacts)().Last()
+                   Assert.Equal(0, shown.TcContacts.SelectedIndex)
+                   Assert.Equal("Acme Widgets", shown.TxtCustCompName.Text)
+                   Assert.Equal("ACM001", shown.TxtCustAccNo.Text)
+                   Main.TSBPO.PerformClick()
+                   Dim po = Forms.FrmPO
+                   po.BtnNewPO.PerformClick()
+                   po.BtnSuppliers.PerformClick()
+                   Pick("BOL001")
+                   po.BtnAccInfo.PerformClick()
+                   shown = Application.OpenForms.OfType(Of FrmContacts)().Last()
+                   Assert.Equal(1, shown.TcContacts.SelectedIndex)
+                   Assert.Equal("Bolt Supplies", shown.TxtSuppCompName.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewQuoteAndPOFromTheShownContact()
+        Ui.Run(Sub()
+                   Dim f = OpenContacts()
+                   Seed()
+                   Show(f, "ACM001")
+                   f.BtnNewQuo.PerformClick()
+                   Pump()
+                   Dim quote = Application.OpenForms.OfType(Of FrmQuote)().Last()
+                   Assert.Equal("Acme Widgets", quote.TxtCustCompName.Text)
+                   Assert.True(quote.BtnSaveQuo.Enabled)
+                   Assert.True(f.IsDisposed)
+                   Main.TSBContacts.PerformClick()
+                   f = Forms.FrmContacts
+                   Show(f, "BOL001")
+                   f.BtnNewPO.PerformClick()
+                   Pump()
+                   Dim po = Application.OpenForms.OfType(Of FrmPO)().Last()
+                   Assert.Equal("BOL001", po.TxtSuppAccno.Text)
+                   Assert.Equal("Bolt Supplies", po.TxtSuppCompName.Text)
+                   Assert.True(po.BtnSavePO.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ContactsAreExportedAndImportedAsCsvAndTab()
+        Ui.Run(Sub()
+                   Dim f = OpenContacts()
+                   Seed()
+                   Sql("UPDATE tbContacts SET [Invoice Address]=?, [Company Name]='Acme, Widgets' WHERE [Account Number]='ACM001'", "1 High Street" & vbCrLf & "Leeds")
+                   f.TcContacts.SelectedIndex = 3
+                   f.CmbBoxContFilter.SelectedIndex = 1
+                   Dim csv = Path.Combine(Home, "out.csv"), tab = Path.Combine(Home, "out.txt")
+                   OnFileDialog(csv)
+                   f.BtnExportCont.PerformClick()
+                   Dim lines = File.ReadAllLines(csv)
+                   Assert.Equal(2, lines.Length)
+                   Assert.Equal("""Acme, Widgets"",Ann Smith,1 High Street,Leeds,,,,,LS1 1AA,0113 1,,,CUSTOMER,,,,,,", lines(1))
+                   ' The TAB type chosen in the dialog.
+                   f.CmbBoxContFilter.SelectedIndex = 2
+                   OnDialog("DialogForm", Sub(d)
+                                              d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDownList).SelectedIndex = 1
+                                              d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = tab
+                                              d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                                          End Sub)
+                   f.BtnExportCont.PerformClick()
+                   Assert.StartsWith("Bolt Supplies" & vbTab & "Bob Jones" & vbTab & "2 Mill Lane", File.ReadAllLines(tab)(1))
+                   Sql("DELETE FROM tbContacts")
+                   For Each file In {csv, tab}
+                       OnFileDialog(file)
+                       f.BtnImportCont.PerformClick()
+                   Next
+                   Assert.Equal("1 High Street" & vbCrLf & "Leeds", Sql("SELECT [Invoice Address] FROM tbContacts WHERE [Account Number]='ACM001' AND [Contact Type]='CUSTOMER'"))
+                   Assert.Equal("YO1 2BB", Sql("SELECT [Invoice PostCode] FROM tbContacts WHERE [Account Number]='BOL001' AND [Contact Type]='SUPPLIER'"))
+                   Assert.Equal("Bolt Supplies", ListNames(f))
+                   Assert.Contains("1 contacts imported", Messages)
+                   ' Export is refused to a user restricted from it (U).
+                   Settings.Restrictions = "U"
+                   f.BtnExportCont.PerformClick()
+                   Assert.Contains("Sorry " & Settings.Username & ". Insufficient Privileges.", Messages)
+               End Sub)
+    End Sub
+
 End Class
