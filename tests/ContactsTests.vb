@@ -38,9 +38,20 @@ Public Class ContactsTests
         Pump()
     End Sub
 
-    ''' <summary>A fresh start, logged in as ADMIN, and the contacts screen from the toolbar.</summary>
+    ''' <summary>A fresh start (StartFresh), logged in as ADMIN, and the contacts screen from the toolbar.</summary>
     Private Shared Function OpenContacts() As FrmContacts
-        StartFresh()
+        Return OpenContacts(Nothing)
+    End Function
+
+    Private Shared Function OpenContacts(ByVal house As String, ParamArray values As Object()) As FrmContacts
+        If house Is Nothing Then
+            StartFresh()
+        Else
+            ' House settings the login reads, as the settings screen stores them ("[Column]=?, ...").
+            FreshHome()
+            Db.Execute(Path.Combine(Home, "SeldeBex Database.sid"), "UPDATE [tbHouseKeeping] SET " & house, values)
+            Start()
+        End If
         ActivateMain()
         Main.TSBContacts.PerformClick()
         Pump()
@@ -231,10 +242,11 @@ Public Class ContactsTests
     End Sub
 
     <Fact>
-    Public Sub SourceListDoubleClickFillsTheContactsSourceAndCategoriesAreKept()
+    Public Sub SourceListDoubleClickFillsTheContactsSource()
         Ui.Run(Sub()
                    Dim f = OpenContacts()
                    f.TcContacts.SelectedIndex = 1
+                   f.BtnNewSupp.PerformClick()
                    f.BtnAddSuppSource.PerformClick()
                    Dim src = Application.OpenForms.OfType(Of FrmAddConSource).Single()
                    src.TxtSourceName.Text = "trade show"
@@ -243,32 +255,50 @@ Public Class ContactsTests
                    Invoke(src, "LstBoxSource_DoubleClick", src.LstBoxSource, EventArgs.Empty)
                    Assert.Equal("TRADE SHOW", f.CmbBoxSuppSource.Text)
                    Assert.True(f.BtnSaveSupp.Enabled)
-                   Dim man As New FrmAddManufacturer
-                   man.Show()
-                   man.TxtManName.Text = "Makers"
-                   man.BtnAddMan.PerformClick()
-                   Assert.Equal("MAKERS", Sql("SELECT [Manufacturer] FROM tbManufacturer"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StockCategoriesAndManufacturersAreAddedAndDeleted()
+        Ui.Run(Sub()
+                   StartFresh()
+                   ActivateMain()
+                   Main.TSBStock.PerformClick()
+                   Dim stock = Forms.FrmStock
+                   ' The stock screen's openers (their buttons are the stock screen's to join).
+                   Invoke(stock, "BtnAddCat_Click", stock.BtnAddCat, EventArgs.Empty)
+                   Dim cat = Application.OpenForms.OfType(Of FrmAddCategory).Single()
+                   cat.TxtCatName.Text = "cables/power"
+                   cat.BtnAddCat.PerformClick()
+                   Assert.Equal("CABLES\POWER", Sql("SELECT [Description] FROM tbCategories"))
+                   Assert.Equal("CABLES\POWER", cat.LstBoxCat.Items(0))
+                   cat.LstBoxCat.SelectedIndex = 0
+                   cat.BtnDelCat.PerformClick()
+                   Assert.Equal(0, cat.LstBoxCat.Items.Count)
+                   Invoke(stock, "BtnAddMan_Click", stock.BtnAddMan, EventArgs.Empty)
+                   Dim man = Application.OpenForms.OfType(Of FrmAddManufacturer).Single()
+                   man.TxtManName.Text = "o'neil"
+                   Invoke(man, "TxtManName_KeyDown", man.TxtManName, New KeyEventArgs(Keys.Enter))
+                   Assert.Equal("O`NEIL", Sql("SELECT [Manufacturer] FROM tbManufacturer"))
                    man.LstBoxMan.SelectedIndex = 0
                    man.BtnDelMan.PerformClick()
-                   Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM tbManufacturer")))
+                   Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM tbManufacturer") + Sql("SELECT COUNT(*) FROM tbCategories")))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub MailShotEmailGoesToEveryMailShotCustomerInBcc()
         Ui.Run(Sub()
-                   Dim f = OpenContacts()
+                   Dim listener As New TcpListener(IPAddress.Loopback, 0)
+                   listener.Start()
+                   Dim f = OpenContacts("[SMTP]=?, [SMTP Port]=?", "127.0.0.1", CType(listener.LocalEndpoint, IPEndPoint).Port)
                    AddContact(f, "CUSTOMER", "Acme Widgets", "a@acme.test")
                    AddContact(f, "CUSTOMER", "Bolt Ltd", "b@bolt.test")
                    AddContact(f, "CUSTOMER", "No Shot")
-                   Dim listener As New TcpListener(IPAddress.Loopback, 0)
-                   listener.Start()
-                   Settings.SMTP = "127.0.0.1"
-                   Settings.SMTPPort = CType(listener.LocalEndpoint, IPEndPoint).Port
                    Dim received As New List(Of String)
                    Dim server = Threading.Tasks.Task.Run(Sub() SmtpSink(listener, received))
+                   Main.TSBEmailCustomers.PerformClick()
                    Dim mail = Forms.FrmEmail
-                   mail.Show()
                    mail.TxtFrom.Text = "me@shop.test"
                    mail.TxtSubject.Text = "Sale"
                    mail.RTBBody.Text = "Half price"
@@ -311,22 +341,26 @@ Public Class ContactsTests
     Public Sub MailShotLetterPrintsOnePagePerCustomerAndNoBlankPage()
         Ui.Run(Sub()
                    Dim f = OpenContacts()
+                   Main.TSBViaLetter.PerformClick()
+                   Dim letter = Forms.FrmLetter
+                   letter.TxtSubject.Text = "Sale"
+                   letter.RTBMessage.Text = "Half price on everything."
+                   ' The letters as the preview window shows them (after the print dialog when there are several printers).
+                   Dim printed = Function() As PreviewPageInfo()
+                                     Dim shown As PreviewPageInfo() = Nothing
+                                     OnDialog("DialogForm", Sub(d) d.DialogResult = DialogResult.OK)
+                                     OnDialog("PrintPreviewDialog", Sub(d)
+                                                                        shown = Pages(letter.PrnLetter)
+                                                                        d.Close()
+                                                                    End Sub)
+                                     letter.BtnPrint.PerformClick()
+                                     Return shown
+                                 End Function
+                   Assert.Empty(printed())
                    AddContact(f, "CUSTOMER", "Acme Widgets", "a@acme.test")
                    AddContact(f, "CUSTOMER", "Bolt Ltd", "b@bolt.test")
                    AddContact(f, "CUSTOMER", "No Shot")
-                   Dim letter = Forms.FrmLetter
-                   letter.Show()
-                   letter.TxtSubject.Text = "Sale"
-                   letter.RTBMessage.Text = "Half price on everything."
-                   Dim shown As PreviewPageInfo() = Nothing
-                   OnDialog("DialogForm", Sub(d) d.DialogResult = DialogResult.OK)
-                   OnDialog("PrintPreviewDialog", Sub(d)
-                                                      shown = Pages(letter.PrnLetter)
-                                                      d.Close()
-                                                  End Sub)
-                   SeldeBex.Settings.PrinterCount = 2
-                   letter.BtnPrint.PerformClick()
-                   Assert.Equal(2, shown.Length)
+                   Assert.Equal(2, printed().Length)
                End Sub)
     End Sub
 
@@ -490,6 +524,53 @@ Public Class ContactsTests
                    f.BtnExportCont.PerformClick()
                    Assert.Contains("Sorry " & Settings.Username & ". Insufficient Privileges.", Messages)
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PostcodeTabFillsTheCustomersAddressFromTheLookupServer()
+        ' The stand-in lookup server on a free port, named to the client by the appSettings key it
+        ' reads (under Mono the proxy's cached appSettings collection gets the key, as in QuoteTests).
+        Dim free As New TcpListener(IPAddress.Loopback, 0)
+        free.Start()
+        Dim port = CType(free.LocalEndpoint, IPEndPoint).Port
+        free.Stop()
+        Dim built = Path.GetDirectoryName(New Uri(GetType(FrmMain).Assembly.CodeBase).LocalPath)
+        Dim exe = Path.Combine(built, "..", "..", "..", "..", "002_SeldeBex", "src", "stubs", "PostcodeServer", "bin", "Debug", "net48", "PostcodeServer.exe")
+        Using server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            server.StandardOutput.ReadLine()
+            Activator.CreateInstance(Type.GetType("WebServiceExample.PostcodeWebService.WebService, WebServiceExamplePostcodeWebServ"))
+            Dim app = CType(Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetProperty("AppSettings").GetValue(Nothing), Specialized.NameValueCollection)
+            GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(app, False)
+            app.Set("PostcodeWebServiceUrl", "http://127.0.0.1:" & port & "/WebService.asmx")
+            Try
+                Ui.Run(Sub()
+                           Dim f = OpenContacts("[Country]=?", "United Kingdom (£)")
+                           f.BtnNewCust.PerformClick()
+                           f.TCCustInfo.SelectedTab = f.TCPOnlinePostcodeSearch
+                           f.TxtSearchPostcodeDB.Text = "zz99"
+                           Invoke(f, "TxtSearchPostcodeDB_KeyUp", f.TxtSearchPostcodeDB, New KeyEventArgs(Keys.Enter))
+                           Assert.Equal(5, f.LstViewPostcodeResults.Items.Count)
+                           f.LstViewPostcodeResults.Items(2).Selected = True
+                           Invoke(f, "LstViewPostcodeResults_DoubleClick", f.LstViewPostcodeResults, EventArgs.Empty)
+                           Assert.Equal(0, f.TCCustInfo.SelectedIndex)
+                           Assert.Equal("Northwind Trading", f.TxtCustCompName.Text)
+                           Assert.Equal("Unit 3, Test Park" & vbNewLine & "Test Street" & vbNewLine & "Testville" & vbNewLine & "Testshire", f.TxtCustAddress.Text)
+                           ' With a house number the street's address is filled, here as the delivery address.
+                           f.TCCustInfo.SelectedTab = f.TCPOnlinePostcodeSearch
+                           f.ChkBoxDelAdd.Checked = True
+                           f.TxtSearchPostcodeDB.Text = "ZZ99"
+                           f.TxtHouseNoName.Text = "7"
+                           Invoke(f, "TxtSearchPostcodeDB_KeyUp", f.TxtSearchPostcodeDB, New KeyEventArgs(Keys.Enter))
+                           Assert.Equal("7 Test Street" & vbNewLine & "Testville" & vbNewLine & "Testshire", f.TxtCustDelAddress.Text)
+                           Assert.Equal(1, f.TCCustInfo.SelectedIndex)
+                           f.TCCustInfo.SelectedIndex = 0
+                           f.BtnSaveCust.PerformClick()
+                           Assert.Equal("ZZ99", Sql("SELECT [Delivery PostCode] FROM tbContacts WHERE [Account Number]='NOR001'"))
+                       End Sub)
+            Finally
+                server.Kill()
+            End Try
+        End Using
     End Sub
 
 End Class

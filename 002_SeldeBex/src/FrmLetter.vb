@@ -175,6 +175,18 @@ Public Class FrmLetter
         End If
     End Sub
 
+    ''' <summary>
+    ''' With no mail-shot customer there is no letter to print, so the run is cancelled before its
+    ''' first page and no blank page comes out.
+    ''' </summary>
+    Private Sub PrnLetter_BeginPrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles PrnLetter.BeginPrint
+        Dim Customers As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
+        Dim Query As New OleDb.OleDbCommand("SELECT [Id] FROM [tbContacts] WHERE [Contact Type]='CUSTOMER' AND [Mail Shot]=-1 AND [On Stop]=0", Customers)
+        Customers.Open()
+        e.Cancel = Not Query.ExecuteReader(CommandBehavior.CloseConnection).Read()
+        Customers.Close()
+    End Sub
+
     ' Add Delimited text file to the message body.
     Private Sub BtnLoad_Click(sender As System.Object, e As System.EventArgs) Handles BtnLoad.Click
         ' Objects for reading text from file.
