@@ -98,6 +98,10 @@ Public Class ContactsTests
     Public Sub NewCustomerSupplierOtherAreSavedUpdatedAndFilteredInTheList()
         Ui.Run(Sub()
                    Dim f = OpenContacts()
+                   ' The list as first shown keeps its headings (Mono binds a grid again when its tab first shows).
+                   f.TcContacts.SelectedIndex = 3
+                   Pump()
+                   Assert.Equal("Comp / Cust", f.DtgContactList.Columns("Company Name").HeaderText)
                    AddContact(f, "CUSTOMER", "Acme Widgets", "sales@acme.test")
                    Assert.Equal("ACM001", f.TxtCustAccNo.Text)
                    Assert.False(f.BtnSaveCust.Enabled)
@@ -356,11 +360,20 @@ Public Class ContactsTests
                                      letter.BtnPrint.PerformClick()
                                      Return shown
                                  End Function
-                   Assert.Empty(printed())
                    AddContact(f, "CUSTOMER", "Acme Widgets", "a@acme.test")
                    AddContact(f, "CUSTOMER", "Bolt Ltd", "b@bolt.test")
                    AddContact(f, "CUSTOMER", "No Shot")
                    Assert.Equal(2, printed().Length)
+                   ' With no customer on the mail shot nothing is printed (not a blank page).
+                   Sql("UPDATE tbContacts SET [Mail Shot]=0")
+                   Dim previewed = False
+                   OnDialog("PrintPreviewDialog", Sub(d)
+                                                      previewed = True
+                                                      d.Close()
+                                                  End Sub)
+                   letter.BtnPrint.PerformClick()
+                   Assert.False(previewed)
+                   Assert.Contains("There are no customers to mail shot", Messages)
                End Sub)
     End Sub
 

@@ -19,6 +19,10 @@ Partial Public Class FrmContacts
 
     Private Sub FrmContacts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' Mono makes a grid's window only when its tab is first shown and then binds it again,
+        ' dropping the hidden columns and headings set here; the list's window is made first.
+        Dim Made As Long = DtgContactList.Handle.ToInt64
+
         ' The online postcode search tab is only kept for the United Kingdom setting. Every other
         ' country loses it on each load.
         If Settings.Country <> "United Kingdom (£)" Then

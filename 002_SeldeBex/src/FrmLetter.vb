@@ -35,6 +35,17 @@ Public Class FrmLetter
     ''' Reset the print state so every press runs the customer query afresh.
     ''' </summary>
     Private Sub BtnSend_Click(sender As System.Object, e As System.EventArgs) Handles BtnPrint.Click
+        ' With no mail-shot customer there is no letter: a print run would give one blank page.
+        Con = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
+        Cmd = New OleDb.OleDbCommand("SELECT [Id] FROM [tbContacts] WHERE [Contact Type]='CUSTOMER' AND [Mail Shot]=-1 AND [On Stop]=0", Con)
+        Con.Open()
+        Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+        Dim Customers As Boolean = Reader.Read()
+        Con.Close()
+        If Not Customers Then
+            MsgBox("There are no customers to mail shot", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         RowLocation = 280
         ReloadPage = True
         PrintDialog1.Document = PrnLetter
@@ -173,18 +184,6 @@ Public Class FrmLetter
             Reader.Close()
             Con.Close()
         End If
-    End Sub
-
-    ''' <summary>
-    ''' With no mail-shot customer there is no letter to print, so the run is cancelled before its
-    ''' first page and no blank page comes out.
-    ''' </summary>
-    Private Sub PrnLetter_BeginPrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles PrnLetter.BeginPrint
-        Dim Customers As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
-        Dim Query As New OleDb.OleDbCommand("SELECT [Id] FROM [tbContacts] WHERE [Contact Type]='CUSTOMER' AND [Mail Shot]=-1 AND [On Stop]=0", Customers)
-        Customers.Open()
-        e.Cancel = Not Query.ExecuteReader(CommandBehavior.CloseConnection).Read()
-        Customers.Close()
     End Sub
 
     ' Add Delimited text file to the message body.
