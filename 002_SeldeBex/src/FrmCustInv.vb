@@ -30,7 +30,7 @@ Public Class FrmCustInv
 
     Private Sub FrmCustInv_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        If Settings.Country <> "Australian ($)" Or Settings.Country = "New Zealand ($)" Then
+        If Settings.Country <> "Australian ($)" And Settings.Country <> "New Zealand ($)" Then
             LblInvText.Text = "Invoice"
         Else
             LblInvText.Text = "Tax Invoice"

@@ -8,20 +8,20 @@ Partial Public Class FrmInvoice
     Public Shared FromQuote As Object = "No"
     Public Shared CustCountry As String = Nothing
 
-    Private Sub FrmInvoice_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub FrmInvoice_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Hide()
         FrmMain.TSBInvoice.CheckState = CheckState.Unchecked
         FrmMain.UnCheck_Toolbar_Buttons()
         GC.Collect()
     End Sub
 
-    Private Sub FrmInvoice_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmInvoice_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If UsePoleDisplay = True Then
             Call DisplayPoleInfo()
         End If
     End Sub
 
-    Private Sub FrmInvoice_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmInvoice_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any failure below, such as a missing database or table, is skipped silently. The tax
         ' rates and settings then keep whatever values they held before.
         On Error Resume Next

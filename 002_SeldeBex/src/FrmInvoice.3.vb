@@ -65,7 +65,22 @@ Partial Public Class FrmInvoice
 
             End If
 
+        Else
+            ' Opened from a converted quote: the quote screen has set InvIdNo, InvNo and AccNo.
+            TxtInvNo.Text = InvNo
+            UnPostInvoice()
+
         End If
+
+        Load_InvDetailsColumns()
+        Load_InvoiceDetails()
+
+    End Sub
+
+    ''' <summary>
+    ''' The invoice line columns, shared by Load_Invoice and CreateANewInvoice.
+    ''' </summary>
+    Sub Load_InvDetailsColumns()
 
         ' Clear Invoice Parts DataGridView
 
@@ -178,6 +193,15 @@ Partial Public Class FrmInvoice
 
         End With
 
+    End Sub
+
+    ''' <summary>
+    ''' The rest of Load_Invoice: the customer, the lines and the header of invoice InvIdNo.
+    ''' </summary>
+    Sub Load_InvoiceDetails()
+
+        On Error Resume Next
+
         ' Load users contact
 
         Settings.Sql = "SELECT [Contact Name], [Email Address], [Credit Limit], [TAX RATE 1], [TAX RATE 2], [TAX RATE 3], [TAX Exempt], [Country] FROM [tbContacts] WHERE [Account Number]=?"
@@ -222,6 +246,7 @@ Partial Public Class FrmInvoice
 
             Settings.Sql = "SELECT [Rate 1], [Rate 2], [Rate 3] FROM [tbHouseKeeping]"
             Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
+            Settings.Con.Open()
             Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
             If Settings.Reader.Read Then
 

@@ -17,7 +17,7 @@ Partial Public Class FrmInvoice
     '*************************************************
 
 #Region "Invoice Addresses"
-    Private Sub BtnEnterPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnEnterPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEnterPayment.Click
         ' A payment needs an account number; the balance is refreshed only after a payment is
         ' entered.
         If TxtCustAccno.Text = Nothing Then
@@ -29,11 +29,11 @@ Partial Public Class FrmInvoice
         CustPreInv()
     End Sub
 
-    Private Sub DtgPayments_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DtgPayments_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DtgPayments.CellClick
         BtnRemovePayment.Enabled = True
     End Sub
 
-    Private Sub LBPayment_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LBPayment_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LstBoxPaymentMethods.SelectedIndexChanged
         BtnEnterPayment.Enabled = True
     End Sub
 #End Region
@@ -330,7 +330,7 @@ Partial Public Class FrmInvoice
     ''' <summary>
     ''' Only Enter triggers a lookup, but the tax group box is hidden on every key release.
     ''' </summary>
-    Private Sub TxtCustAccno_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtCustAccno_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtCustAccno.KeyUp
         Dim ACN As Object = False
         '------------------------------------------------------------------------------------------------------
         'Creates Connection to the database and selects all datafrom tbContacts where account number is equal

@@ -22,7 +22,7 @@ Partial Public Class FrmInvoice
     ''' Deletion is refused when the restriction string contains "N". An empty string carries no
     ''' restriction letters, so the loop is skipped.
     ''' </summary>
-    Private Sub BtnDelInv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnDelInv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelInv.Click
 
         If Restrictions = "" Then
         Else
@@ -317,11 +317,11 @@ Partial Public Class FrmInvoice
         Load_InvoiceList()
     End Sub
 
-    Private Sub BtnClearSerials_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnClearSerials_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClearSerials.Click
         TxtSerials.Text = vbNullString
     End Sub
 
-    Private Sub TxtEnterSerialNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtEnterSerialNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtEnterSerialNo.KeyUp
         If e.KeyCode = Keys.Enter Then
             ' Serials are stored as one bracketed entry per line. The serial search depends on
             ' these brackets.
@@ -329,7 +329,7 @@ Partial Public Class FrmInvoice
         End If
     End Sub
 
-    Private Sub TxtEnterSerialNo_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub TxtEnterSerialNo_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TxtEnterSerialNo.MouseClick
         TxtEnterSerialNo.Text = vbNullString
     End Sub
 

@@ -52,7 +52,7 @@ Partial Public Class FrmInvoice
         End If
     End Sub
 
-    Private Sub BtnPostInv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnPostInv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPostInv.Click
         ' Only a user whose Restrictions contain "A" can unpost a posted invoice. The handler
         ' exits after the first match.
         For Each RestOp As Char In Settings.Restrictions
@@ -306,7 +306,7 @@ Partial Public Class FrmInvoice
         ChangeToEdit()
     End Sub
 
-    Private Sub TxtEnterSerialNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtEnterSerialNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtEnterSerialNo.KeyDown
         ChangeToEdit()
     End Sub
 
@@ -481,7 +481,7 @@ L0:
     ''' <summary>
     ''' Prepares the message and enables the send button without sending anything.
     ''' </summary>
-    Private Sub BtnEmailCust_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnEmailCust_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEmailCust.Click
         ' The sender box is only overwritten when a user e-mail address is set.
         If Settings.Useremail <> Nothing Then
             TxtFromEmail.Text = Settings.Useremail

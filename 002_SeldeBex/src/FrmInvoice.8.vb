@@ -38,7 +38,7 @@ Partial Public Class FrmInvoice
 
         ' The PDF is built from the shared fields set above, so they must all be assigned before
         ' this call.
-        FrmPrintInv.CreateInvoicePDF()
+        Print1.CreateInvoicePDF()
 
         Dim AttachmentList As System.Net.Mail.Attachment
 
@@ -542,7 +542,7 @@ Partial Public Class FrmInvoice
 
     End Sub
 
-    Private Sub LnkMoreCredit_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LnkMoreCredit_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LnkMoreCredit.LinkClicked
 
         FrmBrowser.MdiParent = FrmMain
 

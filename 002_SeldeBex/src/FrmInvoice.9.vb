@@ -114,7 +114,7 @@ Partial Public Class FrmInvoice
         Settings.Con.Close()
     End Sub
 
-    Private Sub BtnPrintInv_Click(sender As Object, e As System.EventArgs)
+    Private Sub BtnPrintInv_Click(sender As Object, e As System.EventArgs) Handles BtnPrnInv.Click
         ChkBoxPrinted.Checked = True
         ' These values are set on FrmPrintInv itself before the instance is created. CDate throws
         ' if the date text is not a date, since there is no error handler.
@@ -381,11 +381,11 @@ UseCurrentRow:
                         LenStr = CustLine1.ToString.Length()
 x:
 
-                        ' Characters are cut off the end until the text ends with a space, so no
-                        ' part-word is shown: "Blue widget large" becomes "Blue widget ". With no
-                        ' space at all, LenStr reaches zero and nothing is sent to the display.
+                        ' A description that fits is sent whole. A longer one is cut back until it
+                        ' ends with a space, so no part-word is shown. With no space at all, LenStr
+                        ' reaches zero and nothing is sent to the display.
                         Select Case True
-                            Case CustLine1.Length < LenStr
+                            Case Len(DtgInvDetails.Item("Description", DtgInvDetails.CurrentCell.RowIndex - 1).Value) <= 21
                             Case CustLine1.EndsWith(" ")
                                 CustLine1 = Strings.Left(CustLine1.ToString, LenStr)
                             Case Else
@@ -448,7 +448,7 @@ x:
         GetTotals()
     End Sub
 
-    Private Sub BtnItemInfo_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BtnItemInfo_Click(sender As System.Object, e As System.EventArgs) Handles BtnItemInfo.Click
         On Error Resume Next
         ' Id and stock code are read before the permission check. "J" blocks both the item screen
         ' and the new-item screen.
@@ -474,7 +474,7 @@ x:
         DtgInvDetails.Focus()
     End Sub
 
-    Private Sub BtnDelItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BtnDelItem_Click(sender As System.Object, e As System.EventArgs) Handles BtnDelItem.Click
         On Error Resume Next
         If Settings.Restrictions = "" Then
         Else
@@ -516,7 +516,7 @@ x:
         End If
     End Sub
 
-    Private Sub BtnNewItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BtnNewItem_Click(sender As System.Object, e As System.EventArgs) Handles BtnNewItem.Click
         If Settings.Restrictions = "" Then
         Else
             Dim i As Char
@@ -540,12 +540,12 @@ x:
         DtgInvDetails.Focus()
     End Sub
 
-    Private Sub BtnCloseCategory_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BtnCloseCategory_Click(sender As System.Object, e As System.EventArgs) Handles BtnCloseCategory.Click
         PnlCategory.Visible = False
         DtgInvDetails.Focus()
     End Sub
 
-    Private Sub BtnCloseDescription_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BtnCloseDescription_Click(sender As System.Object, e As System.EventArgs) Handles BtnCloseDescription.Click
         PnlDescription.Visible = False
         DtgInvDetails.Focus()
     End Sub

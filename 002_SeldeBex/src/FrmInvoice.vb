@@ -167,10 +167,10 @@ Partial Public Class FrmInvoice
     ''' </summary>
     Private Remaining As Double
     ''' <summary>
-    ''' Paid and PartPaid are per-instance Integers starting at 0. Unlike InvNo, they are not
-    ''' shared.
+    ''' Paid (a currency amount, so a Double) and PartPaid are per-instance and start at 0.
+    ''' Unlike InvNo, they are not shared.
     ''' </summary>
-    Private Paid As Integer
+    Private Paid As Double
     Private PartPaid As Integer
     ''' <summary>
     ''' A Const is compiled into every place that uses it. Changing StatusOpen needs all referencing

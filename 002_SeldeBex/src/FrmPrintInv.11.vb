@@ -180,7 +180,7 @@ Partial Public Class FrmPrintInv
 
                 ' With no contact name, the company name moves down into the contact line at 180
                 ' instead of leaving a gap.
-                If CustName = Nothing Then
+                If CustDelName = Nothing Then
                     e.Graphics.DrawString(CustDelCompName, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, 70, 180)                   'Customer Company Name
                 Else
                     e.Graphics.DrawString(CustDelCompName, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, 70, 160)                   'Customer Company Name

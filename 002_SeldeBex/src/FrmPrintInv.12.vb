@@ -186,7 +186,7 @@ Partial Public Class FrmPrintInv
 
         ' The due date is printed only when the credit limit label differs from zero formatted as
         ' currency in the current culture, and is InvDate plus CreditDays.
-        If FrmInvoice.LblCredLim.Text <> String.Format("{0:c}", 0.0) Then
+        If InvoiceForm.LblCredLim.Text <> String.Format("{0:c}", 0.0) Then
             X = Split(DateDue, ",")(0)
             Y = Split(DateDue, ",")(1)
             PDF.PDFPAGE_TextOut(X / 1.4, Y / 1.4, 0, "Date Due: " & InvDate.AddDays(Settings.CreditDays))

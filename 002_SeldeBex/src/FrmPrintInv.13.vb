@@ -40,14 +40,14 @@ Partial Public Class FrmPrintInv
             End If
         End If
 
-        ' PrintDPF is raised only while CreateInvoicePDF runs. The branch deletes Logo.bmp from
-        ' the current directory and exits before the UPDATE, so a PDF never marks the invoice
-        ' printed.
+        ' PrintDPF is raised only while CreateInvoicePDF runs. The branch deletes the Logo.bmp
+        ' that CreateInvoicePDF wrote to Documents and exits before the UPDATE, so a PDF never
+        ' marks the invoice printed.
         If RadButPDF.Checked = True Then
             PrintDPF = True
             CreateInvoicePDF()
             PrintDPF = False
-            Kill(Environment.CurrentDirectory & "\Logo.bmp")
+            Kill(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\Logo.bmp")
             Me.Close()
             Exit Sub
         End If
@@ -82,7 +82,7 @@ Partial Public Class FrmPrintInv
 
         If RadButRemitt.Checked = True Then
             ' Only the remittance and balance layouts call PaymentInfo before printing.
-            Call FrmInvoice.PaymentInfo()
+            Call InvoiceForm.PaymentInfo()
             PrintDialog1.Document = PrnInvRemitt
             'GetPrinter
             Dim result As DialogResult = PrintDialog1.ShowDialog()
@@ -111,7 +111,7 @@ Partial Public Class FrmPrintInv
         End If
 
         If RadButBalances.Checked = True Then
-            Call FrmInvoice.PaymentInfo()
+            Call InvoiceForm.PaymentInfo()
             PrintDialog1.Document = PrnStdInvBalance
             'GetPrinter
             Dim result As DialogResult = PrintDialog1.ShowDialog()

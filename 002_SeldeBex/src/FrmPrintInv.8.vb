@@ -340,7 +340,7 @@ Partial Public Class FrmPrintInv
 
             ' Underline Remittance Area
             e.Graphics.DrawLine(Pens.Blue, 291, 978, 509, 978)
-            e.Graphics.DrawString("Amount Due: " & String.Format(FrmInvoice.LblAmountDue.Text), New Font("Times New Roman", 12, System.Drawing.FontStyle.Bold), System.Drawing.Brushes.Black, 55, 960)
+            e.Graphics.DrawString("Amount Due: " & String.Format(InvoiceForm.LblAmountDue.Text), New Font("Times New Roman", 12, System.Drawing.FontStyle.Bold), System.Drawing.Brushes.Black, 55, 960)
             e.Graphics.DrawString("Customer Name: " & CustCompName, New Font("Times New Roman", 10, System.Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, 55, 1000)
             e.Graphics.DrawString("Account No: " & CustAccNo, New Font("Times New Roman", 10, System.Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, 55, 1020)
 

@@ -353,15 +353,15 @@ Partial Public Class FrmPrintInv
             e.Graphics.DrawString("Paid on this invoice:", New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 540, 980)
             ' Paid is the invoice total minus the amount still due, e.g. 150 - 40 = 110. Both
             ' texts must convert with CDbl.
-            e.Graphics.DrawString(String.Format("{0:c}", CDbl(FrmInvoice.TxtTotal.Text) - CDbl(FrmInvoice.LblAmountDue.Text)).ToString, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 778, 980, Settings.AlignText)
+            e.Graphics.DrawString(String.Format("{0:c}", CDbl(InvoiceForm.TxtTotal.Text) - CDbl(InvoiceForm.LblAmountDue.Text)).ToString, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 778, 980, Settings.AlignText)
 
             e.Graphics.DrawString("This invoice balance:", New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 540, 1000)
-            e.Graphics.DrawString(FrmInvoice.LblAmountDue.Text, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 778, 1000, Settings.AlignText)
+            e.Graphics.DrawString(InvoiceForm.LblAmountDue.Text, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 778, 1000, Settings.AlignText)
             'line above credit limit
             e.Graphics.DrawLine(Pens.Black, 538, 1019, 778, 1019)
 
             e.Graphics.DrawString("Account credit limit:", New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 540, 1020)
-            e.Graphics.DrawString(FrmInvoice.LblCredLim.Text, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 778, 1020, Settings.AlignText)
+            e.Graphics.DrawString(InvoiceForm.LblCredLim.Text, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 778, 1020, Settings.AlignText)
 
             e.Graphics.DrawString("Total account balance:", New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 540, 1040)
             e.Graphics.DrawString(String.Format("{0:c}", OutStanBalance), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 778, 1040, Settings.AlignText)

@@ -59,7 +59,7 @@ Public Class FrmPrintInvList
         End If
 
         If RadButProdList.Checked = True Then
-            PrintDialog1.Document = PrnInvList
+            PrintDialog1.Document = PrnProdList
 
             If PrinterCount = 1 Then
                 PrintPreviewDialog1.Document = PrnProdList
@@ -396,6 +396,13 @@ Public Class FrmPrintInvList
         Con.Close()
 
         dtGet1.Dispose()
+
+        ' Reset as the invoice list does, so printing from the preview starts again at page one.
+        RowLocation = 320
+        MaxRows = 49
+        PageNo = 0
+        Row = 0
+        ReloadPage = True
     End Sub
 
     Private Sub DTPItemDate_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DTPItemDate.MouseDown
