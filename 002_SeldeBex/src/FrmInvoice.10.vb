@@ -392,8 +392,10 @@ Partial Public Class FrmInvoice
         FrmPOColGuide.Show()
     End Sub
 
+    ' Here and on the Hire/Return tab only a change the user makes (the control has the focus) puts
+    ' the invoice into edit mode: opening an invoice sets these controls too.
     Private Sub CmbBoxBand_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbBoxBand.SelectedIndexChanged
-        ChangeToEdit()
+        If CmbBoxBand.Focused Then ChangeToEdit()
     End Sub
 #End Region
 
@@ -503,15 +505,15 @@ Partial Public Class FrmInvoice
 
     Private Sub ChkBoxHiredOut_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxHiredOut.CheckedChanged
         DTPReturnDate.Enabled = ChkBoxHiredOut.Checked
-        ChangeToEdit()
+        If ChkBoxHiredOut.Focused Then ChangeToEdit()
     End Sub
 
     Private Sub ChkBoxReturned_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxReturned.CheckedChanged
-        ChangeToEdit()
+        If ChkBoxReturned.Focused Then ChangeToEdit()
     End Sub
 
     Private Sub DTPReturnDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DTPReturnDate.TextChanged
-        ChangeToEdit()
+        If DTPReturnDate.Focused Then ChangeToEdit()
     End Sub
 
     Private Sub TxtInvText_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtInvText.KeyDown
