@@ -129,6 +129,13 @@ Public Class InvoiceTests
                    Assert.False(inv.BtnSaveInv.Enabled)
                    Assert.Equal(1, inv.DtgInvoiceList.RowCount)
                    Assert.Equal("£30.60", inv.LblAccBal.Text)
+                   ' Over a credit limit of 20 the balance flashes.
+                   Sql("UPDATE tbContacts SET [Credit Limit]=20")
+                   Invoke(inv, "TxtCustAccno_KeyUp", inv.TxtCustAccno, New KeyEventArgs(Keys.Enter))
+                   Assert.Equal("CREDIT LIMIT REACHED", inv.LblInfo.Text)
+                   Assert.True(inv.TimerCredLim.Enabled)
+                   Invoke(inv, "TimerCredLim_Tick", inv.TimerCredLim, EventArgs.Empty)
+                   Assert.NotEqual(Drawing.Color.Red, inv.LblAccBal.ForeColor)
                End Sub)
     End Sub
 
@@ -166,6 +173,29 @@ Public Class InvoiceTests
                    Assert.Equal(0, Sql("SELECT * FROM tbInvoice").Rows.Count + Sql("SELECT * FROM tbInvoicePart").Rows.Count + Sql("SELECT * FROM tbPayments").Rows.Count)
                    Assert.Equal(10, Value("SELECT [In Stock] FROM tbProdDesc WHERE [Stock Code]='HAM1'"))
                    Assert.Equal(5, Value("SELECT [In Stock] FROM tbProdDesc WHERE [Stock Code]='SAW1'"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DiscountBlankLineSearchAndRepriceByBand()
+        Ui.Run(Sub()
+                   Dim inv = SavedInvoice()
+                   OpenFromList(inv, 0)
+                   OnInputBox("10")
+                   inv.BtnDiscount.PerformClick()
+                   Assert.Equal({"£2.55", "£22.95", "£27.54"}, {inv.TxtDiscount.Text, inv.TxtNetTotal.Text, inv.TxtTotal.Text})
+                   inv.BtnTextSpace.PerformClick()
+                   Assert.Equal("BLANK LINE", inv.DtgInvDetails.Item("Category", 3).Value)
+                   inv.TxtSearchDescription.Text = "saw"
+                   Invoke(inv, "TimerSearch_Tick", inv.TimerSearch, EventArgs.Empty)
+                   Assert.Equal("SAW1", inv.DtgDescription.Item("Stock Code", 0).Value)
+                   ' Band 2 prices for the items; the text lines keep theirs.
+                   inv.CmbBoxBand.SelectedIndex = 1
+                   inv.BtnRefreshRate.PerformClick()
+                   Assert.Equal({9.0, 14.0, 0.0, 0.0}, Enumerable.Range(0, 4).Select(Function(r) CDbl(inv.DtgInvDetails.Item("Sell", r).Value)).ToArray())
+                   inv.BtnSaveInv.PerformClick()
+                   Dim head = Sql("SELECT [Sell], [Inc Sell], [Discount Amount], [Discount Percent], [SellNum] FROM tbInvoice").Rows(0)
+                   Assert.Equal({20.7D, 24.84D, 2.3D, 10.0, 1}, head.ItemArray)
                End Sub)
     End Sub
 

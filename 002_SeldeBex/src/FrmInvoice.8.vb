@@ -599,10 +599,11 @@ Partial Public Class FrmInvoice
             Settings.Cmd = New OleDb.OleDbCommand(Settings.Sql, Settings.Con)
             Settings.Cmd.Parameters.AddWithValue("@StockCode", If(StkCode, String.Empty))
             Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
-            ' If the stock code has no match, LblLueSell keeps the previous row's price, or
-            ' Nothing on the first row.
+            ' A line whose stock code has no item (a text line) keeps its own price.
             If Settings.Reader.Read Then
                 LblLueSell = Settings.Reader("" & Sell & "").ToString
+            Else
+                LblLueSell = DtgInvDetails.Item("Sell", Loc).Value
             End If
 
             ' An empty stock code ends the whole refresh, so every row below it keeps its old
