@@ -133,7 +133,7 @@ Partial Public Class FrmBookKeeping
         On Error Resume Next
         ' In this branch the VAT tab is removed, the settings button is shown, and CAS is set to
         ' False before the settings are read.
-        If Not Country = "United Kingdom (£)" Or Country = "Irish (€)" Then
+        If Not (Country = "United Kingdom (£)" Or Country = "Irish (€)") Then
             LblVATReturnDue.Text = Date.Today : TcReports.TabPages.Remove(TcpVATReturn)
             BtnReportsBKSettings.Visible = True
             CAS = False : Exit Sub
@@ -327,23 +327,20 @@ Partial Public Class FrmBookKeeping
     End Sub
 
     Function IncomePreVAT()
-        ' Turns a rate cell such as "20.0%" into a divisor that strips tax from a gross amount.
-        ' "%" and "." are removed, so "20.0%" becomes 200; at 100 or more it is scaled by 1000,
-        ' giving (200+1000)/1000 = 1.2. "5%" becomes 5, which is under 100, so it is scaled by 100
-        ' and gives 1.05. "Ex" and "Z" count as 0 and give 1, so the whole amount stays net.
-        Dim PreVATcalculation As Object = 1000, tRate As Object = Replace(Replace(DtgExtraIncome("TAXRate", DtgExtraIncome.CurrentCell.RowIndex).Value, "%", ""), ".", "")
+        ' Turns a rate cell such as "20%" into a divisor that strips tax from a gross amount:
+        ' "%" is removed and (20+100)/100 = 1.2; "2.5%" gives 1.025. "Ex" and "Z" count as 0 and
+        ' give 1, so the whole amount stays net.
+        Dim PreVATcalculation As Object = 100, tRate As Object = Replace(DtgExtraIncome("TAXRate", DtgExtraIncome.CurrentCell.RowIndex).Value, "%", "")
         If tRate = "Ex" Or tRate = "Z" Then tRate = 0
-        If tRate < 100 Then PreVATcalculation = 100
         tRate += PreVATcalculation : tRate /= PreVATcalculation
         Return tRate
     End Function
 
     Function ExpensePreVAT()
         ' Same conversion as IncomePreVAT, but it reads the rate cell of the extra expenses grid.
-        ' For example, "17.5%" becomes 175 and gives 1.175.
-        Dim PreVATcalculation As Object = 1000, tRate As Object = Replace(Replace(DtgExtraExpenses("TAXRate", DtgExtraExpenses.CurrentCell.RowIndex).Value, "%", ""), ".", "")
+        ' For example, "17.5%" gives 1.175.
+        Dim PreVATcalculation As Object = 100, tRate As Object = Replace(DtgExtraExpenses("TAXRate", DtgExtraExpenses.CurrentCell.RowIndex).Value, "%", "")
         If tRate = "Ex" Or tRate = "Z" Then tRate = 0
-        If tRate < 100 Then PreVATcalculation = 100
         tRate += PreVATcalculation : tRate /= PreVATcalculation
         Return tRate
     End Function
@@ -395,7 +392,9 @@ Partial Public Class FrmBookKeeping
 
     Private Sub DtgExtraIncome_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DtgExtraIncome.CellValueChanged
         On Error Resume Next
-        If DtgExtraIncome.CurrentCell.ColumnIndex = 2 Then
+        ' The changed cell decides (e.ColumnIndex): the NET and tax cells written here raise this
+        ' event again, and must not start the split over (Mono raises it for each new string).
+        If e.ColumnIndex = 2 Then
             ' NET is Total divided by the rate factor, and tax is the remainder. For example,
             ' 120.00 at 20.0% gives NET 100.00 and tax 20.00. The tax column is the one named by
             ' TaxBand1Name.
@@ -405,7 +404,7 @@ Partial Public Class FrmBookKeeping
 
         ' A change in column 3 recomputes the split the same way and also refreshes the extra
         ' income total. A change in column 2 does not refresh the total.
-        If DtgExtraIncome.CurrentCell.ColumnIndex = 3 Then
+        If e.ColumnIndex = 3 Then
             DtgExtraIncome("NET", DtgExtraIncome.CurrentCell.RowIndex).Value = String.Format("{0:c}", DtgExtraIncome("Total", DtgExtraIncome.CurrentCell.RowIndex).Value / IncomePreVAT())
             DtgExtraIncome(TaxBand1Name, DtgExtraIncome.CurrentCell.RowIndex).Value = String.Format("{0:c}", DtgExtraIncome("Total", DtgExtraIncome.CurrentCell.RowIndex).Value - DtgExtraIncome("NET", DtgExtraIncome.CurrentCell.RowIndex).Value)
             CalculateExtraInTotal()

@@ -7,20 +7,22 @@ Partial Public Class FrmBookKeeping
         ' With On Error Resume Next, any step that fails, such as dividing a blank or non-numeric
         ' amount, is skipped and the next line runs.
         On Error Resume Next
-        If DtgExtraExpenses.CurrentRow.Cells(2).Selected = True Then
-            ' Column 4 is column 3 divided by ExpensePreVAT and column 5 is what remains of column
-            ' 3, so the two add back to column 3 apart from currency rounding. Both are stored as
-            ' currency-formatted strings, not numbers.
-            DtgExtraExpenses.CurrentRow.Cells(4).Value = (String.Format("{0:c}", (DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(3).Value) / ExpensePreVAT))
-            DtgExtraExpenses.CurrentRow.Cells(5).Value = (String.Format("{0:c}", (DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(3).Value - DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(4).Value)))
+        ' The changed cell decides (e.ColumnIndex): the tax and NET cells written here raise this
+        ' event again, and must not start the split over (Mono raises it for each new string).
+        If e.ColumnIndex = 2 Then
+            ' Column 5 (NET) is column 3 divided by ExpensePreVAT and column 4 (tax) is what
+            ' remains of column 3, so the two add back to column 3 apart from currency rounding.
+            ' Both are stored as currency-formatted strings, not numbers.
+            DtgExtraExpenses.CurrentRow.Cells(5).Value = (String.Format("{0:c}", (DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(3).Value) / ExpensePreVAT))
+            DtgExtraExpenses.CurrentRow.Cells(4).Value = (String.Format("{0:c}", (DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(3).Value - DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(5).Value)))
 
         End If
 
         ' Editing column 3 also refreshes the extra expenses total. Editing column 2 only
         ' recomputes the split.
-        If DtgExtraExpenses.CurrentRow.Cells(3).Selected = True Then
-            DtgExtraExpenses.CurrentRow.Cells(4).Value = (String.Format("{0:c}", (DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(3).Value) / ExpensePreVAT))
-            DtgExtraExpenses.CurrentRow.Cells(5).Value = (String.Format("{0:c}", (DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(3).Value - DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(4).Value)))
+        If e.ColumnIndex = 3 Then
+            DtgExtraExpenses.CurrentRow.Cells(5).Value = (String.Format("{0:c}", (DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(3).Value) / ExpensePreVAT))
+            DtgExtraExpenses.CurrentRow.Cells(4).Value = (String.Format("{0:c}", (DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(3).Value - DtgExtraExpenses.Rows(DtgExtraExpenses.CurrentCell.RowIndex).Cells(5).Value)))
             CalculateExtraExTotal()
         End If
     End Sub
@@ -404,6 +406,59 @@ Partial Public Class FrmBookKeeping
         ViewButton.UseColumnTextForButtonValue = True
         ViewButton.Width = 90
         DtgStatement.Columns.Add(ViewButton)
+    End Sub
+
+    ''' <summary>
+    ''' Moves TxtTransAmount from the From account to the To account: both balances are updated and
+    ''' each account gets a statement line whose details start with "TR> " (lines that have no
+    ''' payment details).
+    ''' </summary>
+    Private Sub BtnTransfer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTransfer.Click
+        Dim Amount As Double, Balance As Double, Id As Integer
+
+        If CmbBoxFromAccount.SelectedIndex < 0 Or CmbBoxToAccount.SelectedIndex < 0 Or CmbBoxFromAccount.Text = CmbBoxToAccount.Text Then
+            MsgBox("Please select the two accounts to transfer funds between", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        If Not IsNumeric(TxtTransAmount.Text) OrElse CDbl(TxtTransAmount.Text) <= 0 Then
+            MsgBox("Please enter the amount to transfer", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        Amount = CDbl(TxtTransAmount.Text)
+
+        Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Settings.Database)
+        Con.Open()
+        ' The From account pays out (-1), the To account pays in (+1).
+        For Each Sign As Integer In {-1, 1}
+            Sql = "SELECT [Id], [Balance] FROM [tbAccountNumbers] WHERE [Account Name]=?"
+            Cmd = New OleDbCommand(Sql, Con)
+            Cmd.Parameters.AddWithValue("?", If(Sign < 0, CmbBoxFromAccount.Text, CmbBoxToAccount.Text))
+            Reader = Cmd.ExecuteReader()
+            Reader.Read()
+            Id = Reader("Id")
+            Balance = Reader("Balance") + Sign * Amount
+            Reader.Close()
+
+            Sql = "UPDATE [tbAccountNumbers] SET [Balance]=?, [Date]=? WHERE [Id]=?"
+            Cmd = New OleDbCommand(Sql, Con)
+            Cmd.Parameters.AddWithValue("?", String.Format("{0:c}", Balance))
+            Cmd.Parameters.AddWithValue("?", Date.Today)
+            Cmd.Parameters.AddWithValue("?", Id)
+            Cmd.ExecuteNonQuery()
+
+            Sql = "INSERT INTO [tbAccountStatements] ([AccNoId], [Date], [Details], [" & If(Sign < 0, "Withdraw", "Deposit") & "], [Balance]) VALUES (?,?,?,?,?)"
+            Cmd = New OleDbCommand(Sql, Con)
+            Cmd.Parameters.AddWithValue("?", Id)
+            Cmd.Parameters.AddWithValue("?", Date.Today)
+            Cmd.Parameters.AddWithValue("?", "TR> " & If(Sign < 0, "To " & CmbBoxToAccount.Text, "From " & CmbBoxFromAccount.Text))
+            Cmd.Parameters.AddWithValue("?", String.Format("{0:c}", Amount))
+            Cmd.Parameters.AddWithValue("?", String.Format("{0:c}", Balance))
+            Cmd.ExecuteNonQuery()
+        Next
+        Con.Close()
+        TxtTransAmount.Text = "0"
+        ' The statement on show is reloaded, so the new balance and lines show at once.
+        If CmbBoxStatementAccName.SelectedIndex >= 0 Then CmbBoxStatementAccName_SelectedIndexChanged(Nothing, Nothing)
     End Sub
 
 End Class

@@ -332,7 +332,7 @@ Partial Public Class FrmBookKeeping
         Con.Close()
 
         DtgSalesIncome.Rows.Clear()
-        sql = "SELECT [tbPayments.Id], [Method], [Paydate], [Amount], [InvoiceNumber], [Company Name], [Sell], [Inc Sell] " &
+        FilterIncome = "SELECT [tbPayments.Id], [Method], [Paydate], [Amount], [InvoiceNumber], [Company Name], [Sell], [Inc Sell] " &
                     "FROM [tbPayments], [tbInvoice] " &
                     "WHERE [tbPayments.Contact Type]='CUSTOMER' AND [tbPayments.InvoiceId]=[tbInvoice.Id] AND [Deposited Withdrawn]=0 " &
                     "ORDER BY [InvoiceNumber] DESC"

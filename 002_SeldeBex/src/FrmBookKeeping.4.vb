@@ -176,7 +176,7 @@ Partial Public Class FrmBookKeeping
         DtgPOExpenses.Rows.Clear()
 
         'Create sql statement
-        Sql = "SELECT [tbPayments.Id], [Method], [Paydate], [Amount], [PONumber], [Company Name], [Cost], [Inc Cost] FROM [tbPayments], [tbPO] WHERE [tbPayments.Contact Type]='SUPPLIER' AND [tbPayments.POId]=[tbPO.Id] AND [Deposited Withdrawn]=0 ORDER BY [PONumber] DESC"
+        FilterExpenditure = "SELECT [tbPayments.Id], [Method], [Paydate], [Amount], [PONumber], [Company Name], [Cost], [Inc Cost] FROM [tbPayments], [tbPO] WHERE [tbPayments.Contact Type]='SUPPLIER' AND [tbPayments.POId]=[tbPO.Id] AND [Deposited Withdrawn]=0 ORDER BY [PONumber] DESC"
 
         'Clear totals
         TxtPurchasedExpensesToWithdraw.Text = String.Format("{0:c}", 0.0)

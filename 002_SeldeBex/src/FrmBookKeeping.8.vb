@@ -24,8 +24,8 @@ Partial Public Class FrmBookKeeping
         ' call skips all of that and keeps reading the reader left open by the previous page.
         If ReloadPage = False Then
         Else
-            ' Only PaidTotal is reset here, at the start of each report.
-            PaidTotal = 0
+            ' The totals start again with each report, also when the preview prints it.
+            NetTotal = 0 : TAXTotal = 0 : PaidTotal = 0
 
             Load_CompanyLogo()
             ' Write Company Logo to print

@@ -5,6 +5,9 @@ Partial Public Class FrmBookKeeping
 
     Private Sub DtgPaymentDetails_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DtgPaymentDetails.MouseUp
         On Error Resume Next
+        ' Only a click on a "Delete Payment" button deletes.
+        Dim Hit As DataGridView.HitTestInfo = DtgPaymentDetails.HitTest(e.X, e.Y)
+        If Hit.Type <> DataGridViewHitTestType.Cell OrElse DtgPaymentDetails.Columns(Hit.ColumnIndex).Name <> "DeletePayment" Then Exit Sub
 
         Dim DeletePayment As MsgBoxResult
         DeletePayment = MsgBox("Delete '" & DtgStatement.Item("Details", DtgStatement.CurrentCell.RowIndex).Value & "' payment?", MsgBoxStyle.YesNo)

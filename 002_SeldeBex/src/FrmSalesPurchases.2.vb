@@ -9,7 +9,7 @@ Partial Public Class FrmSalesPurchases
     ''' Hiding keeps this instance, so reopening it does not reload the data. FrmMain.TSBSP is
     ''' unchecked so it matches the hidden form.
     ''' </summary>
-    Private Sub FrmSalesPurchases_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub FrmSalesPurchases_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         'This entire sub closes the form and checks for any MDI forms which remain open
         'When an mdichildform is closed, this code reorders any remaining forms.
@@ -23,7 +23,7 @@ Partial Public Class FrmSalesPurchases
         GC.Collect()
 
     End Sub
-    Private Sub FrmInvoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmInvoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'This is a form version where sales and purchases are combined
 
@@ -101,6 +101,11 @@ Partial Public Class FrmSalesPurchases
         Dim i As Integer = Nothing
         Dim x As String = Nothing
         Dim D As String = Nothing
+
+        ' The chart's year list (designer) ends in 2015; it runs on to the current year.
+        For i = 2016 To Date.Today.Year
+            CmbBoxYear.Items.Add(CStr(i))
+        Next
 
         'Generate The Payment Methods For Payment Choice Dropdown
         CmbBoxInvPaymentMethod.Items.Clear() 'Clear The Items in the dropbox
