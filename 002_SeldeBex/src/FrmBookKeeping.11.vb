@@ -172,7 +172,7 @@ Partial Public Class FrmBookKeeping
         End While
         Con.Close()
 
-        If Not VATRegistered Then
+        If Not CBool(VATRegistered) Then
             LblInfo.ForeColor = Color.Blue
             LblInfo.Text = "Your business is not '" & Replace(TaxBand1Name, ":", "") & " Registered'. You can still use Bookkeeping for your accounts."
             LblVATReturnDue.Text = "Automatic " & Replace(TaxBand1Name, ":", "") & " payment reminders and date updates have been disabled."
