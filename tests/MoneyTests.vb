@@ -127,15 +127,15 @@ Public Class MoneyTests
         Ui.Run(Sub()
                    Open(Function(m) m.TSBBookKeeping)
                    Dim bk = Forms.FrmBookKeeping
-                   ' A report printed first leaves its query behind; the deposit must still reload the payments.
-                   OnPrint()
-                   Click(bk.BtnPrnRecSalesIn)
                    bk.CmbBoxSalesInAccName.SelectedItem = "Current"
                    Assert.Equal(Money(1000), bk.TxtSalesInBalance.Text)
                    Click(bk.BtnShowInvPayments)
                    Assert.Equal("1002", bk.DtgSalesIncome("InvNo", 0).Value)
                    bk.ChkBoxSalesIn.Checked = True
                    Assert.Equal(Money(60), bk.TxtSalesIncomeToDeposit.Text)
+                   ' A report printed meanwhile leaves its query behind; the deposit still reloads the payments.
+                   OnPrint()
+                   Click(bk.BtnPrnRecSalesIn)
                    Click(bk.BtnDepSalesPayments)
                    Assert.Equal(1060D, Value("SELECT [Balance] FROM [tbAccountNumbers] WHERE [Id]=1"))
                    Assert.Equal(True, Value("SELECT [Deposited Withdrawn] FROM [tbPayments] WHERE [InvoiceNumber]=1002"))
