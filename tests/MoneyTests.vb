@@ -208,6 +208,7 @@ Public Class MoneyTests
                    ClickCell(bk, bk.DtgStatement, 6, 0)
                    Assert.Same(bk.TcpPaymentInfo, bk.TcStatement.SelectedTab)
                    Assert.Equal(1002, bk.DtgPaymentDetails("Invoice Number", 0).Value)
+                   Assert.Equal({"Inv No", "Comp / Cust"}, {bk.DtgPaymentDetails.Columns("Invoice Number").HeaderText, bk.DtgPaymentDetails.Columns("Company Name").HeaderText})
                    ' A click anywhere else in the details grid asks nothing and deletes nothing.
                    ClickCell(bk, bk.DtgPaymentDetails, 2, 0)
                    Assert.Empty(Messages.Where(Function(m) m.StartsWith("Delete")))
@@ -324,6 +325,10 @@ Public Class MoneyTests
                                 {sp.LblInvCount.Text, sp.LblInvNet.Text, sp.LblInvGross.Text, sp.LblInvoicesTAXTotal.Text, sp.LblInvCostNet.Text, sp.LblInvCostGross.Text, sp.LblInvNetProfit.Text, sp.LblInvGrossProfit.Text})
                    Assert.Equal({"1", Money(60), "1", Money(40), "POs VAT Cost Total = " & Money(8), Money(48), "1", Money(48)},
                                 {sp.LblInvPaidCount.Text, sp.LblInvPaid.Text, sp.LblPOCount.Text, sp.LblPONet.Text, sp.LblPOTAXTotal.Text, sp.LblPOGross.Text, sp.LblPOPaidCount.Text, sp.LblPOPaid.Text})
+                   ' The payments tab, shown after the search, keeps its column headings.
+                   sp.TcStats.SelectedTab = sp.TCPInvPaid
+                   Pump()
+                   Assert.Equal({"Inv No", "Amount", "c"}, {sp.DtgInvPayments.Columns("InvoiceNumber").HeaderText, sp.DtgInvPayments.Columns("Amount").HeaderText, sp.DtgInvPayments.Columns("Amount").DefaultCellStyle.Format})
                    sp.CmbBoxInvPaymentMethod.SelectedItem = "BACS"
                    sp.CmbBoxPOPaymentMethod.SelectedItem = "BACS"
                    Assert.Equal({"0", Money(0), "1", Money(48)}, {sp.LblInvPaidCount.Text, sp.LblInvPaid.Text, sp.LblPOPaidCount.Text, sp.LblPOPaid.Text})

@@ -190,6 +190,9 @@ Partial Public Class FrmBookKeeping
             ' Statement lines whose details start with "TR> " have no payment details to show.
             If DetailText.Text.StartsWith("TR> ") Then Exit Sub
             LblPaymentDetailsInfo.Text = "Account statement payment details for '" & DtgStatement("Details", DtgStatement.CurrentCell.RowIndex).Value & "' on " & DtgStatement("Date", DtgStatement.CurrentCell.RowIndex).Value & "."
+            ' Switch to the information tab before loading the payment details: the grid makes the
+            ' columns of its data (named below) only once it is shown (Mono).
+            TcStatement.SelectedIndex = 1
 
             ' SALES INCOME
             If DtgStatement("Details", DtgStatement.CurrentCell.RowIndex).Value = "Sales Income" Then
@@ -320,8 +323,6 @@ Partial Public Class FrmBookKeeping
                 DtgPaymentDetails.Columns.Add(BtnDel)
             End If
 
-            ' Switch to the information tab after loading all payment details
-            TcStatement.SelectedIndex = 1
         End If
     End Sub
 #End Region

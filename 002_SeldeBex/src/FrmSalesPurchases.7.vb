@@ -21,12 +21,6 @@ Partial Public Class FrmSalesPurchases
         Dim da As New OleDbDataAdapter(FilterPaymentsBy, Con)
         da.Fill(dt)
         DtgInvSales.DataSource = dt
-        StyleColumn(DtgInvSales, "Invoice Number", "Inv No", 45)
-        StyleColumn(DtgInvSales, "Company Name", "Comp / Cust", 160)
-        StyleColumn(DtgInvSales, "Document Date", " Inv Date", 75)
-        StyleColumn(DtgInvSales, "Sell", "Sell Exc", 65, "c")
-        StyleColumn(DtgInvSales, "Inc Sell", "Sell Inc", 65, "c")
-        DtgInvSales.Columns("Account Number").Visible = False
 
         Sql = "SELECT SUM([Sell]) AS [Net], SUM([Inc Sell]) AS [Gross] FROM [tbInvoice] WHERE [Document Date] BETWEEN ? AND ?"
         Cmd = New OleDbCommand(Sql, Con)
@@ -74,7 +68,6 @@ Partial Public Class FrmSalesPurchases
         If ByMethod <> Nothing Then da.SelectCommand.Parameters.AddWithValue("?", CmbBoxInvPaymentMethod.Text)
         da.Fill(Dt)
         DtgInvPayments.DataSource = Dt
-        StylePaymentColumns(DtgInvPayments, "InvoiceNumber", "Inv No")
 
         TxtInvPaidGross.Text = String.Format("{0:c}", 0.0)
         Cmd = New OleDbCommand(Sql, Con)
@@ -129,12 +122,6 @@ Partial Public Class FrmSalesPurchases
         Dim da As New OleDbDataAdapter(FilterPaymentsBy, Con)
         da.Fill(Dt)
         DtgPOPurchases.DataSource = Dt
-        StyleColumn(DtgPOPurchases, "PO Number", "PO No", 45)
-        StyleColumn(DtgPOPurchases, "Company Name", "Comp / Cust", 160)
-        StyleColumn(DtgPOPurchases, "Document Date", "PO Date", 75)
-        StyleColumn(DtgPOPurchases, "Cost", "Cost Exc", 65, "c")
-        StyleColumn(DtgPOPurchases, "Inc Cost", "Cost Inc", 65, "c")
-        DtgPOPurchases.Columns("Account Number").Visible = False
 
         Cmd = New OleDbCommand(Sql, Con)
         Con.Open()
@@ -173,7 +160,6 @@ Partial Public Class FrmSalesPurchases
         If ByMethod <> Nothing Then da.SelectCommand.Parameters.AddWithValue("?", CmbBoxPOPaymentMethod.Text)
         da.Fill(Dt)
         DtgPOPayments.DataSource = Dt
-        StylePaymentColumns(DtgPOPayments, "PONumber", "PO No")
 
         TxtPOPaidGross.Text = String.Format("{0:c}", 0.0)
         Cmd = New OleDbCommand(Sql, Con)
@@ -187,20 +173,40 @@ Partial Public Class FrmSalesPurchases
         If LblPOPaidCount.Text = "0" Then LblPOPaid.Text = String.Format("{0:c}", 0.0)
     End Sub
 
-    ''' <summary>Header, width and format of one column of a summary grid.</summary>
+    ''' <summary>
+    ''' Headers, widths and formats of the four period grids, set each time a grid has bound its rows:
+    ''' a grid on a tab not yet shown makes its columns afresh when it is first shown (Mono).
+    ''' </summary>
+    Private Sub PeriodGrids_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles DtgInvSales.DataBindingComplete, DtgInvPayments.DataBindingComplete, DtgPOPurchases.DataBindingComplete, DtgPOPayments.DataBindingComplete
+        On Error Resume Next
+        Dim Grid As DataGridView = sender
+        If Grid Is DtgInvSales Or Grid Is DtgPOPurchases Then
+            StyleColumn(Grid, "Invoice Number", "Inv No", 45)
+            StyleColumn(Grid, "PO Number", "PO No", 45)
+            StyleColumn(Grid, "Company Name", "Comp / Cust", 160)
+            StyleColumn(Grid, "Document Date", If(Grid Is DtgInvSales, " Inv Date", "PO Date"), 75)
+            StyleColumn(Grid, "Sell", "Sell Exc", 65, "c")
+            StyleColumn(Grid, "Inc Sell", "Sell Inc", 65, "c")
+            StyleColumn(Grid, "Cost", "Cost Exc", 65, "c")
+            StyleColumn(Grid, "Inc Cost", "Cost Inc", 65, "c")
+            Grid.Columns("Account Number").Visible = False
+        Else
+            StyleColumn(Grid, "InvoiceNumber", "Inv No", 45)
+            StyleColumn(Grid, "PONumber", "PO No", 45)
+            StyleColumn(Grid, "Company Name", "Comp / Cust", 160)
+            StyleColumn(Grid, "Paydate", "Pay Date", 75, "d")
+            StyleColumn(Grid, "Amount", "Amount", 65, "c")
+            StyleColumn(Grid, "Method", "Method", 80)
+            Grid.Columns("ContactId").Visible = False
+        End If
+    End Sub
+
+    ''' <summary>Header, width and format of one column of a period grid (a grid without it is left as it is).</summary>
     Private Sub StyleColumn(ByVal Grid As DataGridView, ByVal Name As String, ByVal Header As String, ByVal Width As Integer, Optional ByVal Format As String = "")
+        If Grid.Columns(Name) Is Nothing Then Exit Sub
         Grid.Columns(Name).HeaderText = Header
         Grid.Columns(Name).Width = Width
         Grid.Columns(Name).DefaultCellStyle.Format = Format
-    End Sub
-
-    Private Sub StylePaymentColumns(ByVal Grid As DataGridView, ByVal NumberColumn As String, ByVal Header As String)
-        StyleColumn(Grid, NumberColumn, Header, 45)
-        StyleColumn(Grid, "Company Name", "Comp / Cust", 160)
-        StyleColumn(Grid, "Paydate", "Pay Date", 75, "d")
-        StyleColumn(Grid, "Amount", "Amount", 65, "c")
-        StyleColumn(Grid, "Method", "Method", 80)
-        Grid.Columns("ContactId").Visible = False
     End Sub
 #End Region
 
