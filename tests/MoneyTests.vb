@@ -414,6 +414,11 @@ Public Class MoneyTests
                    Assert.Equal(Money(20), sp.LblUnpaidCustTax.Text)
                    Click(sp.BtnAccInfo)
                    Assert.Equal("ACM001", Application.OpenForms.OfType(Of SeldeBex.FrmContacts).Single().TxtSearchAccNo.Text)
+                   ' The line's "?" button opens the stock item.
+                   sp.DtgInvDetails.CurrentCell = sp.DtgInvDetails(13, 0)
+                   Invoke(sp, "DtgInvDetails_CellClick", sp.DtgInvDetails, New DataGridViewCellEventArgs(13, 0))
+                   Assert.Equal({"W1", "1"}, {SeldeBex.FrmStock.StockCode, CStr(SeldeBex.FrmStock.ItemIdNo)})
+                   Assert.NotEmpty(Application.OpenForms.OfType(Of SeldeBex.FrmStock))
                    ' A company node shows no invoice.
                    sp.TvUnpaidInv.SelectedNode = root
                    Assert.Equal({0, False}, {sp.DtgInvDetails.Rows.Count, sp.BtnAccInfo.Enabled})
@@ -452,6 +457,10 @@ Public Class MoneyTests
                    Assert.Equal(Money(180), ip.DtgTopCustomers("Total", 0).Value)
                    Click(ip.BtnAccInfo)
                    Assert.Equal("ACM001", Application.OpenForms.OfType(Of SeldeBex.FrmContacts).Single().TxtSearchAccNo.Text)
+                   ip.DtgTopItems.CurrentCell = ip.DtgTopItems(3, 0)
+                   Invoke(ip, "DtgTopItems_CellClick", ip.DtgTopItems, New DataGridViewCellEventArgs(3, 0))
+                   Assert.Equal({"W1", "1"}, {SeldeBex.FrmStock.StockCode, CStr(SeldeBex.FrmStock.ItemIdNo)})
+                   Assert.NotEmpty(Application.OpenForms.OfType(Of SeldeBex.FrmStock))
                End Sub)
     End Sub
 
