@@ -190,8 +190,8 @@ Partial Public Class FrmBookKeeping
             ' Statement lines whose details start with "TR> " have no payment details to show.
             If DetailText.Text.StartsWith("TR> ") Then Exit Sub
             LblPaymentDetailsInfo.Text = "Account statement payment details for '" & DtgStatement("Details", DtgStatement.CurrentCell.RowIndex).Value & "' on " & DtgStatement("Date", DtgStatement.CurrentCell.RowIndex).Value & "."
-            ' Switch to the information tab before loading the payment details: the grid makes the
-            ' columns of its data (named below) only once it is shown (Mono).
+            ' Switch to the information tab before loading the payment details: Mono makes the grid's
+            ' columns afresh when it is first shown, which would drop the column settings below.
             TcStatement.SelectedIndex = 1
 
             ' SALES INCOME
