@@ -24,8 +24,8 @@ Partial Public Class FrmBookKeeping
         ' call skips all of that and keeps reading the reader left open by the previous page.
         If ReloadPage = False Then
         Else
-            ' Only PaidTotal is reset here, at the start of each report.
-            PaidTotal = 0
+            ' The totals start again with each report, also when the preview prints it.
+            NetTotal = 0 : TAXTotal = 0 : PaidTotal = 0
 
             Load_CompanyLogo()
             ' Write Company Logo to print
@@ -190,6 +190,9 @@ Partial Public Class FrmBookKeeping
             ' Statement lines whose details start with "TR> " have no payment details to show.
             If DetailText.Text.StartsWith("TR> ") Then Exit Sub
             LblPaymentDetailsInfo.Text = "Account statement payment details for '" & DtgStatement("Details", DtgStatement.CurrentCell.RowIndex).Value & "' on " & DtgStatement("Date", DtgStatement.CurrentCell.RowIndex).Value & "."
+            ' Switch to the information tab before loading the payment details: Mono makes the grid's
+            ' columns afresh when it is first shown, which would drop the column settings below.
+            TcStatement.SelectedIndex = 1
 
             ' SALES INCOME
             If DtgStatement("Details", DtgStatement.CurrentCell.RowIndex).Value = "Sales Income" Then
@@ -320,8 +323,6 @@ Partial Public Class FrmBookKeeping
                 DtgPaymentDetails.Columns.Add(BtnDel)
             End If
 
-            ' Switch to the information tab after loading all payment details
-            TcStatement.SelectedIndex = 1
         End If
     End Sub
 #End Region
