@@ -396,7 +396,7 @@ Public Class ContactsTests
     End Sub
 
     <Fact>
-    Public Sub PickersHandTheChosenContactToQuotePoRmaAndFault()
+    Public Sub PickersHandTheChosenContactToQuoteInvoicePoRmaAndFault()
         Ui.Run(Sub()
                    StartFresh()
                    Seed()
@@ -441,8 +441,8 @@ Public Class ContactsTests
                    Assert.Equal("Bolt Supplies", fault.TxtAllocTo.Text)
                    Main.TSBInvoice.PerformClick()
                    Dim inv = Forms.FrmInvoice
-                   ' New invoice is still a skeleton in main, so its customer button is pressed through its handler.
-                   Invoke(inv, "BtnCustomers_Click", inv.BtnCustomers, EventArgs.Empty)
+                   inv.BtnNewInv.PerformClick()
+                   inv.BtnCustomers.PerformClick()
                    Pick("ACM001")
                    Assert.Equal("Acme Widgets", inv.TxtCustCompName.Text)
                End Sub)
@@ -477,7 +477,7 @@ Public Class ContactsTests
     End Sub
 
     <Fact>
-    Public Sub NewQuoteAndPOFromTheShownContact()
+    Public Sub NewQuoteInvoiceAndPOFromTheShownContact()
         Ui.Run(Sub()
                    Dim f = OpenContacts()
                    Seed()
@@ -488,6 +488,14 @@ Public Class ContactsTests
                    Assert.Equal("Acme Widgets", quote.TxtCustCompName.Text)
                    Assert.True(quote.BtnSaveQuo.Enabled)
                    Assert.True(f.IsDisposed)
+                   Main.TSBContacts.PerformClick()
+                   f = Forms.FrmContacts
+                   Show(f, "ACM001")
+                   f.BtnNewInv.PerformClick()
+                   Pump()
+                   Dim inv = Application.OpenForms.OfType(Of FrmInvoice)().Last()
+                   Assert.Equal("Acme Widgets", inv.TxtCustCompName.Text)
+                   Assert.True(inv.BtnSaveInv.Enabled)
                    Main.TSBContacts.PerformClick()
                    f = Forms.FrmContacts
                    Show(f, "BOL001")
