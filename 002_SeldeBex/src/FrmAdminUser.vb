@@ -38,7 +38,7 @@ Public Class FrmAdminUser
         DtgUsers.Columns("Email").HeaderText = "Email Address"
         DtgUsers.Columns("EPoS Password").Width = "78"
         DtgUsers.Columns("EPoS Password").HeaderText = "EPoS PW"
-        DtgUsers.Columns("Password").Visible = False
+        DtgUsers.Columns("PassWord").Visible = False
         DtgUsers.Columns("Restrictions").Visible = False
 
         Con.Close()
@@ -292,8 +292,8 @@ Public Class FrmAdminUser
         TxtUserName.Text = DtgUsers.Item("UserName", DtgUsers.CurrentCell.RowIndex).Value.ToString
         TxtFullName.Text = DtgUsers.Item("FullName", DtgUsers.CurrentCell.RowIndex).Value.ToString
         TxtEmail.Text = DtgUsers.Item("Email", DtgUsers.CurrentCell.RowIndex).Value.ToString
-        TxtPassWord1.Text = DtgUsers.Item("Password", DtgUsers.CurrentCell.RowIndex).Value.ToString
-        TxtPassWord2.Text = DtgUsers.Item("Password", DtgUsers.CurrentCell.RowIndex).Value.ToString
+        TxtPassWord1.Text = DtgUsers.Item("PassWord", DtgUsers.CurrentCell.RowIndex).Value.ToString
+        TxtPassWord2.Text = DtgUsers.Item("PassWord", DtgUsers.CurrentCell.RowIndex).Value.ToString
 
         UserRestrictions = DtgUsers.Item("Restrictions", DtgUsers.CurrentCell.RowIndex).Value.ToString
 
@@ -322,7 +322,7 @@ Public Class FrmAdminUser
         Dim Answer As MsgBoxResult
 
         Index = DtgUsers.Rows(DtgUsers.CurrentCell.RowIndex).Index
-        ID = DtgUsers.Item("ID", Index).Value
+        ID = DtgUsers.Item("Id", Index).Value
 
         If DtgUsers.Item("FullName", Index).Value = Nothing Then
             Exit Sub
@@ -387,7 +387,7 @@ Public Class FrmAdminUser
         AL.Add(Nothing)
 
         SB.Append(" WHERE [ID]=?")
-        AL.Add(DtgUsers.Item("ID", Index).Value)
+        AL.Add(DtgUsers.Item("Id", Index).Value)
 
         Sql = SB.ToString
 

@@ -403,7 +403,7 @@ Public Class FrmBookKeepSettings
 
         ' The row comes from the current cell, not from a row selection.
         Dim Index = DtgAccounts.Rows(DtgAccounts.CurrentCell.RowIndex).Index
-        Dim ID = DtgAccounts.Item("ID", Index).Value
+        Dim ID = DtgAccounts.Item("Id", Index).Value
         Dim Mgbox As MsgBoxResult
 
         ' A row without an account name is not deleted.

@@ -49,6 +49,7 @@ Partial Class FrmMain
         Me.TSMIEmailClient = New System.Windows.Forms.ToolStripMenuItem()
         Me.TSMINotepad = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator17 = New System.Windows.Forms.ToolStripSeparator()
+        Me.TSMSendMessage = New System.Windows.Forms.ToolStripMenuItem()
         Me.TSMHelpMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.TSMIECommerce = New System.Windows.Forms.ToolStripMenuItem()
         Me.TSMIGPlus = New System.Windows.Forms.ToolStripMenuItem()
@@ -115,6 +116,7 @@ Partial Class FrmMain
         Me.TimerRegistered = New System.Windows.Forms.Timer(Me.components)
         Me.PBarMain = New System.Windows.Forms.ProgressBar()
         Me.TimerCustInfoClock = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerMain = New System.Windows.Forms.Timer(Me.components)
         Me.MenuStrip1.SuspendLayout()
         Me.ToolStrip1.SuspendLayout()
         Me.StatusStrip1.SuspendLayout()
@@ -284,7 +286,7 @@ Partial Class FrmMain
         '
         'TSMToolsMenu
         '
-        Me.TSMToolsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMICalculator, Me.TSMIEmailClient, Me.TSMINotepad, Me.ToolStripSeparator17})
+        Me.TSMToolsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMICalculator, Me.TSMIEmailClient, Me.TSMINotepad, Me.ToolStripSeparator17, Me.TSMSendMessage})
         Me.TSMToolsMenu.Name = "TSMToolsMenu"
         Me.TSMToolsMenu.Size = New System.Drawing.Size(48, 20)
         Me.TSMToolsMenu.Text = "Tools"
@@ -314,6 +316,12 @@ Partial Class FrmMain
         '
         Me.ToolStripSeparator17.Name = "ToolStripSeparator17"
         Me.ToolStripSeparator17.Size = New System.Drawing.Size(197, 6)
+        '
+        'TSMSendMessage
+        '
+        Me.TSMSendMessage.Name = "TSMSendMessage"
+        Me.TSMSendMessage.Size = New System.Drawing.Size(200, 22)
+        Me.TSMSendMessage.Text = "Send a message"
         '
         'TSMHelpMenu
         '
@@ -783,6 +791,11 @@ Partial Class FrmMain
         Me.TimerRegistered.Enabled = True
         Me.TimerRegistered.Interval = 300000
         '
+        'TimerMain
+        '
+        Me.TimerMain.Enabled = True
+        Me.TimerMain.Interval = 10000
+        '
         'PBarMain
         '
         Me.PBarMain.AccessibleRole = System.Windows.Forms.AccessibleRole.ProgressBar
@@ -918,5 +931,7 @@ Partial Class FrmMain
     Friend WithEvents TSMIECommerce As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TSSLblGPlus As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents TSMIGPlus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMSendMessage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerMain As System.Windows.Forms.Timer
 
 End Class

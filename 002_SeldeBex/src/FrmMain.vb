@@ -728,7 +728,7 @@ Ends:
         MsgBox("There are too many email addresses to load into your default mail client software." & vbCrLf & "All your mail shot customers email address have been copied to the clipborad." & vbCrLf & "You can now paste all the email addresses into the (BCC) address box of any email client you want including" & vbCrLf & "Outlook, Outlook Express, Mozilla Thunderbird 2, Eudora etc.", MsgBoxStyle.Critical)
     End Sub
 
-    Private Sub TSMSendMessage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TSMSendMessage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMSendMessage.Click
         FrmMessaging.LblFromUser.Text = Settings.Username
         FrmMessaging.BtnReply.Visible = False
         FrmMessaging.Show()
@@ -748,7 +748,7 @@ Ends:
         FrmInvoice.LnkNewInvoice1.Visible = False
     End Sub
 
-    Private Sub TimerMain_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerMain_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMain.Tick
         On Error Resume Next
         Dim ToUser As String = Nothing
         Dim FromUser As String = Nothing

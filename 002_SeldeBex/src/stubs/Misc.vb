@@ -1,10 +1,50 @@
-' Stand-ins: ATSMS.GSMModem (GSM modem library) and ConceptCave.WaitCursor (wait-cursor library). SKELETON.
+' Stand-ins for two small outside libraries:
+' - ATSMS.GSMModem (GSM modem / SMS library): Settings only constructs one and calls no member.
+' - ConceptCave.WaitCursor (automatic wait cursor): FrmMain sets ApplicationWaitCursor.Cursor; from
+'   then on that cursor shows while the program works on a click or key press, until it is idle.
 Namespace Global.ATSMS
     Public Class GSMModem
     End Class
 End Namespace
+
 Namespace Global.ConceptCave.WaitCursor
     Public Class ApplicationWaitCursor
+        Implements System.Windows.Forms.IMessageFilter
+
+        Private Shared BusyCursor As System.Windows.Forms.Cursor
+        Private Shared Watcher As ApplicationWaitCursor
+        Private Shared Before As System.Windows.Forms.Cursor
+        Private Shared Busy As Boolean
+
+        ''' <summary>The cursor shown while the application is busy; Nothing shows none.</summary>
         Public Shared Property Cursor As System.Windows.Forms.Cursor
+            Get
+                Return BusyCursor
+            End Get
+            Set(ByVal value As System.Windows.Forms.Cursor)
+                BusyCursor = value
+                If Watcher Is Nothing Then
+                    Watcher = New ApplicationWaitCursor
+                    System.Windows.Forms.Application.AddMessageFilter(Watcher)
+                    AddHandler System.Windows.Forms.Application.Idle, AddressOf Idle
+                End If
+            End Set
+        End Property
+
+        ' Key down, left button down/up, right button down: the work they start runs before the next idle.
+        Private Function PreFilterMessage(ByRef m As System.Windows.Forms.Message) As Boolean Implements System.Windows.Forms.IMessageFilter.PreFilterMessage
+            If BusyCursor IsNot Nothing AndAlso Not Busy AndAlso (m.Msg = &H100 OrElse m.Msg = &H201 OrElse m.Msg = &H202 OrElse m.Msg = &H204) Then
+                Busy = True
+                Before = System.Windows.Forms.Cursor.Current
+                System.Windows.Forms.Cursor.Current = BusyCursor
+            End If
+            Return False
+        End Function
+
+        Private Shared Sub Idle(ByVal sender As Object, ByVal e As System.EventArgs)
+            If Not Busy Then Exit Sub
+            Busy = False
+            System.Windows.Forms.Cursor.Current = Before
+        End Sub
     End Class
 End Namespace
