@@ -147,6 +147,8 @@ Public Class FrmLogin
     If SIUnlockCode = BKUnlockCode Then Exit Sub
     DeleteSettingsLine("Unlock Code = ")
     InsertSettingsLine("Unlock Code = 000000")
+    SIUnlockCode = "000000"
+    SetInstallDate()
   End Sub
 
   Sub Check_DataBase()
