@@ -351,6 +351,7 @@ Public Class StartupTests
         Ui.Run(Sub()
                    StartFresh()
                    Assert.Contains(Main.TSMSendMessage, Main.TSMToolsMenu.DropDownItems.Cast(Of ToolStripItem))
+                   Assert.True(Main.TimerMain.Enabled)
                    Main.TSMSendMessage.PerformClick()
                    Pump()
                    Dim m = Forms.FrmMessaging

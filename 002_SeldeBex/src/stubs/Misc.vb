@@ -1,7 +1,8 @@
 ' Stand-ins for two small outside libraries:
 ' - ATSMS.GSMModem (GSM modem / SMS library): Settings only constructs one and calls no member.
 ' - ConceptCave.WaitCursor (automatic wait cursor): FrmMain sets ApplicationWaitCursor.Cursor; from
-'   then on that cursor shows while the program works on a click or key press, until it is idle.
+'   then on that cursor shows while the program works on a click or key press, until it takes the
+'   next mouse move or key release.
 Namespace Global.ATSMS
     Public Class GSMModem
     End Class
@@ -26,25 +27,22 @@ Namespace Global.ConceptCave.WaitCursor
                 If Watcher Is Nothing Then
                     Watcher = New ApplicationWaitCursor
                     System.Windows.Forms.Application.AddMessageFilter(Watcher)
-                    AddHandler System.Windows.Forms.Application.Idle, AddressOf Idle
                 End If
             End Set
         End Property
 
-        ' Key down, left button down/up, right button down: the work they start runs before the next idle.
+        ' Key down and mouse button messages start work; the next mouse move or key release is only
+        ' taken once that work is done.
         Private Function PreFilterMessage(ByRef m As System.Windows.Forms.Message) As Boolean Implements System.Windows.Forms.IMessageFilter.PreFilterMessage
-            If BusyCursor IsNot Nothing AndAlso Not Busy AndAlso (m.Msg = &H100 OrElse m.Msg = &H201 OrElse m.Msg = &H202 OrElse m.Msg = &H204) Then
+            If Busy AndAlso (m.Msg = &H200 OrElse m.Msg = &H101) Then
+                Busy = False
+                System.Windows.Forms.Cursor.Current = Before
+            ElseIf BusyCursor IsNot Nothing AndAlso Not Busy AndAlso (m.Msg = &H100 OrElse m.Msg = &H201 OrElse m.Msg = &H202 OrElse m.Msg = &H204) Then
                 Busy = True
                 Before = System.Windows.Forms.Cursor.Current
                 System.Windows.Forms.Cursor.Current = BusyCursor
             End If
             Return False
         End Function
-
-        Private Shared Sub Idle(ByVal sender As Object, ByVal e As System.EventArgs)
-            If Not Busy Then Exit Sub
-            Busy = False
-            System.Windows.Forms.Cursor.Current = Before
-        End Sub
     End Class
 End Namespace
