@@ -142,6 +142,10 @@ Partial Public Class FrmStock
         LblSell1Inc.Text = String.Format("{0:c}", 0).ToString
         LblSell2Inc.Text = String.Format("{0:c}", 0).ToString
         LblSell3Inc.Text = String.Format("{0:c}", 0).ToString
+        ' The search boxes are cleared before the filter is applied: clearing a box that held text
+        ' runs its TextChanged search, which would otherwise replace the filtered list.
+        TxtSearchCode.Text = Nothing
+        TxtSearchDesc.Text = Nothing
 
         TvCategories.CollapseAll()
         TvCategories.CollapseAll()
@@ -208,22 +212,19 @@ Partial Public Class FrmStock
         Me.DtgStockList.DataSource = CurrentDataTable
         LblCachedDB.Visible = False
         LblItemCount.Text = DtgStockList.Rows.Count
-        ' Clearing a search box that held text raises its TextChanged handler. That handler
-        ' replaces FilterStockBy and the grid with a search on empty text, which matches every row
-        ' with a non-null value in that column.
-        TxtSearchCode.Text = Nothing
-        TxtSearchDesc.Text = Nothing
     End Sub
 
 #End Region
 
 #Region " Supplier filtering "
 
-    Private Sub CmbBoxSuppliers_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub CmbBoxSuppliers_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CmbBoxSuppliers.MouseUp
         Load_Supplier()
     End Sub
 
-    Private Sub CmbBoxSuppliers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CmbBoxSuppliers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbBoxSuppliers.SelectedIndexChanged
+        TxtSearchCode.Text = Nothing
+        TxtSearchDesc.Text = Nothing
         TvCategories.CollapseAll()
         TvCategories.Refresh()
         ' If none filter then show all products
@@ -250,8 +251,6 @@ Partial Public Class FrmStock
         Me.DtgStockList.DataSource = CurrentDataTable
         LblCachedDB.Visible = False
         LblItemCount.Text = DtgStockList.Rows.Count
-        TxtSearchCode.Text = Nothing
-        TxtSearchDesc.Text = Nothing
     End Sub
 
 #End Region

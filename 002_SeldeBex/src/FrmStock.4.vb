@@ -19,7 +19,7 @@ Partial Public Class FrmStock
     Inherits System.Windows.Forms.Form
 
 #Region "Supplier Change"
-    Private Sub BtnSaveOffset_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BtnSaveOffset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSaveOffset.Click
         Dim StrSql As New StringBuilder
         Dim Query As New ArrayList()
         ' Comparing a String to Nothing in VB is also True for "", so an empty stock code or
@@ -355,7 +355,7 @@ Partial Public Class FrmStock
 #End Region
 
 #Region "PrintStockList"
-    Private Sub BtnPrnStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnPrnStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrnStock.Click
         If Restrictions = "" Then
         Else
             Dim I As Char
@@ -403,7 +403,7 @@ Partial Public Class FrmStock
 #End Region
 
 #Region "Reset Screen"
-    Private Sub BtnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefresh.Click
         DTStockLoaded = "NO"
         DTStock.Clear()
         ' FilterStockBy must be set before Load_Datagrid. Its column names "Cost" and "Stock Code"
@@ -436,7 +436,7 @@ Partial Public Class FrmStock
 #End Region
 
 #Region "Add Categories"
-    Private Sub BtnDeleteCat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnDeleteCat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDeleteCat.Click
         On Error Resume Next
         Dim Answer As MsgBoxResult = MsgBox("Delete Category " & TvCategories.SelectedNode.FullPath & "?", MsgBoxStyle.YesNo)
         If Answer = MsgBoxResult.No Then
@@ -456,7 +456,7 @@ Partial Public Class FrmStock
         End If
     End Sub
 
-    Private Sub TxtAddCategory_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtAddCategory_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtAddCategory.KeyUp
         ' This local Con hides the shared Con field, while Cmd is still the shared field.
         Dim Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
 
@@ -486,7 +486,7 @@ Partial Public Class FrmStock
 #End Region
 
 #Region "New Item"
-    Private Sub BtnNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNewItem.Click
         ResetButtonsToSave()
         ClearItemInfo()
         Call EnableEdit()
@@ -503,7 +503,7 @@ Partial Public Class FrmStock
 #End Region
 
 #Region "Cancel"
-    Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
         ResetButtonsToNew()
         If TxtStockCode.Text = Nothing Then
             ClearItemInfo()
@@ -542,12 +542,12 @@ Partial Public Class FrmStock
 #End Region
 
 #Region "Add/Delete Buttons"
-    Private Sub BtnAddCat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnAddCat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddCat.Click
         Dim NewCat As FrmAddCategory = New FrmAddCategory
         NewCat.Show()
     End Sub
 
-    Private Sub BtnAddMan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnAddMan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddMan.Click
         Dim NewMan As FrmAddManufacturer = New FrmAddManufacturer
         NewMan.Show()
     End Sub
@@ -562,6 +562,7 @@ Partial Public Class FrmStock
         ' If either box is cancelled, InputBox returns "". An empty find string leaves the text as
         ' it was, and an empty replacement deletes every match.
         RTBItemSpecs.Text = Replace(RTBItemSpecs.Text, Txt2BFind, ReplaceText).ToString
+        ResetButtonsToSave()
     End Sub
 #End Region
 
@@ -569,7 +570,7 @@ Partial Public Class FrmStock
     ''' <summary>
     ''' Any mouse press on this box switches the buttons into save mode.
     ''' </summary>
-    Private Sub CmbBoxWeight_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub CmbBoxWeight_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TxtWeight.MouseDown
         ResetButtonsToSave()
     End Sub
 #End Region

@@ -12,7 +12,7 @@ Partial Public Class FrmStock
     ''' fails or another tab is chosen. Tab 2 loads statistics, tab 3 linked items and tab 4 the
     ''' barcode.
     ''' </summary>
-    Private Sub TcStock_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TcStock_Click(sender As System.Object, e As System.EventArgs) Handles TcStock.Click
 
         If TxtStockCode.Text = vbNullString Then
             Exit Sub
@@ -112,6 +112,7 @@ Partial Public Class FrmStock
         ' This replaces the whole note rather than inserting at the caret. If the clipboard holds
         ' no text, CStr turns Nothing into an empty note.
         RTBItemSpecs.Text = CStr(ClipDataFmt.GetData(DataFormats.Text))
+        ResetButtonsToSave()
     End Sub
 
     ''' <summary>
@@ -120,14 +121,15 @@ Partial Public Class FrmStock
     Private Sub RTBItemSpecs_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles RTBItemSpecs.MouseDown
         Dim ClipDataFmt As IDataObject
         ClipDataFmt = Clipboard.GetDataObject
-        If ClipDataFmt.GetData(DataFormats.Text) Is Nothing Then
+        ' Mono gives no data object at all while the clipboard is empty.
+        If ClipDataFmt Is Nothing OrElse ClipDataFmt.GetData(DataFormats.Text) Is Nothing Then
             TSMIPaste.Enabled = False
         Else
             TSMIPaste.Enabled = True
         End If
     End Sub
 
-    Private Sub TxtSell1Inc_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub TxtSell1Inc_TextChanged(sender As System.Object, e As System.EventArgs) Handles TxtSell1Inc.TextChanged
 
     End Sub
 End Class

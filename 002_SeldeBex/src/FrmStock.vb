@@ -142,7 +142,7 @@ Partial Public Class FrmStock
 #End Region
 #Region "Variables"
     Private Length As Integer
-    Private BrowsePos As String
+    Private BrowsePos As String = "False"
     Private InsertLink As String
     Private LinkNumber As Integer
     Private LinkItemIdNo As Integer
