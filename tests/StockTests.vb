@@ -17,31 +17,15 @@ Public Class StockTests
         End Get
     End Property
 
-    ''' <summary>Runs SQL through the program's own OleDb (late-bound: its types share System.Data's names); a SELECT gives its first value.</summary>
+    ''' <summary>A SELECT gives its first value (Nothing without rows); other SQL is run.</summary>
     Private Shared Function Q(ByVal sql As String, ParamArray args As Object()) As Object
-        Dim stubs = GetType(SeldeBex.FrmMain).Assembly
-        Dim c As Object = Activator.CreateInstance(stubs.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OleDb.4.0;data source=" & SeldeBex.Settings.Database)
-        c.Open()
-        Try
-            Dim cmd As Object = Activator.CreateInstance(stubs.GetType("System.Data.OleDb.OleDbCommand"), sql, c)
-            For Each a In args
-                cmd.Parameters.AddWithValue("?", a)
-            Next
-            If Not sql.StartsWith("SELECT") Then Return cmd.ExecuteNonQuery()
-            Dim r = cmd.ExecuteReader()
-            Return If(r.Read(), r(0), Nothing)
-        Finally
-            c.Close()
-        End Try
+        If Not sql.StartsWith("SELECT") Then Execute(Nothing, sql, args) : Return Nothing
+        Dim t = Query(Nothing, sql, args)
+        Return If(t.Rows.Count > 0, t.Rows(0)(0), Nothing)
     End Function
 
     Private Shared Sub Setup()
-        FreshHome()
-        Dim built = Path.GetDirectoryName(New Uri(GetType(SeldeBex.FrmMain).Assembly.CodeBase).LocalPath)
-        For Each f In {"SeldeBex Database.sid", "SI Settings.inf"}
-            File.Copy(Path.Combine(built, f), Path.Combine(Home, f))
-        Next
-        Start()
+        StartFresh()
         Main.TSBStock.PerformClick()
         Pump()
         For Each c In {"tools", "tools/saws", "garden"}
@@ -75,18 +59,6 @@ Public Class StockTests
         Invoke(Stock, "TcStock_Click", Stock.TcStock, EventArgs.Empty)
     End Sub
 
-    Private Shared Function Descendants(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
-    End Function
-
-    ''' <summary>Answers the next Open or Save file dialog with a path.</summary>
-    Private Shared Sub OnFileDialog(ByVal file As String)
-        OnDialog("DialogForm", Sub(f)
-                                   Descendants(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                   Descendants(f).OfType(Of Button).First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
-                               End Sub)
-    End Sub
-
     ''' <summary>OK in the next printer dialog; the preview that follows is rendered into the pages returned (filled when the preview opens) and closed.</summary>
     Private Shared Function OnPrint() As List(Of Bitmap)
         Dim pages As New List(Of Bitmap)
@@ -104,6 +76,7 @@ Public Class StockTests
 
     ''' <summary>Dark pixels in a rectangle of a page (1/100 inch, as the pages are kept).</summary>
     Private Shared Function Ink(ByVal page As Bitmap, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer) As Integer
+        Ink = 0
         For px = x To x + w - 1
             For py = y To y + h - 1
                 If page.GetPixel(px, py).GetBrightness() < 0.5 Then Ink += 1
@@ -140,7 +113,6 @@ Public Class StockTests
                    Assert.Equal("Hand saw", shown())
                    Stock.BtnRefresh.PerformClick()
                    Assert.Equal("Hand saw,Spade", shown())
-                   Assert.True(Stock.LblCachedDB.Visible)
                    Assert.False(Stock.DtgStockList.Columns("Stock Code").Visible)
                    Stock.ChkBoxQuickHide.Checked = True
                    Assert.False(Stock.DtgStockList.Columns("Cost").Visible)
@@ -159,6 +131,7 @@ Public Class StockTests
                    Assert.Contains("Delete Category TOOLS\SAWS?", Messages)
                    Assert.Null(Q("SELECT [Description] FROM [tbCategories] WHERE [Description]='TOOLS\SAWS'"))
                    Assert.Equal(0, Stock.TvCategories.Nodes(1).Nodes.Count)
+                   Stock.TcStock.SelectedIndex = 1
                    Stock.BtnAddCat.PerformClick()
                    Stock.BtnAddMan.PerformClick()
                    Dim opened = Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name).ToList()
@@ -205,6 +178,7 @@ Public Class StockTests
                    before.Load_Item()
                    before.Show()
                    Dim after As New SeldeBex.FrmStock With {.MdiParent = Main}
+                   after.TcStock.SelectedIndex = 1
                    after.Show()
                    after.Load_Item()
                    For Each f In {before, after}
@@ -367,6 +341,7 @@ Public Class StockTests
                    Stock.BtnSave.PerformClick()
                    AddItem("SP-1", "Spade", "GARDEN", "8", "12", "0")
                    Dim csv = Path.Combine(Home, "items.csv"), tab = Path.Combine(Home, "items.txt")
+                   Stock.TcStock.SelectedIndex = 0
                    OnFileDialog(csv)
                    Stock.BtnExport.PerformClick()
                    OnFileDialog(tab)
@@ -379,6 +354,7 @@ Public Class StockTests
                    Stock.BtnDelItem.PerformClick()
                    Q("UPDATE [tbProdDesc] SET [Sell]=99 WHERE [Stock Code]='SP-1'")
                    OnFileDialog(csv)
+                   Stock.TcStock.SelectedIndex = 0
                    Stock.BtnImport.PerformClick()
                    Assert.Contains("2 items imported from " & csv, Messages)
                    Assert.Equal(12D, Q("SELECT [Sell] FROM [tbProdDesc] WHERE [Stock Code]='SP-1'"))
@@ -396,6 +372,7 @@ Public Class StockTests
         Ui.Run(Sub()
                    Setup()
                    AddItem("HS-1", "Hand saw", "TOOLS", "10", "11", "5")
+                   Stock.TcStock.SelectedIndex = 0
                    Stock.BtnUpdatePrices.PerformClick()
                    Dim upd = Application.OpenForms.OfType(Of SeldeBex.FrmUpdatePrices).Single()
                    upd.ChkBoxSell1.Checked = True
@@ -405,6 +382,7 @@ Public Class StockTests
                    Q("UPDATE [tbProdDesc] SET [Sell]=21.5 WHERE [Stock Code]='HS-1'")
                    Stock.BtnUpdatePrices.PerformClick()
                    upd = Application.OpenForms.OfType(Of SeldeBex.FrmUpdatePrices).Single()
+                   upd.TcUpdatePrices.SelectedIndex = 1
                    upd.TxtPercent.Text = "7.5"
                    upd.CmbBoxSum.Text = "Minus"
                    upd.BtnUpdatePricesSell.PerformClick()

@@ -156,7 +156,7 @@ Public Class FrmMain
     ''' TSBInfoPanel.
     ''' </summary>
     Public Sub Current_ActiveMdiChild()
-        Dim currentform As Form = ActiveForm.ActiveMdiChild
+        Dim currentform As Form = ActiveMdiChild
         If currentform Is Nothing Then
             Exit Sub
         Else

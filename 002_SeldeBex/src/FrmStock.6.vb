@@ -408,10 +408,10 @@ Partial Public Class FrmStock
             ProdPic.Save(Png, Imaging.ImageFormat.Png)
             RunSql("INSERT INTO [tbProdPics] ([ProdDesc_Id], [Picture]) VALUES (?, ?)", ProdId, Convert.ToBase64String(Png.ToArray))
         End If
+        ' Shown again as stored.
         ItemIdNo = ProdId
         StockCode = TxtStockCode.Text
-        TxtStockCode.Enabled = False
-        ResetButtonsToNew()
+        Load_Item()
         RefreshItems()
     End Sub
 
@@ -710,9 +710,9 @@ Partial Public Class FrmStock
         Dim Lines(,) As String = {{"Item code:", TxtStockCode.Text}, {"Description:", TxtItemDesc.Text}, {"Category:", CmbBoxCat.Text},
                                   {"Manufacturer:", CmbBoxMan.Text}, {"Barcode:", TxtBarcode.Text}, {"Location:", TxtLocation.Text},
                                   {"Weight:", TxtWeight.Text & " " & LblWeightType.Text}, {"In stock:", TxtInStock.Text},
-                                  {LblBand1.Text & ":", TxtSell1.Text & "  (" & TxtSell1Inc.Text & " inc " & TaxBand1Name & ")"},
-                                  {LblBand2.Text & ":", TxtSell2.Text & "  (" & TxtSell2Inc.Text & " inc " & TaxBand1Name & ")"},
-                                  {LblBand3.Text & ":", TxtSell3.Text & "  (" & TxtSell3Inc.Text & " inc " & TaxBand1Name & ")"}}
+                                  {LblBand1.Text & ":", String.Format("{0:c}  ({1:c} inc {2})", Num(TxtSell1.Text), Num(TxtSell1Inc.Text), TaxBand1Name)},
+                                  {LblBand2.Text & ":", String.Format("{0:c}  ({1:c} inc {2})", Num(TxtSell2.Text), Num(TxtSell2Inc.Text), TaxBand1Name)},
+                                  {LblBand3.Text & ":", String.Format("{0:c}  ({1:c} inc {2})", Num(TxtSell3.Text), Num(TxtSell3Inc.Text), TaxBand1Name)}}
         For i As Integer = 0 To Lines.GetUpperBound(0)
             e.Graphics.DrawString(Lines(i, 0), Bold, Brushes.Black, 15, Y)
             e.Graphics.DrawString(Lines(i, 1), Plain, Brushes.Black, 170, Y)

@@ -136,23 +136,14 @@ Public Class FrmUpdatePrices
 
     ' if previous VAT amount is 0 then use TB setting else use calculated amount
     Function PreVAT()
-        ' Builds 1 + rate/100 from the rate text by dropping its decimal point. "20" becomes 20,
-        ' which is under 100, so (20+100)/100 = 1.2. "17.5" becomes 175, so (175+1000)/1000 =
-        ' 1.175.
-        Dim xPreVATAmount As Object = 1000
+        ' 1 + rate/100: "20" gives 1.2, "17.5" gives 1.175, "7.5" gives 1.075 and "8.25" gives 1.0825.
         Dim PASplit As Object
         If PreviousVATAmount = 0 Then
-            PASplit = Replace(TxtPercent.Text, ".", "")
+            PASplit = TxtPercent.Text
         Else
-            PASplit = Replace(PreviousVATAmount, ".", "")
+            PASplit = PreviousVATAmount
         End If
-        ' PASplit holds text here, and this comparison and the sums below convert it to a number.
-        If PASplit < 100 Then
-            xPreVATAmount = 100
-        End If
-        PASplit = PASplit + xPreVATAmount
-        PASplit = PASplit / xPreVATAmount
-        Return PASplit
+        Return 1 + PASplit / 100
     End Function
 
     ''' <summary>
