@@ -17,6 +17,16 @@ Public Class StockTests
         End Get
     End Property
 
+    ''' <summary>
+    ''' The files the tests pick in file dialogs, kept out of the home folder: a file dialog left
+    ''' from an earlier test can hang Mono's next one when FreshHome empties the folder it showed.
+    ''' </summary>
+    Private Shared ReadOnly Property Files As String
+        Get
+            Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "stock-test-files")).FullName
+        End Get
+    End Property
+
     ''' <summary>A SELECT gives its first value (Nothing without rows); other SQL is run.</summary>
     Private Shared Function Q(ByVal sql As String, ParamArray args As Object()) As Object
         If Not sql.StartsWith("SELECT") Then Execute(Nothing, sql, args) : Return Nothing
@@ -144,7 +154,7 @@ Public Class StockTests
     Public Sub ItemSaveLoadUpdateAndDelete()
         Ui.Run(Sub()
                    Setup()
-                   Dim pic = Path.Combine(Home, "saw.png")
+                   Dim pic = Path.Combine(Files, "saw.png")
                    Using b As New Bitmap(40, 20)
                        b.SetPixel(3, 3, Color.Red)
                        b.Save(pic, Imaging.ImageFormat.Png)
@@ -322,6 +332,13 @@ Public Class StockTests
                    Assert.Equal(2, pages.Count)
                    Assert.True(Ink(pages(1), 10, 20, 800, 40) > 100)
 
+                   Stock.BtnPrnStock.PerformClick()
+                   print = Application.OpenForms.OfType(Of SeldeBex.FrmPrintStock).Single()
+                   print.RadButStkVal.Checked = True
+                   pages = OnPrint()
+                   print.BtnPrint.PerformClick()
+                   Assert.Equal(2, pages.Count)
+
                    SeldeBex.Settings.Restrictions = "G"
                    Stock.BtnPrnStock.PerformClick()
                    print = Application.OpenForms.OfType(Of SeldeBex.FrmPrintStock).Single()
@@ -340,7 +357,7 @@ Public Class StockTests
                    Invoke(Stock, "Item_Edited", Stock.RTBItemSpecs, New KeyEventArgs(Keys.A))
                    Stock.BtnSave.PerformClick()
                    AddItem("SP-1", "Spade", "GARDEN", "8", "12", "0")
-                   Dim csv = Path.Combine(Home, "items.csv"), tab = Path.Combine(Home, "items.txt")
+                   Dim csv = Path.Combine(Files, "items.csv"), tab = Path.Combine(Files, "items.txt")
                    Stock.TcStock.SelectedIndex = 0
                    OnFileDialog(csv)
                    Stock.BtnExport.PerformClick()
