@@ -38,7 +38,7 @@ Partial Public Class FrmInvoice
 
         ' The PDF is built from the shared fields set above, so they must all be assigned before
         ' this call.
-        FrmPrintInv.CreateInvoicePDF()
+        Print1.CreateInvoicePDF()
 
         Dim AttachmentList As System.Net.Mail.Attachment
 
@@ -542,7 +542,7 @@ Partial Public Class FrmInvoice
 
     End Sub
 
-    Private Sub LnkMoreCredit_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LnkMoreCredit_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LnkMoreCredit.LinkClicked
 
         FrmBrowser.MdiParent = FrmMain
 
@@ -599,10 +599,11 @@ Partial Public Class FrmInvoice
             Settings.Cmd = New OleDb.OleDbCommand(Settings.Sql, Settings.Con)
             Settings.Cmd.Parameters.AddWithValue("@StockCode", If(StkCode, String.Empty))
             Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
-            ' If the stock code has no match, LblLueSell keeps the previous row's price, or
-            ' Nothing on the first row.
+            ' A line whose stock code has no item (a text line) keeps its own price.
             If Settings.Reader.Read Then
                 LblLueSell = Settings.Reader("" & Sell & "").ToString
+            Else
+                LblLueSell = DtgInvDetails.Item("Sell", Loc).Value
             End If
 
             ' An empty stock code ends the whole refresh, so every row below it keeps its old
