@@ -228,25 +228,16 @@ Partial Public Class FrmStock
     End Sub
 
     ''' <summary>
-    ''' Builds the tree from tbCategories ("MAIN\SUB", sorted, so a sub category follows its main
-    ''' one) as Load_TVcategory does on the invoice, PO and fault screens, and fills the Category box.
+    ''' Builds the tree as the fault and RMA screens do (FrmFaults.Load_TVcategory) and fills the
+    ''' Category box from tbCategories.
     ''' </summary>
     Public Sub Load_TreeView()
-        Dim Parts() As String
         Dim Cat As String = CmbBoxCat.Text
-        TvCategories.Nodes.Clear()
+        FrmFaults.Load_TVcategory(TvCategories)
         CmbBoxCat.Items.Clear()
         ReadRows("SELECT [Description] FROM [tbCategories] ORDER BY [Description] Asc")
         While Reader.Read
             CmbBoxCat.Items.Add(Reader.Item("Description").ToString)
-            Parts = Split(Reader.Item("Description").ToString, "\")
-            If UBound(Parts) < 1 OrElse Parts(1) = "" Then
-                TvCategories.Nodes.Add(Parts(0))
-            ElseIf TvCategories.Nodes.Count > 0 AndAlso TvCategories.Nodes(TvCategories.Nodes.Count - 1).Text = Parts(0) Then
-                TvCategories.Nodes(TvCategories.Nodes.Count - 1).Nodes.Add(Parts(1))
-            Else
-                TvCategories.Nodes.Add(Parts(0)).Nodes.Add(Parts(1))
-            End If
         End While
         Reader.Close()
         CmbBoxCat.Text = Cat
