@@ -18,26 +18,6 @@ Public Class ContactsTests
         Return If(rows.Count = 0, Nothing, rows(0)(0))
     End Function
 
-    ' Without a window manager nothing sets the X root's _NET_ACTIVE_WINDOW, so Form.ActiveForm
-    ' (which FrmMain.Current_ActiveMdiChild reads) stays Nothing; this sets it to the main window.
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XDefaultRootWindow(ByVal display As IntPtr) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XInternAtom(ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XChangeProperty(ByVal display As IntPtr, ByVal window As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal count As Integer) As Integer
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XFlush(ByVal display As IntPtr) As Integer
-    End Function
-
-    Private Shared Sub ActivateMain()
-        Dim d = XOpenDisplay(IntPtr.Zero), h = Main.Handle
-        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), XInternAtom(d, "WINDOW", False), 32, 0, h, 1)
-        XFlush(d)
-        Pump()
-    End Sub
-
     ''' <summary>A fresh start (StartFresh), logged in as ADMIN, and the contacts screen from the toolbar.</summary>
     Private Shared Function OpenContacts() As FrmContacts
         Return OpenContacts(Nothing)
@@ -52,7 +32,6 @@ Public Class ContactsTests
             Db.Execute(Path.Combine(Home, "SeldeBex Database.sid"), "UPDATE [tbHouseKeeping] SET " & house, values)
             Start()
         End If
-        ActivateMain()
         Main.TSBContacts.PerformClick()
         Pump()
         Return Forms.FrmContacts
@@ -266,7 +245,6 @@ Public Class ContactsTests
     Public Sub StockCategoriesAndManufacturersAreAddedAndDeleted()
         Ui.Run(Sub()
                    StartFresh()
-                   ActivateMain()
                    Main.TSBStock.PerformClick()
                    Dim stock = Forms.FrmStock
                    ' The stock screen's openers (their buttons are the stock screen's to join).
@@ -400,7 +378,6 @@ Public Class ContactsTests
         Ui.Run(Sub()
                    StartFresh()
                    Seed()
-                   ActivateMain()
                    Main.TSBQuote.PerformClick()
                    Dim q = Forms.FrmQuote
                    q.BtnNewQuo.PerformClick()
@@ -453,7 +430,6 @@ Public Class ContactsTests
         Ui.Run(Sub()
                    StartFresh()
                    Seed()
-                   ActivateMain()
                    Main.TSBQuote.PerformClick()
                    Dim q = Forms.FrmQuote
                    q.BtnNewQuo.PerformClick()
@@ -549,20 +525,7 @@ Public Class ContactsTests
 
     <Fact>
     Public Sub PostcodeTabFillsTheCustomersAddressFromTheLookupServer()
-        ' The stand-in lookup server on a free port, named to the client by the appSettings key it
-        ' reads (under Mono the proxy's cached appSettings collection gets the key, as in QuoteTests).
-        Dim free As New TcpListener(IPAddress.Loopback, 0)
-        free.Start()
-        Dim port = CType(free.LocalEndpoint, IPEndPoint).Port
-        free.Stop()
-        Dim built = Path.GetDirectoryName(New Uri(GetType(FrmMain).Assembly.CodeBase).LocalPath)
-        Dim exe = Path.Combine(built, "..", "..", "..", "..", "002_SeldeBex", "src", "stubs", "PostcodeServer", "bin", "Debug", "net48", "PostcodeServer.exe")
-        Using server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            server.StandardOutput.ReadLine()
-            Activator.CreateInstance(Type.GetType("WebServiceExample.PostcodeWebService.WebService, WebServiceExamplePostcodeWebServ"))
-            Dim app = CType(Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetProperty("AppSettings").GetValue(Nothing), Specialized.NameValueCollection)
-            GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(app, False)
-            app.Set("PostcodeWebServiceUrl", "http://127.0.0.1:" & port & "/WebService.asmx")
+        Using server = StartPostcodeServer()
             Try
                 Ui.Run(Sub()
                            Dim f = OpenContacts("[Country]=?", "United Kingdom (£)")

@@ -73,11 +73,30 @@ Public Module Ui
     ''' <summary>The next Open/Save file dialog gets fileName typed in and its Open/Save button pressed; Nothing cancels it.</summary>
     Public Sub OnFileDialog(ByVal fileName As String)
         OnDialog("DialogForm", Sub(f)
+                                   For i = 1 To 3
+                                       StopThumbnails(f)
+                                       Pump()
+                                   Next
                                    Dim buttons = f.Controls.OfType(Of Button)()
                                    If fileName Is Nothing Then buttons.First(Function(b) b.Text = "Cancel").PerformClick() : Exit Sub
                                    f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
                                    buttons.First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
                                End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's file view makes the pictures' thumbnails on a thread that holds a lock while it calls
+    ''' into this one, and closing the dialog waits for that lock: a dialog closed at once (as no
+    ''' user does) hangs. The thumbnails are stopped first and their last call is let through.
+    ''' </summary>
+    Private Sub StopThumbnails(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            If c.GetType().Name = "MWFFileView" Then
+                Dim creator = c.GetType().GetField("thumbCreator", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(c)
+                If creator IsNot Nothing Then creator.GetType().GetField("stopped", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(creator, True)
+            End If
+            StopThumbnails(c)
+        Next
     End Sub
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
@@ -227,5 +246,67 @@ Public Module Db
         cmd.ExecuteNonQuery()
         cmd.Connection.Close()
     End Sub
+
+End Module
+
+''' <summary>The programs and servers the jobs talk to, started on this machine for a test.</summary>
+Public Module Peers
+
+    ''' <summary>A one-message SMTP listener on a free local port; the task gives the message as sent.</summary>
+    Public Function SmtpOnce(ByRef port As Integer) As Tasks.Task(Of String)
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
+        Return Tasks.Task.Run(Function()
+                                  Dim data As New Text.StringBuilder, inData = False
+                                  Using client = listener.AcceptTcpClient(), stream = client.GetStream(), r As New StreamReader(stream), w As New StreamWriter(stream) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                      w.WriteLine("220 test")
+                                      Do
+                                          Dim line = r.ReadLine()
+                                          If line Is Nothing Then Exit Do
+                                          If inData Then
+                                              If line = "." Then inData = False : w.WriteLine("250 ok") Else data.AppendLine(line)
+                                          ElseIf line.StartsWith("DATA") Then
+                                              inData = True : w.WriteLine("354 go")
+                                          ElseIf line.StartsWith("QUIT") Then
+                                              w.WriteLine("221 bye") : Exit Do
+                                          Else
+                                              w.WriteLine("250 ok")
+                                          End If
+                                      Loop
+                                  End Using
+                                  listener.Stop()
+                                  Return data.ToString()
+                              End Function)
+    End Function
+
+    ''' <summary>The text of a PDF as pdftotext gives it (mode "-layout", or "-bbox" for word boxes).</summary>
+    Public Function PdfText(ByVal pdf As String, Optional ByVal mode As String = "-layout") As String
+        Dim p = Process.Start(New ProcessStartInfo("pdftotext", mode & " """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return text
+    End Function
+
+    ''' <summary>
+    ''' The stand-in postcode lookup server on a free port, named to the proxy by the appSettings key
+    ''' it reads. Under Mono the proxy's base constructor switches to the web configuration system,
+    ''' whose (cached) appSettings collection gets the key here. The caller kills the process.
+    ''' </summary>
+    Public Function StartPostcodeServer() As Process
+        Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        free.Start()
+        Dim port = CType(free.LocalEndpoint, Net.IPEndPoint).Port
+        free.Stop()
+        Dim built = Path.GetDirectoryName(New Uri(GetType(SeldeBex.FrmMain).Assembly.CodeBase).LocalPath)
+        Dim exe = Path.Combine(built, "..", "..", "..", "..", "002_SeldeBex", "src", "stubs", "PostcodeServer", "bin", "Debug", "net48", "PostcodeServer.exe")
+        Dim server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        server.StandardOutput.ReadLine()
+        Activator.CreateInstance(Type.GetType("WebServiceExample.PostcodeWebService.WebService, WebServiceExamplePostcodeWebServ"))
+        Dim app = CType(Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetProperty("AppSettings").GetValue(Nothing), Specialized.NameValueCollection)
+        GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(app, False)
+        app.Set("PostcodeWebServiceUrl", "http://127.0.0.1:" & port & "/WebService.asmx")
+        Return server
+    End Function
 
 End Module

@@ -22,19 +22,6 @@ Public Class InvoiceTests
         Return Sql(text, values).Rows(0)(0)
     End Function
 
-    ' Without a window manager nothing sets the X root's _NET_ACTIVE_WINDOW, so Form.ActiveForm
-    ' (which FrmMain's toolbar code reads) stays Nothing; this makes the main window the active one.
-    <DllImport("libX11")> Private Shared Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
-    End Function
-    <DllImport("libX11")> Private Shared Function XDefaultRootWindow(ByVal display As IntPtr) As IntPtr
-    End Function
-    <DllImport("libX11")> Private Shared Function XInternAtom(ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
-    End Function
-    <DllImport("libX11")> Private Shared Function XChangeProperty(ByVal display As IntPtr, ByVal window As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal count As Integer) As Integer
-    End Function
-    <DllImport("libX11")> Private Shared Function XFlush(ByVal display As IntPtr) As Integer
-    End Function
-
     ''' <summary>
     ''' Fresh start (free form text buttons on) with a customer ACME1 (credit limit 100) and two
     ''' stock-controlled items at 20 % VAT, HAM1 (10.00, 10 in stock) and SAW1 (15.50, 5 in stock);
@@ -50,10 +37,6 @@ Public Class InvoiceTests
         Dim item = "INSERT INTO tbProdDesc ([Stock Code], [Description], [Category], [Cost], [Sell], [Sell2], [Sell3], [VAT Rate], [In Stock], [Stock Controlled]) VALUES (?, ?, 'Tools', ?, ?, ?, ?, 1, ?, -1)"
         Sql(item, "HAM1", "Claw hammer", 4, 10, 9, 8, 10)
         Sql(item, "SAW1", "Tenon saw twelve inch", 6, 15.5, 14, 13, 5)
-        Dim d = XOpenDisplay(IntPtr.Zero)
-        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), XInternAtom(d, "WINDOW", False), 32, 0, Main.Handle, 1)
-        XFlush(d)
-        Pump()
         Main.TSBInvoice.PerformClick()
         Pump()
         Return Forms.FrmInvoice
@@ -248,13 +231,6 @@ Public Class InvoiceTests
         Return Application.OpenForms.OfType(Of SeldeBex.FrmPrintInv)().Last()
     End Function
 
-    Private Shared Function PdfText(ByVal pdf As String) As String
-        Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim text = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return text
-    End Function
-
     <Fact>
     Public Sub PrintsEveryLayoutAndSavesAPdf()
         Ui.Run(Sub()
@@ -287,34 +263,6 @@ Public Class InvoiceTests
                    Assert.False(File.Exists(Path.Combine(Home, "Logo.bmp")))
                End Sub)
     End Sub
-
-    ' A one-message SMTP listener on a free local port; the task gives the message as sent.
-    Private Shared Function SmtpOnce(ByRef port As Integer) As Threading.Tasks.Task(Of String)
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
-        port = CType(listener.LocalEndpoint, IPEndPoint).Port
-        Return Threading.Tasks.Task.Run(Function()
-                                            Dim data As New StringBuilder, inData = False
-                                            Using client = listener.AcceptTcpClient(), stream = client.GetStream(), r As New StreamReader(stream), w As New StreamWriter(stream) With {.AutoFlush = True, .NewLine = vbCrLf}
-                                                w.WriteLine("220 test")
-                                                Do
-                                                    Dim line = r.ReadLine()
-                                                    If line Is Nothing Then Exit Do
-                                                    If inData Then
-                                                        If line = "." Then inData = False : w.WriteLine("250 ok") Else data.AppendLine(line)
-                                                    ElseIf line.StartsWith("DATA") Then
-                                                        inData = True : w.WriteLine("354 go")
-                                                    ElseIf line.StartsWith("QUIT") Then
-                                                        w.WriteLine("221 bye") : Exit Do
-                                                    Else
-                                                        w.WriteLine("250 ok")
-                                                    End If
-                                                Loop
-                                            End Using
-                                            listener.Stop()
-                                            Return data.ToString()
-                                        End Function)
-    End Function
 
     <Fact>
     Public Sub EmailSendsTheInvoiceAsPdfAndNotesIt()
@@ -513,15 +461,7 @@ Public Class InvoiceTests
 
     <Fact>
     Public Sub PostcodeTabAndDetailsButtons()
-        ' The stand-in lookup server, named to the proxy by the appSettings key it reads (as QuoteTests does).
-        Dim built = Path.GetDirectoryName(New Uri(GetType(SeldeBex.FrmMain).Assembly.CodeBase).LocalPath)
-        Dim exe = Path.Combine(built, "..", "..", "..", "..", "002_SeldeBex", "src", "stubs", "PostcodeServer", "bin", "Debug", "net48", "PostcodeServer.exe")
-        Using server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ 18286") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            server.StandardOutput.ReadLine()
-            Activator.CreateInstance(Type.GetType("WebServiceExample.PostcodeWebService.WebService, WebServiceExamplePostcodeWebServ"))
-            Dim settings = CType(Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetProperty("AppSettings").GetValue(Nothing), Specialized.NameValueCollection)
-            GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(settings, False)
-            settings.Set("PostcodeWebServiceUrl", "http://127.0.0.1:18286/WebService.asmx")
+        Using server = StartPostcodeServer()
             Try
                 Ui.Run(Sub()
                            Dim inv = OpenInvoices()

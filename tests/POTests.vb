@@ -24,26 +24,6 @@ Public Class POTests
         Return If(rows.Count = 0, Nothing, rows(0)(0))
     End Function
 
-    ' Without a window manager nothing sets the X root's _NET_ACTIVE_WINDOW, so Form.ActiveForm
-    ' (which FrmMain's toolbar code reads) stays Nothing; this sets it to the main window.
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XDefaultRootWindow(ByVal display As IntPtr) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XInternAtom(ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XChangeProperty(ByVal display As IntPtr, ByVal window As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal count As Integer) As Integer
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XFlush(ByVal display As IntPtr) As Integer
-    End Function
-
-    Private Shared Sub ActivateMain()
-        Dim d = XOpenDisplay(IntPtr.Zero), h = Main.Handle
-        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), XInternAtom(d, "WINDOW", False), 32, 0, h, 1)
-        XFlush(d)
-        Pump()
-    End Sub
-
     Private Shared Sub Setup(Optional ByVal creditLimit As Decimal = 0)
         StartFresh()
         Dim contact = "INSERT INTO [tbContacts] ([Account Number], [Company Name], [Contact Name], [Invoice Address], [Invoice PostCode], [Email Address], [Credit Limit], [Country]) VALUES (?,?,?,?,?,?,?,?)"
@@ -55,7 +35,6 @@ Public Class POTests
         Q(item, "W1", "Parts\Cables", "Widget cable", 2.5, 1, 5, 2, -1)
         Q(item, "W2", "Parts", "Widget plug", 4, 1, 0, 1, -1)
         Q(item, "W3", "Parts", "Widget manual", 10, 0, 0, 0, 0)
-        ActivateMain()
         Main.TSBPO.PerformClick()
         Pump()
     End Sub
@@ -305,41 +284,6 @@ Public Class POTests
                    Assert.Equal("PO No", PO.DtgPrePO.Columns(0).HeaderText)
                End Sub)
     End Sub
-
-    ''' <summary>A one-message SMTP listener on 127.0.0.1; the task gives the message as sent.</summary>
-    Private Shared Function SmtpOnce(ByRef port As Integer) As Threading.Tasks.Task(Of String)
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
-        port = CType(listener.LocalEndpoint, IPEndPoint).Port
-        Return Threading.Tasks.Task.Run(Function()
-                                            Dim data As New StringBuilder, inData = False
-                                            Using client = listener.AcceptTcpClient(), stream = client.GetStream(), r As New StreamReader(stream), w As New StreamWriter(stream) With {.AutoFlush = True, .NewLine = vbCrLf}
-                                                w.WriteLine("220 test")
-                                                Do
-                                                    Dim line = r.ReadLine()
-                                                    If line Is Nothing Then Exit Do
-                                                    If inData Then
-                                                        If line = "." Then inData = False : w.WriteLine("250 ok") Else data.AppendLine(line)
-                                                    ElseIf line.StartsWith("DATA") Then
-                                                        inData = True : w.WriteLine("354 go")
-                                                    ElseIf line.StartsWith("QUIT") Then
-                                                        w.WriteLine("221 bye") : Exit Do
-                                                    Else
-                                                        w.WriteLine("250 ok")
-                                                    End If
-                                                Loop
-                                            End Using
-                                            listener.Stop()
-                                            Return data.ToString()
-                                        End Function)
-    End Function
-
-    Private Shared Function PdfText(ByVal pdf As String, Optional ByVal mode As String = "-layout") As String
-        Dim p = Process.Start(New ProcessStartInfo("pdftotext", mode & " """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim text = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return text
-    End Function
 
     <Fact>
     Public Sub EmailSendsThePOAsPdfWithoutTheDeliveryCountryUnderTheSupplier()

@@ -22,26 +22,6 @@ Public Class QuoteTests
         Return String.Format("{0:c}", value)
     End Function
 
-    ' Without a window manager nothing sets the X root's _NET_ACTIVE_WINDOW, so Form.ActiveForm
-    ' (which FrmMain's toolbar code reads) stays Nothing; this makes the main window the active one.
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XDefaultRootWindow(ByVal display As IntPtr) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XInternAtom(ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XChangeProperty(ByVal display As IntPtr, ByVal window As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal count As Integer) As Integer
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XFlush(ByVal display As IntPtr) As Integer
-    End Function
-
-    Private Shared Sub ActivateMain()
-        Dim d = XOpenDisplay(IntPtr.Zero), h = Main.Handle
-        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), XInternAtom(d, "WINDOW", False), 32, 0, h, 1)
-        XFlush(d)
-        Pump()
-    End Sub
-
     ' Fresh start with a customer (credit limit 50), a stock controlled item W1 (5 in stock) and
     ' an item W2 that is out of stock; then the quote screen from the toolbar.
     Private Shared Function OpenQuotes() As SeldeBex.FrmQuote
@@ -51,7 +31,6 @@ Public Class QuoteTests
         Db("INSERT INTO [tbCategories] ([Description]) VALUES ('Tools')")
         Db("INSERT INTO [tbProdDesc] ([Stock Code], [Description], [Category], [Cost], [Sell], [Sell2], [Sell3], [VAT Rate], [In Stock], [Stock Controlled], [Discontinued], [Reorder Level]) " &
            "VALUES ('W1', 'Widget one', 'Tools', 6, 10, 9, 8, 1, 5, -1, 0, 1), ('W2', 'Gadget two', 'Tools', 15, 20, 19, 18, 0, 0, 0, 0, 0)")
-        ActivateMain()
         Main.TSBQuote.PerformClick()
         Pump()
         Return Forms.FrmQuote
@@ -191,49 +170,22 @@ Public Class QuoteTests
                End Sub)
     End Sub
 
-    ' A one-message SMTP listener on a free local port; the message text lands in Received.
-    Private Class SmtpSink
-        Public ReadOnly Listener As New TcpListener(IPAddress.Loopback, 0)
-        Public Received As String
-        Public Sub New()
-            Listener.Start()
-            Dim t As New Threading.Thread(Sub()
-                                              Using c = Listener.AcceptTcpClient(), s = c.GetStream(), r As New StreamReader(s), w As New StreamWriter(s) With {.AutoFlush = True, .NewLine = vbCrLf}
-                                                  Dim data As New StringBuilder, inData = False
-                                                  w.WriteLine("220 sink")
-                                                  Do
-                                                      Dim line = r.ReadLine()
-                                                      If line Is Nothing Then Exit Do
-                                                      If inData Then
-                                                          If line = "." Then inData = False : Received = data.ToString() : w.WriteLine("250 queued") Else data.AppendLine(line)
-                                                      ElseIf line.StartsWith("DATA") Then
-                                                          inData = True : w.WriteLine("354 go")
-                                                      ElseIf line.StartsWith("QUIT") Then
-                                                          w.WriteLine("221 bye") : Exit Do
-                                                      Else
-                                                          w.WriteLine("250 ok")
-                                                      End If
-                                                  Loop
-                                              End Using
-                                          End Sub) With {.IsBackground = True}
-            t.Start()
-        End Sub
-    End Class
-
     <Fact>
     Public Sub EmailSendsQuotePdfAndNotesIt()
         Ui.Run(Sub()
                    Dim q = SavedQuote()
-                   Dim sink As New SmtpSink
+                   Dim port As Integer
+                   Dim mail = SmtpOnce(port)
                    SeldeBex.Settings.SMTP = "127.0.0.1"
-                   SeldeBex.Settings.SMTPPort = CType(sink.Listener.LocalEndpoint, IPEndPoint).Port
+                   SeldeBex.Settings.SMTPPort = port
                    q.BtnEmailCust.PerformClick()
                    q.TxtFromEmail.Text = "sales@us.test"
                    q.BtnSendEmail.PerformClick()
                    Assert.Contains("Email and PDF quote attachment sent to Acme Ltd", Messages)
-                   Assert.Contains("Quote number 1", sink.Received)
-                   Assert.Contains("Quote number - 1.pdf", sink.Received)
-                   Assert.Contains("JVBERi0", sink.Received)
+                   Assert.True(mail.Wait(20000))
+                   Assert.Contains("Quote number 1", mail.Result)
+                   Assert.Contains("Quote number - 1.pdf", mail.Result)
+                   Assert.Contains("JVBERi0", mail.Result)
                    Assert.Contains("Quote emailed to Acme Ltd", Db("SELECT [Notes] FROM [tbQuote]").Rows(0)(0).ToString)
                    Assert.False(File.Exists(Home & "\Quote number - 1.pdf"))
                End Sub)
@@ -241,17 +193,7 @@ Public Class QuoteTests
 
     <Fact>
     Public Sub PostcodeTabFillsAddressAndDetailsButtonsWork()
-        ' The stand-in lookup server, named to the proxy by the appSettings key it reads. Under Mono
-        ' the proxy's base constructor switches to the web configuration system, whose (cached)
-        ' appSettings collection gets the key here.
-        Dim built = Path.GetDirectoryName(New Uri(GetType(SeldeBex.FrmMain).Assembly.CodeBase).LocalPath)
-        Dim exe = Path.Combine(built, "..", "..", "..", "..", "002_SeldeBex", "src", "stubs", "PostcodeServer", "bin", "Debug", "net48", "PostcodeServer.exe")
-        Using server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ 18285") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            server.StandardOutput.ReadLine()
-            Activator.CreateInstance(Type.GetType("WebServiceExample.PostcodeWebService.WebService, WebServiceExamplePostcodeWebServ"))
-            Dim settings = CType(Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetProperty("AppSettings").GetValue(Nothing), Specialized.NameValueCollection)
-            GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(settings, False)
-            settings.Set("PostcodeWebServiceUrl", "http://127.0.0.1:18285/WebService.asmx")
+        Using server = StartPostcodeServer()
             Try
                 Ui.Run(Sub()
                            Dim q = OpenQuotes()

@@ -29,35 +29,13 @@ Public Class RmaTests
         Return pages
     End Function
 
-    ' Without a window manager nothing sets the X root's _NET_ACTIVE_WINDOW, so Form.ActiveForm (which FrmMain's
-    ' toolbar code reads) stays Nothing; this sets it to the main window (as POTests and QuoteTests do).
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XDefaultRootWindow(ByVal display As IntPtr) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XInternAtom(ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XChangeProperty(ByVal display As IntPtr, ByVal window As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal count As Integer) As Integer
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XFlush(ByVal display As IntPtr) As Integer
-    End Function
-
-    Private Shared Sub ActivateMain()
-        Dim d = XOpenDisplay(IntPtr.Zero), h = Main.Handle
-        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), XInternAtom(d, "WINDOW", False), 32, 0, h, 1)
-        XFlush(d)
-        Pump()
-    End Sub
-
     Private Shared Function OpenRma() As SeldeBex.FrmRMA
-        ActivateMain()
         Main.TSBRMA.PerformClick()
         Pump()
         Return Forms.FrmRMA
     End Function
 
     Private Shared Function OpenFaults() As SeldeBex.FrmFaults
-        ActivateMain()
         Main.TSBFaultReporting.PerformClick()
         Pump()
         Return Forms.FrmFaults

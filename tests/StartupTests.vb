@@ -44,26 +44,6 @@ Public Class StartupTests
         grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(column).Value) = value).Cells(column)
     End Sub
 
-    ' Without a window manager nothing sets the X root's _NET_ACTIVE_WINDOW, so Form.ActiveForm
-    ' (which FrmMain's toolbar code reads) stays Nothing; this sets it to the main window.
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XDefaultRootWindow(ByVal display As IntPtr) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XInternAtom(ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XChangeProperty(ByVal display As IntPtr, ByVal window As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal count As Integer) As Integer
-    End Function
-    <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XFlush(ByVal display As IntPtr) As Integer
-    End Function
-
-    Private Shared Sub ActivateMain()
-        Dim d = XOpenDisplay(IntPtr.Zero), h = Main.Handle
-        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), XInternAtom(d, "WINDOW", False), 32, 0, h, 1)
-        XFlush(d)
-        Pump()
-    End Sub
-
     <Fact>
     Public Sub TrialCountsDownFromItsDateFileAndAboutSaysTrial()
         Ui.Run(Sub()
@@ -167,8 +147,6 @@ Public Class StartupTests
                    ' The first start sends the user to the settings (no company phone yet).
                    Dim s = Forms.FrmSystemSettings
                    Assert.True(s.Visible)
-                   ' Mono's file dialog, opened at once after the start, was seen aborted on closing; a short wait first avoids it.
-                   Pump(500)
                    OnFileDialog(logo)
                    Press(s.BtnInsertLogo)
                    Pump()
@@ -336,7 +314,6 @@ Public Class StartupTests
     Public Sub InfoPanelShowsTheClockWhileItLoads()
         Ui.Run(Sub()
                    StartFresh()
-                   ActivateMain()
                    Main.TSBInfoPanel.PerformClick()
                    Dim clock = Forms.FrmClock
                    Assert.True(clock.Visible)
