@@ -11,13 +11,6 @@ Imports SeldeBex
 ''' </summary>
 Public Class ContactsTests
 
-    ''' <summary>Runs SQL through the program's own OleDb (Db); a SELECT gives its first value.</summary>
-    Private Shared Function Sql(ByVal text As String, ParamArray args As Object()) As Object
-        If Not text.StartsWith("SELECT") Then Db.Execute(Nothing, text, args) : Return Nothing
-        Dim rows = Db.Query(Nothing, text, args).Rows
-        Return If(rows.Count = 0, Nothing, rows(0)(0))
-    End Function
-
     ''' <summary>A fresh start (StartFresh), logged in as ADMIN, and the contacts screen from the toolbar.</summary>
     Private Shared Function OpenContacts() As FrmContacts
         Return OpenContacts(Nothing)
@@ -88,17 +81,17 @@ Public Class ContactsTests
                    AddContact(f, "SUPPLIER", "Bolt Supplies")
                    AddContact(f, "OTHER", "Carrier Co")
                    Assert.Equal("ACM002", f.TxtCustAccNo.Text)
-                   Assert.Equal("SUPPLIER", Sql("SELECT [Contact Type] FROM tbContacts WHERE [Account Number]='BOL001'"))
-                   Assert.Equal(True, Sql("SELECT [Mail Shot] FROM tbContacts WHERE [Account Number]='ACM001'"))
-                   Assert.Equal("LS1 1AA", Sql("SELECT [Invoice PostCode] FROM tbContacts WHERE [Account Number]='ACM001'"))
+                   Assert.Equal("SUPPLIER", Value("SELECT [Contact Type] FROM tbContacts WHERE [Account Number]='BOL001'"))
+                   Assert.Equal(True, Value("SELECT [Mail Shot] FROM tbContacts WHERE [Account Number]='ACM001'"))
+                   Assert.Equal("LS1 1AA", Value("SELECT [Invoice PostCode] FROM tbContacts WHERE [Account Number]='ACM001'"))
                    ' Typing in a shown contact enables Save, which updates it.
                    Show(f, "ACM001")
                    f.TxtCustName.Text = "Ann Smith"
                    Invoke(f, "ContactEdited", f.TxtCustName, New KeyEventArgs(Keys.A))
                    Assert.True(f.BtnSaveCust.Enabled)
                    f.BtnSaveCust.PerformClick()
-                   Assert.Equal("Ann Smith", Sql("SELECT [Contact Name] FROM tbContacts WHERE [Account Number]='ACM001'"))
-                   Assert.Equal(4, CInt(Sql("SELECT COUNT(*) FROM tbContacts")))
+                   Assert.Equal("Ann Smith", Value("SELECT [Contact Name] FROM tbContacts WHERE [Account Number]='ACM001'"))
+                   Assert.Equal(4, CInt(Value("SELECT COUNT(*) FROM tbContacts")))
                    ' Filters, search boxes, A-Z and Clear.
                    f.TcContacts.SelectedIndex = 3
                    f.TxtSearchAccNo.Text = ""
@@ -117,7 +110,7 @@ Public Class ContactsTests
                    Assert.Equal("Acme Tools,Acme Widgets", ListNames(f))
                    f.TxtSearchConName.Text = "ann"
                    Assert.Equal("Acme Widgets", ListNames(f))
-                   Sql("UPDATE tbContacts SET [On Stop]=-1 WHERE [Account Number]='ACM002'")
+                   Value("UPDATE tbContacts SET [On Stop]=-1 WHERE [Account Number]='ACM002'")
                    f.CmbBoxContFilter.SelectedIndex = 4
                    Assert.Equal("Acme Tools", ListNames(f))
                End Sub)
@@ -136,7 +129,7 @@ Public Class ContactsTests
                        f.BtnSaveCust.PerformClick()
                    Next
                    Assert.Contains("Account number PAI001 is already in use", Messages)
-                   Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM tbContacts")))
+                   Assert.Equal(1, CInt(Value("SELECT COUNT(*) FROM tbContacts")))
                    f.BtnCanSavCust.PerformClick()
                    f.BtnNewCust.PerformClick()
                    f.BtnSaveCust.PerformClick()
@@ -151,7 +144,7 @@ Public Class ContactsTests
                    AddContact(f, "SUPPLIER", "Bolt Supplies")
                    AddContact(f, "OTHER", "Carrier Co")
                    f.ChkBoxManAccNo.Checked = False
-                   Sql("UPDATE tbContacts SET [Account Number]='PAI001', [Contact Type]='CUSTOMER' WHERE [Account Number]='CAR001'")
+                   Value("UPDATE tbContacts SET [Account Number]='PAI001', [Contact Type]='CUSTOMER' WHERE [Account Number]='CAR001'")
                    Show(f, "BOL001")
                    Assert.Equal(1, f.TcContacts.SelectedIndex)
                    Assert.Equal("Bolt Supplies", f.TxtSuppCompName.Text)
@@ -160,11 +153,11 @@ Public Class ContactsTests
                    f.BtnDelCust.PerformClick()
                    Assert.Contains("Can not delete contact 'Carrier Co'", Messages)
                    ' An Other contact is deleted however the customer tab's account reads.
-                   Sql("UPDATE tbContacts SET [Account Number]='CAR001', [Contact Type]='OTHER' WHERE [Account Number]='PAI001'")
+                   Value("UPDATE tbContacts SET [Account Number]='CAR001', [Contact Type]='OTHER' WHERE [Account Number]='PAI001'")
                    Show(f, "CAR001")
                    Assert.Equal(2, f.TcContacts.SelectedIndex)
                    f.BtnDelOther.PerformClick()
-                   Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM tbContacts WHERE [Account Number]='CAR001'")))
+                   Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM tbContacts WHERE [Account Number]='CAR001'")))
                    Assert.DoesNotContain("Delete failed", Messages)
                    Assert.Equal("", f.TxtOtherCompName.Text)
                End Sub)
@@ -175,9 +168,9 @@ Public Class ContactsTests
         Ui.Run(Sub()
                    Dim f = OpenContacts()
                    AddContact(f, "CUSTOMER", "Acme Widgets")
-                   Dim id = Sql("SELECT [Id] FROM tbContacts")
+                   Dim id = Value("SELECT [Id] FROM tbContacts")
                    For n = 1 To 60
-                       Sql("INSERT INTO tbInvoice ([Invoice Number], [Document Date], [Inc Sell], [Paid], [ContactId], [Account Number]) VALUES (?,?,?,0,?,'ACM001')", 1000 + n, Date.Today.AddDays(-n), 10 * n, id)
+                       Value("INSERT INTO tbInvoice ([Invoice Number], [Document Date], [Inc Sell], [Paid], [ContactId], [Account Number]) VALUES (?,?,?,0,?,'ACM001')", 1000 + n, Date.Today.AddDays(-n), 10 * n, id)
                    Next
                    Show(f, "ACM001")
                    f.TCCustInfo.SelectedIndex = 2
@@ -188,8 +181,8 @@ Public Class ContactsTests
                    Assert.Equal(String.Format("{0:c}", 20), f.TxtCustAmountPaid.Text)
                    f.LstBoxCustPaymentMethods.SelectedItem = "Cash"
                    f.BtnEnterCustPayment.PerformClick()
-                   Assert.Equal(True, Sql("SELECT [Paid] FROM tbInvoice WHERE [Invoice Number]=1002"))
-                   Assert.Equal(20D, Sql("SELECT SUM([Amount]) FROM tbPayments"))
+                   Assert.Equal(True, Value("SELECT [Paid] FROM tbInvoice WHERE [Invoice Number]=1002"))
+                   Assert.Equal(20D, Value("SELECT SUM([Amount]) FROM tbPayments"))
                    ' The statement runs to a second page.
                    OnDialog("DialogForm", Sub(d) d.DialogResult = DialogResult.Cancel)
                    f.BtnPrnInvLst.PerformClick()
@@ -215,12 +208,12 @@ Public Class ContactsTests
                    f.TxtSuppExtPosition.Text = "Buyer"
                    f.TxtSuppExtConTelephone.Text = "0113 000"
                    f.BtnAddSuppExtCon.PerformClick()
-                   Assert.Equal("Buyer", Sql("SELECT [Position] FROM tbExtraContacts WHERE [ContactId]=(SELECT [Id] FROM tbContacts)"))
+                   Assert.Equal("Buyer", Value("SELECT [Position] FROM tbExtraContacts WHERE [ContactId]=(SELECT [Id] FROM tbContacts)"))
                    Assert.Equal("Bob Jones", f.DtgSuppExtraCon(1, 0).Value)
                    f.DtgSuppExtraCon.CurrentCell = f.DtgSuppExtraCon(1, 0)
                    f.BtnDelSuppExtCon.PerformClick()
                    Assert.Equal(0, f.DtgSuppExtraCon.RowCount)
-                   Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM tbExtraContacts")))
+                   Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM tbExtraContacts")))
                End Sub)
     End Sub
 
@@ -252,7 +245,7 @@ Public Class ContactsTests
                    Dim cat = Application.OpenForms.OfType(Of FrmAddCategory).Single()
                    cat.TxtCatName.Text = "cables/power"
                    cat.BtnAddCat.PerformClick()
-                   Assert.Equal("CABLES\POWER", Sql("SELECT [Description] FROM tbCategories"))
+                   Assert.Equal("CABLES\POWER", Value("SELECT [Description] FROM tbCategories"))
                    Assert.Equal("CABLES\POWER", cat.LstBoxCat.Items(0))
                    cat.LstBoxCat.SelectedIndex = 0
                    cat.BtnDelCat.PerformClick()
@@ -261,10 +254,10 @@ Public Class ContactsTests
                    Dim man = Application.OpenForms.OfType(Of FrmAddManufacturer).Single()
                    man.TxtManName.Text = "o'neil"
                    Invoke(man, "TxtManName_KeyDown", man.TxtManName, New KeyEventArgs(Keys.Enter))
-                   Assert.Equal("O`NEIL", Sql("SELECT [Manufacturer] FROM tbManufacturer"))
+                   Assert.Equal("O`NEIL", Value("SELECT [Manufacturer] FROM tbManufacturer"))
                    man.LstBoxMan.SelectedIndex = 0
                    man.BtnDelMan.PerformClick()
-                   Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM tbManufacturer") + Sql("SELECT COUNT(*) FROM tbCategories")))
+                   Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM tbManufacturer") + Value("SELECT COUNT(*) FROM tbCategories")))
                End Sub)
     End Sub
 
@@ -343,7 +336,7 @@ Public Class ContactsTests
                    AddContact(f, "CUSTOMER", "No Shot")
                    Assert.Equal(2, printed().Length)
                    ' With no customer on the mail shot nothing is printed (not a blank page).
-                   Sql("UPDATE tbContacts SET [Mail Shot]=0")
+                   Value("UPDATE tbContacts SET [Mail Shot]=0")
                    Dim previewed = False
                    OnDialog("PrintPreviewDialog", Sub(d)
                                                       previewed = True
@@ -358,8 +351,8 @@ Public Class ContactsTests
     ''' <summary>A customer ACM001 and a supplier BOL001, seeded as saved contacts.</summary>
     Private Shared Sub Seed()
         Dim ins = "INSERT INTO [tbContacts] ([Account Number], [Contact Type], [Company Name], [Contact Name], [Invoice Address], [Invoice PostCode], [Telephone], [Credit Limit]) VALUES (?,?,?,?,?,?,?,0)"
-        Sql(ins, "ACM001", "CUSTOMER", "Acme Widgets", "Ann Smith", "1 High Street", "LS1 1AA", "0113 1")
-        Sql(ins, "BOL001", "SUPPLIER", "Bolt Supplies", "Bob Jones", "2 Mill Lane", "YO1 2BB", "0190 2")
+        Value(ins, "ACM001", "CUSTOMER", "Acme Widgets", "Ann Smith", "1 High Street", "LS1 1AA", "0113 1")
+        Value(ins, "BOL001", "SUPPLIER", "Bolt Supplies", "Bob Jones", "2 Mill Lane", "YO1 2BB", "0190 2")
     End Sub
 
     ''' <summary>Chooses an account in the picker the last button opened, as a double-click on its row does.</summary>
@@ -489,7 +482,7 @@ Public Class ContactsTests
         Ui.Run(Sub()
                    Dim f = OpenContacts()
                    Seed()
-                   Sql("UPDATE tbContacts SET [Invoice Address]=?, [Company Name]='Acme, Widgets' WHERE [Account Number]='ACM001'", "1 High Street" & vbCrLf & "Leeds")
+                   Value("UPDATE tbContacts SET [Invoice Address]=?, [Company Name]='Acme, Widgets' WHERE [Account Number]='ACM001'", "1 High Street" & vbCrLf & "Leeds")
                    f.TcContacts.SelectedIndex = 3
                    f.CmbBoxContFilter.SelectedIndex = 1
                    Dim csv = Path.Combine(Home, "out.csv"), tab = Path.Combine(Home, "out.txt")
@@ -507,13 +500,13 @@ Public Class ContactsTests
                                           End Sub)
                    f.BtnExportCont.PerformClick()
                    Assert.StartsWith("Bolt Supplies" & vbTab & "Bob Jones" & vbTab & "2 Mill Lane", File.ReadAllLines(tab)(1))
-                   Sql("DELETE FROM tbContacts")
+                   Value("DELETE FROM tbContacts")
                    For Each file In {csv, tab}
                        OnFileDialog(file)
                        f.BtnImportCont.PerformClick()
                    Next
-                   Assert.Equal("1 High Street" & vbCrLf & "Leeds", Sql("SELECT [Invoice Address] FROM tbContacts WHERE [Account Number]='ACM001' AND [Contact Type]='CUSTOMER'"))
-                   Assert.Equal("YO1 2BB", Sql("SELECT [Invoice PostCode] FROM tbContacts WHERE [Account Number]='BOL001' AND [Contact Type]='SUPPLIER'"))
+                   Assert.Equal("1 High Street" & vbCrLf & "Leeds", Value("SELECT [Invoice Address] FROM tbContacts WHERE [Account Number]='ACM001' AND [Contact Type]='CUSTOMER'"))
+                   Assert.Equal("YO1 2BB", Value("SELECT [Invoice PostCode] FROM tbContacts WHERE [Account Number]='BOL001' AND [Contact Type]='SUPPLIER'"))
                    Assert.Equal("Bolt Supplies", ListNames(f))
                    Assert.Contains("1 contacts imported", Messages)
                    ' Export is refused to a user restricted from it (U).
@@ -549,7 +542,7 @@ Public Class ContactsTests
                            Assert.Equal(1, f.TCCustInfo.SelectedIndex)
                            f.TCCustInfo.SelectedIndex = 0
                            f.BtnSaveCust.PerformClick()
-                           Assert.Equal("ZZ99", Sql("SELECT [Delivery PostCode] FROM tbContacts WHERE [Account Number]='NOR001'"))
+                           Assert.Equal("ZZ99", Value("SELECT [Delivery PostCode] FROM tbContacts WHERE [Account Number]='NOR001'"))
                        End Sub)
             Finally
                 server.Kill()

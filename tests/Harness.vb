@@ -247,6 +247,19 @@ Public Module Db
         cmd.Connection.Close()
     End Sub
 
+    ''' <summary>On the database in use: the rows of a SELECT, or other SQL run (Nothing).</summary>
+    Public Function Sql(ByVal text As String, ParamArray values As Object()) As DataTable
+        If text.StartsWith("SELECT") Then Return Query(Nothing, text, values)
+        Execute(Nothing, text, values)
+        Return Nothing
+    End Function
+
+    ''' <summary>On the database in use: the first value of a SELECT (Nothing without rows), or other SQL run (Nothing).</summary>
+    Public Function Value(ByVal text As String, ParamArray values As Object()) As Object
+        Dim rows = Sql(text, values)?.Rows
+        Return If(rows Is Nothing OrElse rows.Count = 0, Nothing, rows(0)(0))
+    End Function
+
 End Module
 
 ''' <summary>The programs and servers the jobs talk to, started on this machine for a test.</summary>

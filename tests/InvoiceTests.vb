@@ -11,17 +11,6 @@ Imports System.Text
 ''' </summary>
 Public Class InvoiceTests
 
-    ' The program's database: rows of a SELECT, or the statement run.
-    Private Shared Function Sql(ByVal text As String, ParamArray values As Object()) As DataTable
-        If text.StartsWith("SELECT") Then Return Query(Nothing, text, values)
-        Execute(Nothing, text, values)
-        Return Nothing
-    End Function
-
-    Private Shared Function Value(ByVal text As String, ParamArray values As Object()) As Object
-        Return Sql(text, values).Rows(0)(0)
-    End Function
-
     ''' <summary>
     ''' Fresh start (free form text buttons on) with a customer ACME1 (credit limit 100) and two
     ''' stock-controlled items at 20 % VAT, HAM1 (10.00, 10 in stock) and SAW1 (15.50, 5 in stock);

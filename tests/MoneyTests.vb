@@ -7,12 +7,6 @@ Imports System.Drawing
 ''' </summary>
 Public Class MoneyTests
 
-    ''' <summary>The first value a SELECT gives (through the program's own OleDb), Nothing when no row.</summary>
-    Private Shared Function Value(ByVal sql As String, ParamArray values As Object()) As Object
-        Dim t = Db.Query(Nothing, sql, values)
-        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
-    End Function
-
     ''' <summary>
     ''' Customer Acme (invoice 1001 unpaid 120.00 with one line of stock item W1; 1002 paid 60.00 in cash), supplier
     ''' Parts (PO 501 paid 48.00 by BACS), all dated today; accounts Current (1000) and Savings (500).

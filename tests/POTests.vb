@@ -17,24 +17,17 @@ Public Class POTests
         End Get
     End Property
 
-    ''' <summary>Runs SQL through the program's own OleDb (Db); a SELECT gives its first value.</summary>
-    Private Shared Function Q(ByVal sql As String, ParamArray args As Object()) As Object
-        If Not sql.StartsWith("SELECT") Then Db.Execute(Nothing, sql, args) : Return Nothing
-        Dim rows = Db.Query(Nothing, sql, args).Rows
-        Return If(rows.Count = 0, Nothing, rows(0)(0))
-    End Function
-
     Private Shared Sub Setup(Optional ByVal creditLimit As Decimal = 0)
         StartFresh()
         Dim contact = "INSERT INTO [tbContacts] ([Account Number], [Company Name], [Contact Name], [Invoice Address], [Invoice PostCode], [Email Address], [Credit Limit], [Country]) VALUES (?,?,?,?,?,?,?,?)"
-        Q(contact, "SUP1", "Acme Supplies", "Sam Supplier", "1 Mill Lane" & vbCrLf & "Leeds", "LS1 1AA", "sam@acme.test", creditLimit, "England")
-        Q(contact, "CUS1", "Bell Retail", "Bea Bell", "2 High St", "YO1 2BB", "bea@bell.test", 0, "Wales")
-        Q("INSERT INTO [tbCategories] ([Description]) VALUES ('Parts')")
-        Q("INSERT INTO [tbCategories] ([Description]) VALUES ('Parts\Cables')")
+        Value(contact, "SUP1", "Acme Supplies", "Sam Supplier", "1 Mill Lane" & vbCrLf & "Leeds", "LS1 1AA", "sam@acme.test", creditLimit, "England")
+        Value(contact, "CUS1", "Bell Retail", "Bea Bell", "2 High St", "YO1 2BB", "bea@bell.test", 0, "Wales")
+        Value("INSERT INTO [tbCategories] ([Description]) VALUES ('Parts')")
+        Value("INSERT INTO [tbCategories] ([Description]) VALUES ('Parts\Cables')")
         Dim item = "INSERT INTO [tbProdDesc] ([Stock Code], [Category], [Description], [Cost], [VAT Rate], [In Stock], [Reorder Level], [Stock Controlled], [Discontinued]) VALUES (?,?,?,?,?,?,?,?,0)"
-        Q(item, "W1", "Parts\Cables", "Widget cable", 2.5, 1, 5, 2, -1)
-        Q(item, "W2", "Parts", "Widget plug", 4, 1, 0, 1, -1)
-        Q(item, "W3", "Parts", "Widget manual", 10, 0, 0, 0, 0)
+        Value(item, "W1", "Parts\Cables", "Widget cable", 2.5, 1, 5, 2, -1)
+        Value(item, "W2", "Parts", "Widget plug", 4, 1, 0, 1, -1)
+        Value(item, "W3", "Parts", "Widget manual", 10, 0, 0, 0, 0)
         Main.TSBPO.PerformClick()
         Pump()
     End Sub
@@ -119,10 +112,10 @@ Public Class POTests
                    PO.BtnSavePO.PerformClick()
 
                    Assert.Equal("1", PO.TxtPONo.Text)
-                   Assert.Equal(2, CInt(Q("SELECT [Next PO Number] FROM [tbHouseKeeping]")))
-                   Assert.Equal(16D, Q("SELECT [Inc Cost] FROM [tbPO] WHERE [PO Number]=1"))
-                   Assert.Equal(1D, Q("SELECT [Tax] FROM [tbPO] WHERE [PO Number]=1"))
-                   Assert.Equal(2, CInt(Q("SELECT COUNT(*) FROM [tbPOPart]")))
+                   Assert.Equal(2, CInt(Value("SELECT [Next PO Number] FROM [tbHouseKeeping]")))
+                   Assert.Equal(16D, Value("SELECT [Inc Cost] FROM [tbPO] WHERE [PO Number]=1"))
+                   Assert.Equal(1D, Value("SELECT [Tax] FROM [tbPO] WHERE [PO Number]=1"))
+                   Assert.Equal(2, CInt(Value("SELECT COUNT(*) FROM [tbPOPart]")))
                    Assert.False(PO.BtnSavePO.Enabled)
 
                    PO.BtnNewPO.PerformClick()
@@ -144,7 +137,7 @@ Public Class POTests
                    Click(5, 0)
                    Enter(5, 0, "2")
                    PO.BtnSavePO.PerformClick()
-                   Assert.Equal(7, CInt(Q("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'")))
+                   Assert.Equal(7, CInt(Value("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'")))
                    PO.BtnLockPO.PerformClick()
                    Assert.Contains("Received quantity must match Ordered quantity" & vbNewLine & "before you can lock this Purchase Order", Messages)
                    ' saved again unchanged, and once more after reopening: no second rise
@@ -155,15 +148,15 @@ Public Class POTests
                    Click(5, 1)
                    Enter(5, 1, "1")
                    PO.BtnSavePO.PerformClick()
-                   Assert.Equal(7, CInt(Q("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'")))
-                   Assert.Equal(1, CInt(Q("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W2'")))
+                   Assert.Equal(7, CInt(Value("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'")))
+                   Assert.Equal(1, CInt(Value("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W2'")))
 
                    PO.BtnLockPO.PerformClick()
-                   Assert.True(CBool(Q("SELECT [Posted] FROM [tbPO] WHERE [PO Number]=1")))
+                   Assert.True(CBool(Value("SELECT [Posted] FROM [tbPO] WHERE [PO Number]=1")))
                    Assert.True(PO.DtgPODetails.ReadOnly)
                    Assert.Equal("P O LOCKED", PO.LblInfo.Text)
                    PO.BtnLockPO.PerformClick()
-                   Assert.False(CBool(Q("SELECT [Posted] FROM [tbPO] WHERE [PO Number]=1")))
+                   Assert.False(CBool(Value("SELECT [Posted] FROM [tbPO] WHERE [PO Number]=1")))
                End Sub)
     End Sub
 
@@ -180,9 +173,9 @@ Public Class POTests
                    Assert.Contains("Sorry System Administrator. Insufficient Privileges.", Messages)
                    SeldeBex.Settings.Restrictions = "A"
                    PO.BtnDelPO.PerformClick()
-                   Assert.Equal(5, CInt(Q("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'")))
-                   Assert.Equal(0, CInt(Q("SELECT COUNT(*) FROM [tbPO]")))
-                   Assert.Equal(0, CInt(Q("SELECT COUNT(*) FROM [tbPOPart]")))
+                   Assert.Equal(5, CInt(Value("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'")))
+                   Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM [tbPO]")))
+                   Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM [tbPOPart]")))
                End Sub)
     End Sub
 
@@ -198,29 +191,29 @@ Public Class POTests
                    PO.TxtAmountPaid.Text = "5"
                    Invoke(PO, "TxtAmountPaid_KeyDown", PO.TxtAmountPaid, New KeyEventArgs(Keys.Enter))
                    Assert.Contains("Amount not entered or Payment method not selected", Messages)
-                   Assert.False(CBool(Q("SELECT [Part Paid] FROM [tbPO]")))
+                   Assert.False(CBool(Value("SELECT [Part Paid] FROM [tbPO]")))
 
                    PO.LstBoxPaymentMethods.SelectedItem = "Cash"
                    PO.TxtAmountPaid.Text = "5"
                    PO.BtnEnterPayment.PerformClick()
-                   Assert.True(CBool(Q("SELECT [Part Paid] FROM [tbPO]")))
+                   Assert.True(CBool(Value("SELECT [Part Paid] FROM [tbPO]")))
                    Assert.Equal("£5.80", PO.LblAccBal.Text)
                    PO.BtnCopyAmount.PerformClick()
                    Assert.Equal("£5.80", PO.TxtAmountPaid.Text)
                    PO.TxtAmountPaid.Text = "£20.00"
                    PO.BtnEnterPayment.PerformClick()
                    Assert.Contains("Change £14.2", Messages)
-                   Assert.True(CBool(Q("SELECT [Paid] FROM [tbPO]")))
+                   Assert.True(CBool(Value("SELECT [Paid] FROM [tbPO]")))
                    Assert.Equal("Paid", PO.ChkBoxPaid.Text)
                    Assert.Equal("£0.00", PO.LblAccBal.Text)
-                   Assert.Equal(10.8D, Q("SELECT SUM([Amount]) FROM [tbPayments] WHERE [POId]=? AND [Contact Type]='SUPPLIER'", SeldeBex.FrmPO.POIdNo))
+                   Assert.Equal(10.8D, Value("SELECT SUM([Amount]) FROM [tbPayments] WHERE [POId]=? AND [Contact Type]='SUPPLIER'", SeldeBex.FrmPO.POIdNo))
 
                    PO.DtgPayments.CurrentCell = PO.DtgPayments("Amount", 1)
                    Invoke(PO, "DtgPayments_CellClick", PO.DtgPayments, New DataGridViewCellEventArgs(0, 1))
                    PO.BtnRemovePayment.PerformClick()
-                   Assert.Equal(1, CInt(Q("SELECT COUNT(*) FROM [tbPayments]")))
+                   Assert.Equal(1, CInt(Value("SELECT COUNT(*) FROM [tbPayments]")))
                    Assert.Equal("Part Paid", PO.ChkBoxPaid.Text)
-                   Assert.False(CBool(Q("SELECT [Paid] FROM [tbPO]")))
+                   Assert.False(CBool(Value("SELECT [Paid] FROM [tbPO]")))
                End Sub)
     End Sub
 
@@ -240,7 +233,7 @@ Public Class POTests
                    Assert.Equal("BLANK LINE", PO.DtgPODetails("Category", 2).Value)
                    Assert.Equal("Deliver to the back door", PO.DtgPODetails("Description", 3).Value)
                    PO.BtnSavePO.PerformClick()
-                   Assert.Equal(3, CInt(Q("SELECT COUNT(*) FROM [tbPOPart]")))
+                   Assert.Equal(3, CInt(Value("SELECT COUNT(*) FROM [tbPOPart]")))
                End Sub)
     End Sub
 
@@ -249,8 +242,8 @@ Public Class POTests
         Ui.Run(Sub()
                    Setup()
                    Dim header = "INSERT INTO [tbPO] ([PO Number], [Company Name], [Account Number], [Document Date], [Cost], [Inc Cost], [Tax], [Paid]) VALUES (?,?,?,?,10,12,2,?)"
-                   Q(header, 7, "Acme Supplies", "SUP1", Date.Today, -1)
-                   Q(header, 8, "Other Ltd", "OTH1", Date.Today.AddDays(-3), 0)
+                   Value(header, 7, "Acme Supplies", "SUP1", Date.Today, -1)
+                   Value(header, 8, "Other Ltd", "OTH1", Date.Today.AddDays(-3), 0)
                    PO.BtnRefresh.PerformClick()
                    Assert.Equal(2, PO.DtgPOList.RowCount)
                    PO.CmbBoxFilters.SelectedIndex = 1
@@ -273,10 +266,10 @@ Public Class POTests
     Public Sub OpeningAPOFromAFreshListShowsItsStoredTotals()
         Ui.Run(Sub()
                    Setup()
-                   Q("INSERT INTO [tbPO] ([PO Number], [Company Name], [Account Number], [Document Date], [Cost], [Inc Cost], [Tax], [ContactId]) VALUES (1, 'Acme Supplies', 'SUP1', ?, 9, 10.8, 1.8, 1)", Date.Today)
+                   Value("INSERT INTO [tbPO] ([PO Number], [Company Name], [Account Number], [Document Date], [Cost], [Inc Cost], [Tax], [ContactId]) VALUES (1, 'Acme Supplies', 'SUP1', ?, 9, 10.8, 1.8, 1)", Date.Today)
                    Dim part = "INSERT INTO [tbPOPart] ([DocumentId], [Stock Code], [Category], [Description], [Quantity], [Received], [Cost], [VAT Percent]) VALUES (1,?,'Parts',?,?,0,?,20)"
-                   Q(part, "W1", "Widget cable", 2, 2.5)
-                   Q(part, "W2", "Widget plug", 1, 4)
+                   Value(part, "W1", "Widget cable", 2, 2.5)
+                   Value(part, "W2", "Widget plug", 1, 4)
                    PO.BtnRefresh.PerformClick()
                    OpenFromList(0)
                    Assert.Equal("£10.80", PO.TxtTotal.Text)
@@ -319,7 +312,7 @@ Public Class POTests
                    Assert.Contains("Acme Supplies", text)
                    Assert.Contains("Widget cable", text)
                    Assert.DoesNotContain("Wales", text)
-                   Assert.Contains("Purchase Order emailed to Acme Supplies", CStr(Q("SELECT [Notes] FROM [tbPO]")))
+                   Assert.Contains("Purchase Order emailed to Acme Supplies", CStr(Value("SELECT [Notes] FROM [tbPO]")))
                End Sub)
     End Sub
 
@@ -359,7 +352,7 @@ Public Class POTests
                    print.RadButPO.Checked = True
                    print.BtnPrint.PerformClick()
                    Assert.Equal(1, pages.Single())
-                   Assert.True(CBool(Q("SELECT [Printed] FROM [tbPO]")))
+                   Assert.True(CBool(Value("SELECT [Printed] FROM [tbPO]")))
                    Assert.Equal("PO PRINTED", PO.LblInfo.Text)
 
                    print = PrintForm()
@@ -389,7 +382,7 @@ Public Class POTests
                    layout.BtnRight.PerformClick()
                    layout.BtnSave.PerformClick()
                    Assert.Contains("PO header saved", Messages)
-                   Assert.Equal("401,150", Q("SELECT [POText] FROM [tbCustPOHeader]"))
+                   Assert.Equal("401,150", Value("SELECT [POText] FROM [tbCustPOHeader]"))
 
                    Dim print = PrintForm()
                    Dim pdf = Path.Combine(Home, "saved po.pdf")
@@ -444,7 +437,7 @@ Public Class POTests
                    PO.BtnCanSavPO.PerformClick()
                    Assert.Equal(0, PO.TcPO.SelectedIndex)
                    Assert.False(PO.BtnSavePO.Enabled)
-                   Assert.Equal(0, CInt(Q("SELECT COUNT(*) FROM [tbPO]")))
+                   Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM [tbPO]")))
                End Sub)
     End Sub
 

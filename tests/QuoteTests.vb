@@ -11,13 +11,6 @@ Imports System.Text
 ''' </summary>
 Public Class QuoteTests
 
-    ' The program's database: rows of a SELECT, or the statement run.
-    Private Shared Function Db(ByVal sql As String, ParamArray values As Object()) As DataTable
-        If sql.StartsWith("SELECT") Then Return Query(Nothing, sql, values)
-        Execute(Nothing, sql, values)
-        Return Nothing
-    End Function
-
     Private Shared Function Money(ByVal value As Double) As String
         Return String.Format("{0:c}", value)
     End Function
@@ -26,10 +19,10 @@ Public Class QuoteTests
     ' an item W2 that is out of stock; then the quote screen from the toolbar.
     Private Shared Function OpenQuotes() As SeldeBex.FrmQuote
         StartFresh()
-        Db("INSERT INTO [tbContacts] ([Account Number], [Company Name], [Contact Name], [Invoice Address], [Invoice PostCode], [Email Address], [Credit Limit], [Contact Type], [Delivery Address]) " &
+        Sql("INSERT INTO [tbContacts] ([Account Number], [Company Name], [Contact Name], [Invoice Address], [Invoice PostCode], [Email Address], [Credit Limit], [Contact Type], [Delivery Address]) " &
            "VALUES ('ACME1', 'Acme Ltd', 'Ann Smith', '1 High St', 'ZZ99 1AA', 'ann@acme.test', 50, 'Customer', 'Dock 4')")
-        Db("INSERT INTO [tbCategories] ([Description]) VALUES ('Tools')")
-        Db("INSERT INTO [tbProdDesc] ([Stock Code], [Description], [Category], [Cost], [Sell], [Sell2], [Sell3], [VAT Rate], [In Stock], [Stock Controlled], [Discontinued], [Reorder Level]) " &
+        Sql("INSERT INTO [tbCategories] ([Description]) VALUES ('Tools')")
+        Sql("INSERT INTO [tbProdDesc] ([Stock Code], [Description], [Category], [Cost], [Sell], [Sell2], [Sell3], [VAT Rate], [In Stock], [Stock Controlled], [Discontinued], [Reorder Level]) " &
            "VALUES ('W1', 'Widget one', 'Tools', 6, 10, 9, 8, 1, 5, -1, 0, 1), ('W2', 'Gadget two', 'Tools', 15, 20, 19, 18, 0, 0, 0, 0, 0)")
         Main.TSBQuote.PerformClick()
         Pump()
@@ -76,13 +69,13 @@ Public Class QuoteTests
     Public Sub NewQuoteIsSavedNumberedTakesStockAndReopensAsSaved()
         Ui.Run(Sub()
                    Dim q = SavedQuote()
-                   Dim h = Db("SELECT * FROM [tbQuote]").Rows(0)
+                   Dim h = Sql("SELECT * FROM [tbQuote]").Rows(0)
                    Assert.Equal({1, "Acme Ltd", "ACME1", 40D, 44D, 27D}, {h("Quote Number"), h("Company Name"), h("Account Number"), h("Sell"), h("Inc Sell"), h("Cost")})
-                   Dim lines = Db("SELECT [Stock Code], [Quantity], [Description] FROM [tbQuotePart] WHERE [DocumentId]=? ORDER BY [Id]", h("Id"))
+                   Dim lines = Sql("SELECT [Stock Code], [Quantity], [Description] FROM [tbQuotePart] WHERE [DocumentId]=? ORDER BY [Id]", h("Id"))
                    Assert.Equal("W1 2|W2 1|BLANK 1", String.Join("|", lines.Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1))))
                    Assert.Equal("Delivery in 5 days", lines.Rows(2)("Description"))
-                   Assert.Equal(2, Db("SELECT [Next Quote Number] FROM [tbHouseKeeping]").Rows(0)(0))
-                   Assert.Equal(3, Db("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'").Rows(0)(0))
+                   Assert.Equal(2, Sql("SELECT [Next Quote Number] FROM [tbHouseKeeping]").Rows(0)(0))
+                   Assert.Equal(3, Sql("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'").Rows(0)(0))
 
                    q.BtnNewQuo.PerformClick()
                    OpenFromList(q, 0)
@@ -98,9 +91,9 @@ Public Class QuoteTests
                    q.DtgQuoDetails.Item("Quantity", 0).Value = "3"
                    EnterKey(q, 4, 1)
                    q.BtnSaveQuo.PerformClick()
-                   Assert.Equal(2, Db("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'").Rows(0)(0))
-                   Assert.Equal(1, Db("SELECT * FROM [tbQuote]").Rows.Count)
-                   Assert.Equal(56D, Db("SELECT [Inc Sell] FROM [tbQuote]").Rows(0)(0))
+                   Assert.Equal(2, Sql("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'").Rows(0)(0))
+                   Assert.Equal(1, Sql("SELECT * FROM [tbQuote]").Rows.Count)
+                   Assert.Equal(56D, Sql("SELECT [Inc Sell] FROM [tbQuote]").Rows(0)(0))
                End Sub)
     End Sub
 
@@ -108,8 +101,8 @@ Public Class QuoteTests
     Public Sub CustomerOverCreditLimitIsFlagged()
         Ui.Run(Sub()
                    Dim q = OpenQuotes()
-                   Db("INSERT INTO [tbInvoice] ([Invoice Number], [Account Number], [Inc Sell], [Document Date]) VALUES (7, 'ACME1', 80, '2026-01-05 00:00:00')")
-                   Db("INSERT INTO [tbPayments] ([Amount], [ContactId]) VALUES (20, (SELECT [Id] FROM [tbContacts]))")
+                   Sql("INSERT INTO [tbInvoice] ([Invoice Number], [Account Number], [Inc Sell], [Document Date]) VALUES (7, 'ACME1', 80, '2026-01-05 00:00:00')")
+                   Sql("INSERT INTO [tbPayments] ([Amount], [ContactId]) VALUES (20, (SELECT [Id] FROM [tbContacts]))")
                    q.BtnNewQuo.PerformClick()
                    q.TxtCustAccno.Text = "ACME1"
                    Invoke(q, "TxtCustAccno_KeyUp", q.TxtCustAccno, New KeyEventArgs(Keys.Enter))
@@ -146,9 +139,9 @@ Public Class QuoteTests
         Ui.Run(Sub()
                    Dim q = SavedQuote()
                    q.BtnDelQuo.PerformClick()
-                   Assert.Equal(0, Db("SELECT * FROM [tbQuote]").Rows.Count)
-                   Assert.Equal(0, Db("SELECT * FROM [tbQuotePart]").Rows.Count)
-                   Assert.Equal(5, Db("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'").Rows(0)(0))
+                   Assert.Equal(0, Sql("SELECT * FROM [tbQuote]").Rows.Count)
+                   Assert.Equal(0, Sql("SELECT * FROM [tbQuotePart]").Rows.Count)
+                   Assert.Equal(5, Sql("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'").Rows(0)(0))
                End Sub)
     End Sub
 
@@ -157,13 +150,13 @@ Public Class QuoteTests
         Ui.Run(Sub()
                    Dim q = SavedQuote()
                    q.BtnQuoToInv.PerformClick()
-                   Dim inv = Db("SELECT * FROM [tbInvoice]").Rows(0)
+                   Dim inv = Sql("SELECT * FROM [tbInvoice]").Rows(0)
                    Assert.Equal({1, "1", "Acme Ltd", 40D, 44D, "Dock 4"}, {inv("Invoice Number"), inv("From Where"), inv("Company Name"), inv("Sell"), inv("Inc Sell"), inv("Delivery Address")})
-                   Assert.Equal(3, Db("SELECT * FROM [tbInvoicePart] WHERE [DocumentId]=?", inv("Id")).Rows.Count)
-                   Dim h = Db("SELECT [To Where], [Invoiced], [Status] FROM [tbQuote]").Rows(0)
+                   Assert.Equal(3, Sql("SELECT * FROM [tbInvoicePart] WHERE [DocumentId]=?", inv("Id")).Rows.Count)
+                   Dim h = Sql("SELECT [To Where], [Invoiced], [Status] FROM [tbQuote]").Rows(0)
                    Assert.Equal({"1", True, 5}, {h(0), h(1), h(2)})
                    Assert.True(q.DtgQuoDetails.ReadOnly And Not q.BtnQuoToInv.Enabled And Not q.BtnDelQuo.Enabled)
-                   Assert.Equal(3, Db("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'").Rows(0)(0))
+                   Assert.Equal(3, Sql("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'").Rows(0)(0))
                    Assert.True(Forms.FrmInvoice.Visible)
                    Assert.Equal("1", Forms.FrmInvoice.TxtInvNo.Text)
                    Assert.Equal("Acme Ltd", Forms.FrmInvoice.TxtCustCompName.Text)
@@ -186,7 +179,7 @@ Public Class QuoteTests
                    Assert.Contains("Quote number 1", mail.Result)
                    Assert.Contains("Quote number - 1.pdf", mail.Result)
                    Assert.Contains("JVBERi0", mail.Result)
-                   Assert.Contains("Quote emailed to Acme Ltd", Db("SELECT [Notes] FROM [tbQuote]").Rows(0)(0).ToString)
+                   Assert.Contains("Quote emailed to Acme Ltd", Sql("SELECT [Notes] FROM [tbQuote]").Rows(0)(0).ToString)
                    Assert.False(File.Exists(Home & "\Quote number - 1.pdf"))
                End Sub)
     End Sub
@@ -239,7 +232,7 @@ Public Class QuoteTests
                        print.BtnPrint.PerformClick()
                        Pump(300)
                    Next
-                   Assert.True(CBool(Db("SELECT [Printed] FROM [tbQuote]").Rows(0)(0)))
+                   Assert.True(CBool(Sql("SELECT [Printed] FROM [tbQuote]").Rows(0)(0)))
                    Assert.Equal("QUOTE PRINTED", q.LblInfo.Text)
                    q.BtnPrnQuo.PerformClick()
                    Dim toPdf = Application.OpenForms.OfType(Of SeldeBex.FrmPrintQuo)().Last()
@@ -280,7 +273,7 @@ Public Class QuoteTests
                    layout.LblDateDue.Location = New Point(500, 330)
                    layout.BtnSave.PerformClick()
                    Assert.Contains("Quote header saved", Messages)
-                   Assert.Equal("300,700", Db("SELECT [QuoNo] FROM [tbCustQuoHeader]").Rows(0)(0))
+                   Assert.Equal("300,700", Sql("SELECT [QuoNo] FROM [tbCustQuoHeader]").Rows(0)(0))
                    Assert.True(InkAt(New Rectangle(300, 700, 120, 14)))
                    layout.Close()
                    Main.TSMIQuoteHeader.PerformClick()
@@ -295,7 +288,7 @@ Public Class QuoteTests
                    q.TcQuoDetails.SelectedIndex = 2
                    q.TxtTemplateName.Text = "Kit"
                    q.BtnSaveTemplate.PerformClick()
-                   Assert.Equal(3, Db("SELECT * FROM [tbQuoteTemplatePart]").Rows.Count)
+                   Assert.Equal(3, Sql("SELECT * FROM [tbQuoteTemplatePart]").Rows.Count)
                    q.BtnNewQuo.PerformClick()
                    q.TcQuoDetails.SelectedIndex = 2
                    Invoke(q, "TcQuoDetails_Click", q.TcQuoDetails, EventArgs.Empty)
@@ -306,7 +299,7 @@ Public Class QuoteTests
                    q.TcQuoDetails.SelectedIndex = 2
                    q.DtgQuoTemplates.CurrentCell = q.DtgQuoTemplates.Item("Template Name", 0)
                    q.BtnDelete.PerformClick()
-                   Assert.Equal(0, Db("SELECT * FROM [tbQuoteTemplate]").Rows.Count + Db("SELECT * FROM [tbQuoteTemplatePart]").Rows.Count)
+                   Assert.Equal(0, Sql("SELECT * FROM [tbQuoteTemplate]").Rows.Count + Sql("SELECT * FROM [tbQuoteTemplatePart]").Rows.Count)
                End Sub)
     End Sub
 
@@ -323,11 +316,11 @@ Public Class QuoteTests
                    Assert.Equal("Valid for 30 days", q.TxtQuoText.Text)
                    q.TcQuoDetails.SelectedIndex = 0
                    q.BtnSaveQuo.PerformClick()
-                   Assert.Equal("Valid for 30 days", Db("SELECT [Quote Text] FROM [tbQuote]").Rows(0)(0))
+                   Assert.Equal("Valid for 30 days", Sql("SELECT [Quote Text] FROM [tbQuote]").Rows(0)(0))
                    q.TcQuoDetails.SelectedIndex = 3
                    q.CmbBoxQuoText.SelectedIndex = 0
                    q.BtnDeleteText.PerformClick()
-                   Assert.Equal(0, Db("SELECT * FROM [tbInvQuoText]").Rows.Count)
+                   Assert.Equal(0, Sql("SELECT * FROM [tbInvQuoText]").Rows.Count)
                    Assert.Equal(0, q.CmbBoxQuoText.Items.Count)
                End Sub)
     End Sub
@@ -385,7 +378,7 @@ Public Class QuoteTests
                    Assert.Equal("20", SeldeBex.Settings.USCanTax1)
                    SeldeBex.Settings.Country = country
                    ' A negative net shows the loss on cost.
-                   Db("UPDATE [tbQuote] SET [Sell]=-100, [Cost]=50")
+                   Sql("UPDATE [tbQuote] SET [Sell]=-100, [Cost]=50")
                    OpenFromList(q, 0)
                    Assert.Equal(Money(-150), q.TxtProfit.Text)
                    Assert.Equal("-300.00%", q.TxtProfPercent.Text)

@@ -27,13 +27,6 @@ Public Class StockTests
         End Get
     End Property
 
-    ''' <summary>A SELECT gives its first value (Nothing without rows); other SQL is run.</summary>
-    Private Shared Function Q(ByVal sql As String, ParamArray args As Object()) As Object
-        If Not sql.StartsWith("SELECT") Then Execute(Nothing, sql, args) : Return Nothing
-        Dim t = Query(Nothing, sql, args)
-        Return If(t.Rows.Count > 0, t.Rows(0)(0), Nothing)
-    End Function
-
     Private Shared Sub Setup()
         StartFresh()
         Main.TSBStock.PerformClick()
@@ -55,7 +48,7 @@ Public Class StockTests
         Stock.TxtSell1.Text = sell
         Stock.TxtInStock.Text = qty
         Stock.BtnSave.PerformClick()
-        Return CInt(Q("SELECT [Id] FROM [tbProdDesc] WHERE [Stock Code]=?", code))
+        Return CInt(Value("SELECT [Id] FROM [tbProdDesc] WHERE [Stock Code]=?", code))
     End Function
 
     Private Shared Sub OpenItem(ByVal code As String)
@@ -98,7 +91,7 @@ Public Class StockTests
     Public Sub ItemListFiltersSearchesAndCategoryTree()
         Ui.Run(Sub()
                    Setup()
-                   Q("INSERT INTO [tbContacts] ([Account Number], [Company Name], [Contact Type]) VALUES ('S1', 'Acme Tools', 'SUPPLIER')")
+                   Value("INSERT INTO [tbContacts] ([Account Number], [Company Name], [Contact Type]) VALUES ('S1', 'Acme Tools', 'SUPPLIER')")
                    Assert.Equal({"GARDEN", "TOOLS"}, Stock.TvCategories.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
                    Assert.Equal("SAWS", Stock.TvCategories.Nodes(1).Nodes(0).Text)
                    Assert.Equal("1", Stock.LblSubCatCount.Text)
@@ -135,11 +128,11 @@ Public Class StockTests
     Public Sub CategoriesAddDeleteAndTheirScreens()
         Ui.Run(Sub()
                    Setup()
-                   Assert.Equal("TOOLS\SAWS", Q("SELECT [Description] FROM [tbCategories] WHERE [Description] LIKE 'TOOLS\%'"))
+                   Assert.Equal("TOOLS\SAWS", Value("SELECT [Description] FROM [tbCategories] WHERE [Description] LIKE 'TOOLS\%'"))
                    Stock.TvCategories.SelectedNode = Stock.TvCategories.Nodes(1).Nodes(0)
                    Stock.BtnDeleteCat.PerformClick()
                    Assert.Contains("Delete Category TOOLS\SAWS?", Messages)
-                   Assert.Null(Q("SELECT [Description] FROM [tbCategories] WHERE [Description]='TOOLS\SAWS'"))
+                   Assert.Null(Value("SELECT [Description] FROM [tbCategories] WHERE [Description]='TOOLS\SAWS'"))
                    Assert.Equal(0, Stock.TvCategories.Nodes(1).Nodes.Count)
                    Stock.TcStock.SelectedIndex = 1
                    Stock.BtnAddCat.PerformClick()
@@ -172,11 +165,11 @@ Public Class StockTests
                    Stock.BtnInsertPic.PerformClick()
                    Stock.BtnSave.PerformClick()
                    Assert.Contains("No category or sub category selected." & vbCrLf & "Save the item anyway?", Messages)
-                   Dim id = CInt(Q("SELECT [Id] FROM [tbProdDesc] WHERE [Stock Code]='HS-1'"))
-                   Assert.Equal(20D, Q("SELECT [Sell] FROM [tbProdDesc] WHERE [Id]=?", id))
-                   Assert.Equal(True, Q("SELECT [Stock Controlled] FROM [tbProdDesc] WHERE [Id]=?", id))
-                   Assert.Equal("Steel blade" & vbLf & "Wood handle", Q("SELECT [Details] FROM [tbSpecs] WHERE [ProdDesc_Id]=?", id))
-                   Assert.NotNull(Q("SELECT [Picture] FROM [tbProdPics] WHERE [ProdDesc_Id]=?", id))
+                   Dim id = CInt(Value("SELECT [Id] FROM [tbProdDesc] WHERE [Stock Code]='HS-1'"))
+                   Assert.Equal(20D, Value("SELECT [Sell] FROM [tbProdDesc] WHERE [Id]=?", id))
+                   Assert.Equal(True, Value("SELECT [Stock Controlled] FROM [tbProdDesc] WHERE [Id]=?", id))
+                   Assert.Equal("Steel blade" & vbLf & "Wood handle", Value("SELECT [Details] FROM [tbSpecs] WHERE [ProdDesc_Id]=?", id))
+                   Assert.NotNull(Value("SELECT [Picture] FROM [tbProdPics] WHERE [ProdDesc_Id]=?", id))
                    ' A second item with the same code is refused.
                    AddItem("HS-1", "Other saw", "TOOLS", "1", "2", "0")
                    Assert.Contains("Item code HS-1 is already in use.", Messages)
@@ -208,16 +201,16 @@ Public Class StockTests
                    OnInputBox("Plastic")
                    after.BtnReplaceText.PerformClick()
                    after.BtnSave.PerformClick()
-                   Assert.Equal("Hand saw 500mm", Q("SELECT [Description] FROM [tbProdDesc] WHERE [Id]=?", id))
-                   Assert.Equal("Steel blade" & vbLf & "Plastic handle", Q("SELECT [Details] FROM [tbSpecs] WHERE [ProdDesc_Id]=?", id))
+                   Assert.Equal("Hand saw 500mm", Value("SELECT [Description] FROM [tbProdDesc] WHERE [Id]=?", id))
+                   Assert.Equal("Steel blade" & vbLf & "Plastic handle", Value("SELECT [Details] FROM [tbSpecs] WHERE [ProdDesc_Id]=?", id))
 
                    after.BtnDelPic.PerformClick()
                    after.BtnSave.PerformClick()
-                   Assert.Null(Q("SELECT [Picture] FROM [tbProdPics] WHERE [ProdDesc_Id]=?", id))
+                   Assert.Null(Value("SELECT [Picture] FROM [tbProdPics] WHERE [ProdDesc_Id]=?", id))
                    after.BtnDelItem.PerformClick()
                    Assert.Contains("Delete item Hand saw 500mm?", Messages)
-                   Assert.Null(Q("SELECT [Id] FROM [tbProdDesc] WHERE [Id]=?", id))
-                   Assert.Null(Q("SELECT [Details] FROM [tbSpecs] WHERE [ProdDesc_Id]=?", id))
+                   Assert.Null(Value("SELECT [Id] FROM [tbProdDesc] WHERE [Id]=?", id))
+                   Assert.Null(Value("SELECT [Details] FROM [tbSpecs] WHERE [ProdDesc_Id]=?", id))
                    Assert.Equal("", after.TxtItemDesc.Text)
                End Sub)
     End Sub
@@ -246,7 +239,7 @@ Public Class StockTests
 
                    Stock.CmbBoxTopMargin.Text = "30"
                    Stock.BtnSaveOffset.PerformClick()
-                   Assert.Equal(30, Q("SELECT [BCTopMargin] FROM [tbHouseKeeping]"))
+                   Assert.Equal(30, Value("SELECT [BCTopMargin] FROM [tbHouseKeeping]"))
                    Stock.ChkBoxSelectAllNone.Checked = True
                    Stock.ChkBoxSelectAllNone.Checked = False
                    Stock.ChkBoxPrnLbl1.Checked = True
@@ -266,10 +259,10 @@ Public Class StockTests
         Ui.Run(Sub()
                    Setup()
                    AddItem("HS-1", "Hand saw", "TOOLS", "10", "15", "5")
-                   Q("INSERT INTO [tbInvoice] ([Id], [Invoice Number], [Document Date]) VALUES (41, 7, '2024-03-01 00:00:00')")
-                   Q("INSERT INTO [tbInvoicePart] ([DocumentId], [Stock Code], [Sell], [Quantity]) VALUES (41, 'HS-1', 15, 2)")
-                   Q("INSERT INTO [tbInvoicePart] ([DocumentId], [Stock Code], [Sell], [Quantity]) VALUES (41, 'HS-1', 10, 3)")
-                   Q("INSERT INTO [tbReturns] ([RMA Number], [Stock Code], [Buy Price]) VALUES (3, 'HS-1', 9)")
+                   Value("INSERT INTO [tbInvoice] ([Id], [Invoice Number], [Document Date]) VALUES (41, 7, '2024-03-01 00:00:00')")
+                   Value("INSERT INTO [tbInvoicePart] ([DocumentId], [Stock Code], [Sell], [Quantity]) VALUES (41, 'HS-1', 15, 2)")
+                   Value("INSERT INTO [tbInvoicePart] ([DocumentId], [Stock Code], [Sell], [Quantity]) VALUES (41, 'HS-1', 10, 3)")
+                   Value("INSERT INTO [tbReturns] ([RMA Number], [Stock Code], [Buy Price]) VALUES (3, 'HS-1', 9)")
                    ShowTab(2)
                    Assert.Equal("5", Stock.LblSoldCnt.Text)
                    Assert.Equal(String.Format("{0:c}", 60), Stock.LblSoldNet.Text)
@@ -296,7 +289,7 @@ Public Class StockTests
                    Dim row = Stock.DtgStockList.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Stock Code").Value.ToString = "BL-1")
                    Invoke(Stock, "DtgStockList_CellDoubleClick", Stock.DtgStockList, New DataGridViewCellEventArgs(1, row.Index))
                    ' Item 1 is always used first.
-                   Assert.Equal(CStr(blade), Q("SELECT [Link ID 1] FROM [tbProdDesc] WHERE [Id]=?", saw))
+                   Assert.Equal(CStr(blade), Value("SELECT [Link ID 1] FROM [tbProdDesc] WHERE [Id]=?", saw))
                    Assert.Equal(3, Stock.TcStock.SelectedIndex)
                    Assert.Equal("Spare blade", Stock.LblLnkItem1Desc.Text)
                    Assert.Equal("BL-1", Stock.LblStlCodeLnkItem1.Text)
@@ -306,7 +299,7 @@ Public Class StockTests
                    Stock.CmbBoxFilters.SelectedIndex = 6
                    Assert.Equal(1, Stock.DtgStockList.Rows.Count)
                    Stock.BtnDelLnkItem1.PerformClick()
-                   Assert.Equal("", Q("SELECT [Link ID 1] FROM [tbProdDesc] WHERE [Id]=?", saw))
+                   Assert.Equal("", Value("SELECT [Link ID 1] FROM [tbProdDesc] WHERE [Id]=?", saw))
                    Assert.Equal("-", Stock.LblLnkItem1Desc.Text)
                End Sub)
     End Sub
@@ -369,12 +362,12 @@ Public Class StockTests
 
                    OpenItem("HS-1")
                    Stock.BtnDelItem.PerformClick()
-                   Q("UPDATE [tbProdDesc] SET [Sell]=99 WHERE [Stock Code]='SP-1'")
+                   Value("UPDATE [tbProdDesc] SET [Sell]=99 WHERE [Stock Code]='SP-1'")
                    OnFileDialog(csv)
                    Stock.TcStock.SelectedIndex = 0
                    Stock.BtnImport.PerformClick()
                    Assert.Contains("2 items imported from " & csv, Messages)
-                   Assert.Equal(12D, Q("SELECT [Sell] FROM [tbProdDesc] WHERE [Stock Code]='SP-1'"))
+                   Assert.Equal(12D, Value("SELECT [Sell] FROM [tbProdDesc] WHERE [Stock Code]='SP-1'"))
                    OpenItem("HS-1")
                    Assert.Equal("Hand saw, ""fine""", Stock.TxtItemDesc.Text)
                    Assert.Equal("TOOLS\SAWS", Stock.CmbBoxCat.Text)
@@ -395,15 +388,15 @@ Public Class StockTests
                    upd.ChkBoxSell1.Checked = True
                    upd.TxtSell1.Text = "50"
                    upd.BtnUpdatePricesCost.PerformClick()
-                   Assert.Equal(15D, Q("SELECT [Sell] FROM [tbProdDesc] WHERE [Stock Code]='HS-1'"))
-                   Q("UPDATE [tbProdDesc] SET [Sell]=21.5 WHERE [Stock Code]='HS-1'")
+                   Assert.Equal(15D, Value("SELECT [Sell] FROM [tbProdDesc] WHERE [Stock Code]='HS-1'"))
+                   Value("UPDATE [tbProdDesc] SET [Sell]=21.5 WHERE [Stock Code]='HS-1'")
                    Stock.BtnUpdatePrices.PerformClick()
                    upd = Application.OpenForms.OfType(Of SeldeBex.FrmUpdatePrices).Single()
                    upd.TcUpdatePrices.SelectedIndex = 1
                    upd.TxtPercent.Text = "7.5"
                    upd.CmbBoxSum.Text = "Minus"
                    upd.BtnUpdatePricesSell.PerformClick()
-                   Assert.Equal(20D, Q("SELECT [Sell] FROM [tbProdDesc] WHERE [Stock Code]='HS-1'"))
+                   Assert.Equal(20D, Value("SELECT [Sell] FROM [tbProdDesc] WHERE [Stock Code]='HS-1'"))
                    upd.TxtPercent.Text = "8.25"
                    Assert.Equal(1.0825, CDbl(Invoke(upd, "PreVAT")), 10)
                End Sub)
