@@ -53,33 +53,41 @@ Partial Public Class FrmSalesPurchases
     ''' CmbBoxInvPaymentMethod, and shows their total and count.
     ''' </summary>
     Sub InvoicePayments()
+        PeriodPayments("CUSTOMER", "[InvoiceNumber]", CmbBoxInvPaymentMethod, DtgInvPayments, TxtInvPaidGross, LblInvPaidCount, LblInvPaid)
+    End Sub
+
+    ''' <summary>
+    ''' Lists the payments of one contact type (CUSTOMER or SUPPLIER) made in the period, with their
+    ''' document number column, of the method chosen in MethodBox, and shows their total and count.
+    ''' </summary>
+    Private Sub PeriodPayments(ByVal ContactType As String, ByVal NumberColumn As String, ByVal MethodBox As ComboBox, ByVal Grid As DataGridView, ByVal GrossBox As TextBox, ByVal CountLabel As Label, ByVal PaidLabel As Label)
         On Error Resume Next
         Dim ByMethod As String = Nothing
         ' Index 0 is "All Payment Methods"; any other choice keeps that method's payments only.
-        If CmbBoxInvPaymentMethod.SelectedIndex > 0 Then ByMethod = " AND [Method]=?"
+        If MethodBox.SelectedIndex > 0 Then ByMethod = " AND [Method]=?"
         StartFormatDate()
-        FilterPaymentsBy = "SELECT [InvoiceNumber], [Amount], [Paydate], [Method], [ContactId], [Company Name] FROM [tbPayments], [tbContacts] WHERE [PayDate] BETWEEN #" & DTPFromDate.Text & "# AND #" & DTPToDate.Text & "# AND [ContactId]=[tbContacts.Id] AND [tbPayments.Contact Type]='CUSTOMER'" & ByMethod & " ORDER BY [PayDate] DESC"
-        Sql = "SELECT SUM(Amount) AS [Gross] FROM [tbPayments] WHERE [Paydate] BETWEEN #" & DTPFromDate.Text & "# AND #" & DTPToDate.Text & "# AND [Contact Type]='CUSTOMER'" & ByMethod
+        FilterPaymentsBy = "SELECT " & NumberColumn & ", [Amount], [Paydate], [Method], [ContactId], [Company Name] FROM [tbPayments], [tbContacts] WHERE [PayDate] BETWEEN #" & DTPFromDate.Text & "# AND #" & DTPToDate.Text & "# AND [ContactId]=[tbContacts.Id] AND [tbPayments.Contact Type]='" & ContactType & "'" & ByMethod & " ORDER BY [PayDate] DESC"
+        Sql = "SELECT SUM(Amount) AS [Gross] FROM [tbPayments] WHERE [Paydate] BETWEEN #" & DTPFromDate.Text & "# AND #" & DTPToDate.Text & "# AND [Contact Type]='" & ContactType & "'" & ByMethod
         StopFormatDate()
 
         Dim Dt As New DataTable()
         Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
         Dim da As New OleDbDataAdapter(FilterPaymentsBy, Con)
-        If ByMethod <> Nothing Then da.SelectCommand.Parameters.AddWithValue("?", CmbBoxInvPaymentMethod.Text)
+        If ByMethod <> Nothing Then da.SelectCommand.Parameters.AddWithValue("?", MethodBox.Text)
         da.Fill(Dt)
-        DtgInvPayments.DataSource = Dt
+        Grid.DataSource = Dt
 
-        TxtInvPaidGross.Text = String.Format("{0:c}", 0.0)
+        GrossBox.Text = String.Format("{0:c}", 0.0)
         Cmd = New OleDbCommand(Sql, Con)
-        If ByMethod <> Nothing Then Cmd.Parameters.AddWithValue("?", CmbBoxInvPaymentMethod.Text)
+        If ByMethod <> Nothing Then Cmd.Parameters.AddWithValue("?", MethodBox.Text)
         Con.Open()
         Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
         ' SUM over no rows is Null: CDbl fails and the box keeps its zero.
-        If Reader.Read Then TxtInvPaidGross.Text = String.Format("{0:c}", CDbl(Reader("Gross")))
+        If Reader.Read Then GrossBox.Text = String.Format("{0:c}", CDbl(Reader("Gross")))
         Con.Close()
-        LblInvPaidCount.Text = Dt.Rows.Count
-        LblInvPaid.Text = TxtInvPaidGross.Text
-        If LblInvPaidCount.Text = "0" Then LblInvPaid.Text = String.Format("{0:c}", 0.0)
+        CountLabel.Text = Dt.Rows.Count
+        PaidLabel.Text = GrossBox.Text
+        If CountLabel.Text = "0" Then PaidLabel.Text = String.Format("{0:c}", 0.0)
     End Sub
 
     ''' <summary>
@@ -146,31 +154,7 @@ Partial Public Class FrmSalesPurchases
     ''' CmbBoxPOPaymentMethod, and shows their total and count.
     ''' </summary>
     Sub POPayments()
-        On Error Resume Next
-        Dim ByMethod As String = Nothing
-        If CmbBoxPOPaymentMethod.SelectedIndex > 0 Then ByMethod = " AND [Method]=?"
-        StartFormatDate()
-        FilterPaymentsBy = "SELECT [PONumber], [Amount], [Paydate], [Method], [ContactId], [Company Name] FROM [tbPayments], [tbContacts] WHERE [PayDate] BETWEEN #" & DTPFromDate.Text & "# AND #" & DTPToDate.Text & "# AND [ContactId]=[tbContacts.Id] AND [tbPayments.Contact Type]='SUPPLIER'" & ByMethod & " ORDER BY [PayDate] DESC"
-        Sql = "SELECT SUM(Amount) AS [Gross] FROM [tbPayments] WHERE [Paydate] BETWEEN #" & DTPFromDate.Text & "# AND #" & DTPToDate.Text & "# AND [Contact Type]='SUPPLIER'" & ByMethod
-        StopFormatDate()
-
-        Dim Dt As New DataTable()
-        Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
-        Dim da As New OleDbDataAdapter(FilterPaymentsBy, Con)
-        If ByMethod <> Nothing Then da.SelectCommand.Parameters.AddWithValue("?", CmbBoxPOPaymentMethod.Text)
-        da.Fill(Dt)
-        DtgPOPayments.DataSource = Dt
-
-        TxtPOPaidGross.Text = String.Format("{0:c}", 0.0)
-        Cmd = New OleDbCommand(Sql, Con)
-        If ByMethod <> Nothing Then Cmd.Parameters.AddWithValue("?", CmbBoxPOPaymentMethod.Text)
-        Con.Open()
-        Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
-        If Reader.Read Then TxtPOPaidGross.Text = String.Format("{0:c}", CDbl(Reader("Gross")))
-        Con.Close()
-        LblPOPaidCount.Text = Dt.Rows.Count
-        LblPOPaid.Text = TxtPOPaidGross.Text
-        If LblPOPaidCount.Text = "0" Then LblPOPaid.Text = String.Format("{0:c}", 0.0)
+        PeriodPayments("SUPPLIER", "[PONumber]", CmbBoxPOPaymentMethod, DtgPOPayments, TxtPOPaidGross, LblPOPaidCount, LblPOPaid)
     End Sub
 
     ''' <summary>
