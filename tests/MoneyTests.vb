@@ -238,7 +238,6 @@ Public Class MoneyTests
                        Dim pages = OnPrint()
                        Click(b)
                        Assert.Equal(1, pages.Count)
-                       pages(0).Save("/tmp/money/" & b.Name & ".png")
                        ' Printing from the preview renders the report again: the same page, totals included.
                        Assert.True(Same(pages(0), Render(bk.PrintPreviewDialog1.Document)(0)), b.Name)
                    Next
@@ -259,7 +258,6 @@ Public Class MoneyTests
                    Dim pages = OnPrint()
                    Click(bk.BtnPrnVATReturn)
                    Assert.Equal(1, pages.Count)
-                   pages(0).Save("/tmp/money/vat.png")
                    Click(bk.BtnReconcileSave)
                    Assert.Equal("39.50", Value("SELECT [Row 5] FROM [tbVATReturn] WHERE [Reconciled Date]=?", Date.Today))
                    Assert.Equal(0, Value("SELECT COUNT(*) FROM [tbInvoice] WHERE [Reconciled]=0"))
@@ -332,7 +330,6 @@ Public Class MoneyTests
                    pp.RadButPeriods.Checked = True
                    Click(pp.BtnPrint)
                    Assert.Equal(1, pages.Count)
-                   pages(0).Save("/tmp/money/periods.png")
 
                    Click(sp.BtnDelPeriod)
                    Assert.Contains(Messages, Function(m) m.StartsWith("Delete period "))
@@ -353,7 +350,6 @@ Public Class MoneyTests
                        DirectCast(pp.Controls.Find(radio, True)(0), RadioButton).Checked = True
                        Click(pp.BtnPrint)
                        Assert.Equal(1, pages.Count)
-                       pages(0).Save("/tmp/money/" & radio & ".png")
                    Next
                End Sub)
     End Sub
