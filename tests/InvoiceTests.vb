@@ -149,6 +149,27 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub ConvertedQuoteShowsItsTotalsAndReopensInAFreshScreenForEditing()
+        Ui.Run(Sub()
+                   QuoteTests.SavedQuote(False).BtnQuoToInv.PerformClick()
+                   Dim inv = Forms.FrmInvoice
+                   Assert.Equal({"£40.00", "£4.00", "£44.00"}, {inv.TxtNetTotal.Text, inv.TxtVAT.Text, inv.TxtTotal.Text})
+                   inv.Close()
+                   Main.TSBInvoice.PerformClick()
+                   inv = Forms.FrmInvoice
+                   OpenFromList(inv, 0)
+                   Assert.Equal("£44.00", inv.TxtTotal.Text)
+                   inv.DtgInvDetails.CurrentCell = inv.DtgInvDetails.Item(4, 0)
+                   Invoke(inv, "DtgInvDetails_CellClick", inv.DtgInvDetails, New DataGridViewCellEventArgs(4, 0))
+                   inv.DtgInvDetails.Item("Quantity", 0).Value = "3"
+                   inv.DtgInvDetails.CurrentCell = inv.DtgInvDetails.Item(4, 1)
+                   Invoke(inv, "DtgInvDetails_KeyUp", inv.DtgInvDetails, New KeyEventArgs(Keys.Enter))
+                   inv.BtnSaveInv.PerformClick()
+                   Assert.Equal({50D, 6D, 56D}, Sql("SELECT [Sell], [Tax], [Inc Sell] FROM tbInvoice").Rows(0).ItemArray)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DiscountBlankLineSearchAndRepriceByBand()
         Ui.Run(Sub()
                    Dim inv = SavedInvoice()

@@ -39,8 +39,9 @@ Public Class QuoteTests
         Invoke(q, "DtgQuoDetails_KeyUp", q.DtgQuoDetails, New KeyEventArgs(Keys.Enter))
     End Sub
 
-    ' New quote for ACME1: 2 x W1 by its code, W2 from the search list, a free text line; saved.
-    Private Shared Function SavedQuote() As SeldeBex.FrmQuote
+    ' New quote for ACME1: 2 x W1 by its code, W2 from the search list, a free text line (unless
+    ' withText is False); saved.
+    Friend Shared Function SavedQuote(Optional ByVal withText As Boolean = True) As SeldeBex.FrmQuote
         Dim q = OpenQuotes()
         q.BtnNewQuo.PerformClick()
         q.TxtCustAccno.Text = "acme1"
@@ -54,8 +55,10 @@ Public Class QuoteTests
         Invoke(q, "TimerSearch_Tick", q.TimerSearch, EventArgs.Empty)
         q.DtgDescription.CurrentCell = q.DtgDescription.Item("Description", 0)
         Invoke(q, "DtgDescription_DoubleClick", q.DtgDescription, EventArgs.Empty)
-        OnInputBox("Delivery in 5 days")
-        Invoke(q, "BtnFFText_Click", q.BtnFFText, EventArgs.Empty)
+        If withText Then
+            OnInputBox("Delivery in 5 days")
+            Invoke(q, "BtnFFText_Click", q.BtnFFText, EventArgs.Empty)
+        End If
         q.BtnSaveQuo.PerformClick()
         Return q
     End Function
@@ -94,6 +97,24 @@ Public Class QuoteTests
                    Assert.Equal(2, Sql("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'").Rows(0)(0))
                    Assert.Equal(1, Sql("SELECT * FROM [tbQuote]").Rows.Count)
                    Assert.Equal(56D, Sql("SELECT [Inc Sell] FROM [tbQuote]").Rows(0)(0))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub QuoteReopenedInAFreshScreenShowsEveryLineAndSavesItsTotals()
+        Ui.Run(Sub()
+                   SavedQuote(False).Close()
+                   Main.TSBQuote.PerformClick()
+                   Dim q = Forms.FrmQuote
+                   OpenFromList(q, 0)
+                   Assert.Equal({Money(40), Money(44)}, {q.TxtNetTotal.Text, q.TxtTotal.Text})
+                   Assert.Equal("Inv No", q.DtgPreInv.Columns("Invoice Number").HeaderText)
+                   Click(q, 4, 0)
+                   q.DtgQuoDetails.Item("Quantity", 0).Value = "3"
+                   EnterKey(q, 4, 1)
+                   q.BtnSaveQuo.PerformClick()
+                   Dim h = Sql("SELECT [Sell], [Inc Sell] FROM [tbQuote]").Rows(0)
+                   Assert.Equal({50D, 56D}, {h(0), h(1)})
                End Sub)
     End Sub
 

@@ -22,6 +22,11 @@ Partial Public Class FrmInvoice
     End Sub
 
     Private Sub FrmInvoice_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono makes a grid's window only when its tab is first shown and then binds it again,
+        ' dropping the headings set on an invoice opened from the list or a quote and working the
+        ' totals out from all but its last line; the invoice tab's grids' windows are made first.
+        Dim Made As Long = DtgInvDetails.Handle.ToInt64 + DtgPreInv.Handle.ToInt64
+
         ' Any failure below, such as a missing database or table, is skipped silently. The tax
         ' rates and settings then keep whatever values they held before.
         On Error Resume Next

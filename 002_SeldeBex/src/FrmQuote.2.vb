@@ -20,6 +20,11 @@ Partial Public Class FrmQuote
     Private Sub FrmQuote_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Form Setting
 
+        ' Mono makes a grid's window only when its tab is first shown and then binds it again,
+        ' dropping the headings set on a quote opened from the list and working the totals out
+        ' from all but its last line; the quote tab's grids' windows are made first.
+        Dim Made As Long = DtgQuoDetails.Handle.ToInt64 + DtgPreInv.Handle.ToInt64
+
         '******************************************************************************************
         ' Tax / PostCode Settings Open
         If Settings.Country = "United States ($)" Then

@@ -282,7 +282,7 @@ Partial Public Class FrmQuote
 
             'CHECK IF STOCK ITEM AND PUT BACK INTO STOCK
             Dim Counter As Integer = 0
-            ' Rows from 0 to RowCount-2 are walked, so the last grid row is left out.
+            ' Rows from 0 to RowCount-2 are walked: the last grid row is the new-row placeholder.
             Dim TotalCount As Object = DtgQuoDetails.RowCount - 1
             Dim TotalIns As Integer = 0
             Dim StockControlled As Object = False
