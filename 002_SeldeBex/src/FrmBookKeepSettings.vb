@@ -64,11 +64,11 @@ Public Class FrmBookKeepSettings
         If Settings.Reader.Read Then
             VATReg = Settings.Reader.Item("VAT Registered").ToString
             CmbBoxBusType.Text = Settings.Reader.Item("Business Type").ToString
-            DTPBusStart.Text = Settings.Reader.Item("Business Start Date").ToString
+            DTPBusStart.Value = Settings.Reader.Item("Business Start Date")
             ' This line must stay after the start date. Setting DTPBusStart fires
             ' DTPBusStart_ValueChanged, which resets the year end to start plus one year. Only
             ' this later assignment restores the stored year end.
-            DTPYearEnd.Text = Settings.Reader.Item("Year End Date").ToString
+            DTPYearEnd.Value = Settings.Reader.Item("Year End Date")
             CAS = Settings.Reader.Item("CAS").ToString
             CmbBoxVATMonthEnd.Text = Settings.Reader.Item("VAT Month End").ToString
             CmbBoxVATFrequency.Text = Settings.Reader.Item("VAT Return Frequency").ToString

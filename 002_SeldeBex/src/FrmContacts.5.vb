@@ -464,7 +464,7 @@ guidlabel1:
 
         Sql = "SELECT SUM([Amount]) as [Total] FROM [tbPayments] WHERE [InvoiceID]=?"
         Cmd = New OleDbCommand(Sql, Con)
-        Cmd.Parameters.AddWithValue("?", DtgCustInvoices.Item("ID", DtgCustInvoices.CurrentCell.RowIndex).Value)
+        Cmd.Parameters.AddWithValue("?", DtgCustInvoices.Item("Id", DtgCustInvoices.CurrentCell.RowIndex).Value)
         Con.Open()
         Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection) 'Open DB
         If Reader.Read Then

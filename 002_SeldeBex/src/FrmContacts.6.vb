@@ -37,7 +37,7 @@ Partial Public Class FrmContacts
         'Select chosen customer invoice paid amount
         Sql = "SELECT SUM([Amount]) as [Total] FROM [tbPayments] WHERE [InvoiceID]=?"
         Cmd = New OleDbCommand(Sql, Con)
-        Cmd.Parameters.AddWithValue("?", DtgCustInvoices.Item("ID", DtgCustInvoices.CurrentRow.Index).Value)
+        Cmd.Parameters.AddWithValue("?", DtgCustInvoices.Item("Id", DtgCustInvoices.CurrentRow.Index).Value)
         Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
         If Reader.Read Then
             AmountPaid = String.Format("{0:c}", Reader.Item("Total")).ToString
@@ -311,7 +311,7 @@ Partial Public Class FrmContacts
                             Sql = "UPDATE [tbPO] SET [Paid]='-1' WHERE [Id]=?"
                             Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Settings.Database)
                             Cmd = New OleDbCommand(Sql, Con)
-                            Cmd.Parameters.AddWithValue("?", DtgSuppPO.Item("ID", RowCount).Value)
+                            Cmd.Parameters.AddWithValue("?", DtgSuppPO.Item("Id", RowCount).Value)
                             Con.Open()
                             Try
                                 Cmd.ExecuteNonQuery()
@@ -388,7 +388,7 @@ Partial Public Class FrmContacts
         'Select purchase order Total
         Sql = "SELECT SUM([Amount]) as [Total] FROM [tbPayments] WHERE [POId]=?"
         Cmd = New OleDbCommand(Sql, Con)
-        Cmd.Parameters.AddWithValue("?", DtgSuppPO.Item("ID", DtgSuppPO.CurrentCell.RowIndex).Value)
+        Cmd.Parameters.AddWithValue("?", DtgSuppPO.Item("Id", DtgSuppPO.CurrentCell.RowIndex).Value)
         Con.Open()
         Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
         If Reader.Read Then

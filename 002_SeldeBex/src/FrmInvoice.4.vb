@@ -284,7 +284,7 @@ Partial Public Class FrmInvoice
             .Columns("In Stock").HeaderText = "In"
             .Columns("In Stock").DisplayIndex = 8
             .Columns("In Stock").Width = 40
-            .Columns("Vat Rate").Visible = False
+            .Columns("VAT Rate").Visible = False
             .Columns("Location").Visible = False
             .Columns("Sell").Width = 65
             .Columns("Sell").DefaultCellStyle.Format = "c"

@@ -325,7 +325,7 @@ L0:
             ' The stock column is moved to display position 8.
             .Columns("In Stock").DisplayIndex = 8
             .Columns("In Stock").Width = "40"
-            .Columns("Vat Rate").Visible = False
+            .Columns("VAT Rate").Visible = False
             .Columns("Location").Visible = False
             .Columns("Sell").Width = "65"
             .Columns("Sell").DefaultCellStyle.Format = "c"
