@@ -132,7 +132,6 @@ Partial Class FrmPassword
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Change your password"
-        Me.TopMost = True
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
