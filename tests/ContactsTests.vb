@@ -199,6 +199,47 @@ Public Class ContactsTests
     End Sub
 
     <Fact>
+    Public Sub ChosenInvoiceShowsWhatIsLeftToPayAfterAPartPayment()
+        Ui.Run(Sub()
+                   Dim f = OpenContacts()
+                   AddContact(f, "CUSTOMER", "Acme Widgets")
+                   Value("INSERT INTO tbInvoice ([Invoice Number], [Document Date], [Inc Sell], [Paid], [ContactId], [Account Number]) VALUES (1001,?,120,0,?,'ACM001')", Date.Today, Value("SELECT [Id] FROM tbContacts"))
+                   Show(f, "ACM001")
+                   f.TCCustInfo.SelectedIndex = 2
+                   Invoke(f, "TCCustInfo_Click", f.TCCustInfo, EventArgs.Empty)
+                   f.ChkBoxCustPartPayment.Checked = True
+                   f.TxtCustAmountPaid.Text = "50"
+                   f.LstBoxCustPaymentMethods.SelectedItem = "Cash"
+                   f.DtgCustInvoices.CurrentCell = f.DtgCustInvoices("Inv No", 0)
+                   Invoke(f, "DtgCustInvoices_MouseUp", f.DtgCustInvoices, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                   f.BtnEnterCustPayment.PerformClick()
+                   ' Chosen again, the invoice tells what is left to pay and what has been paid.
+                   f.DtgCustInvoices.CurrentCell = f.DtgCustInvoices("Inv No", 0)
+                   Invoke(f, "DtgCustInvoices_MouseUp", f.DtgCustInvoices, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                   Assert.EndsWith(String.Format("{0:c}", 70) & " left to pay on this invoice. " & String.Format("{0:c}", 50) & " has been paid.", f.LblCustChosenInvTotal.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SupplierPaymentMarksThePOPaid()
+        Ui.Run(Sub()
+                   Dim f = OpenContacts()
+                   AddContact(f, "SUPPLIER", "Bolt Supplies")
+                   Value("INSERT INTO tbPO ([PO Number], [Document Date], [Inc Cost], [Paid], [ContactId], [Account Number]) VALUES (501,?,80,0,?,'BOL001')", Date.Today, Value("SELECT [Id] FROM tbContacts"))
+                   Show(f, "BOL001")
+                   f.TCSuppInfo.SelectedIndex = 1
+                   Invoke(f, "TCSuppInfo_Click", f.TCSuppInfo, EventArgs.Empty)
+                   f.DtgSuppPO.CurrentCell = f.DtgSuppPO("PO No", 0)
+                   Invoke(f, "DtgSuppPO_MouseUp", f.DtgSuppPO, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                   f.LstBoxSuppPaymentMethods.SelectedItem = "Cash"
+                   f.BtnEnterSuppPayment.PerformClick()
+                   Assert.Equal(80D, Value("SELECT SUM([Amount]) FROM tbPayments WHERE [PONumber]=501"))
+                   Assert.Equal(True, Value("SELECT [Paid] FROM tbPO WHERE [PO Number]=501"))
+                   Assert.DoesNotContain("Supplier payment failed", Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExtraContactsAreAddedListedAndDeleted()
         Ui.Run(Sub()
                    Dim f = OpenContacts()

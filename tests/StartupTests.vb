@@ -228,6 +228,23 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub BookkeepingSettingsShowAndKeepTheStoredDates()
+        Ui.Run(Sub()
+                   StartFresh()
+                   Execute(Nothing, "UPDATE [tbBKSettings] SET [Business Start Date]=?, [Year End Date]=?", #7/1/2024#, #6/30/2025#)
+                   InDialog(Of SeldeBex.FrmBookKeepSettings)(Sub(b)
+                                                                  Assert.Equal(#7/1/2024#, b.DTPBusStart.Value)
+                                                                  Assert.Equal(#6/30/2025#, b.DTPYearEnd.Value)
+                                                                  Press(b.BtnSaveInfo)
+                                                              End Sub)
+                   Main.TSMIBookKeepingSettings.PerformClick()
+                   Pump()
+                   Assert.Equal(#7/1/2024#, Value("SELECT [Business Start Date] FROM [tbBKSettings]"))
+                   Assert.Equal(#6/30/2025#, Value("SELECT [Year End Date] FROM [tbBKSettings]"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SwitchUserLogsTheOtherUserInWithTheirRights()
         Ui.Run(Sub()
                    StartFresh()
