@@ -163,7 +163,7 @@ Partial Public Class FrmContacts
         e.Graphics.DrawString("Account Number:   " & TxtOtherAccNo.Text, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 15, 300)
         If ChkBoxEmployee.Checked Then e.Graphics.DrawString("Employee", New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 15, 320)
         e.Graphics.DrawString("Address: " & vbNewLine & TxtOtherAddress.Text, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 15, 400)
-        e.Graphics.DrawString(TxtOtherPostCode.Text, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 15, 400 + (v_intLine * 21))
+        e.Graphics.DrawString(TxtOtherPostCode.Text, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 15, 400 + ((v_intLine + 1) * 16))
         e.Graphics.DrawString("Telephone:    " & TxtOtherTelephone.Text, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 15, 520)
         e.Graphics.DrawString("Fax:             " & TxtOtherFax.Text, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 15, 540)
         e.Graphics.DrawString("Mobile:         " & TxtOtherMobile.Text, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 15, 560)
