@@ -1870,7 +1870,6 @@ Partial Class FrmSystemSettings
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Main System Settings"
-        Me.TopMost = True
         Me.TcSystemSettings1.ResumeLayout(False)
         Me.TcpBuisDetails.ResumeLayout(False)
         Me.GroupBox1.ResumeLayout(False)
