@@ -283,6 +283,55 @@ Public Class InvoiceTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The text of the printed page that shows marker, as the PDF printer (cups-pdf) writes each
+    ''' print into the user's own ~/PDF, where other prints may land at the same time.
+    ''' </summary>
+    Private Shared Function PrintedPage(ByVal marker As String) As String
+        Dim folder = Path.Combine(File.ReadAllLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")
+        For i = 1 To 60
+            For Each pdf In If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf"), {}).Where(Function(f) File.GetLastWriteTime(f) > Date.Now.AddMinutes(-5))
+                Dim text = PdfText(pdf)
+                If text.Contains(marker) Then Return text
+            Next
+            Threading.Thread.Sleep(1000)
+        Next
+        Throw New TimeoutException("No printed page shows " & marker)
+    End Function
+
+    <Fact>
+    Public Sub PrintedPagesKeepTheirRightHandColumns()
+        Ui.Run(Sub()
+                   Dim inv = SavedInvoice()
+                   ' The invoice, printed at the print dialog's OK without a preview, keeps its totals column.
+                   Dim marker = Guid.NewGuid().ToString("N").Substring(0, 12)
+                   inv.TxtCustPo.Text = marker
+                   Dim print = PrintForm(inv)
+                   print.ChkBoxNoPreview.Checked = True
+                   OnDialog("DialogForm", Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
+                   print.BtnPrint.PerformClick()
+                   Dim page = PrintedPage(marker)
+                   Assert.Contains("15.50", page)
+                   Assert.Contains("30.60", page)
+                   ' With one printer the invoice list opens in the preview at once; its print button prints it, Total column and all.
+                   marker = Guid.NewGuid().ToString("N").Substring(0, 12)
+                   Value("UPDATE tbInvoice SET [Company Name]=?", marker)
+                   SeldeBex.Settings.PrinterCount = 1
+                   inv.TcInvoice.SelectedIndex = 0
+                   inv.BtnPrnInvList.PerformClick()
+                   Dim list = Application.OpenForms.OfType(Of SeldeBex.FrmPrintInvList)().Last()
+                   OnDialog("PrintPreviewDialog", Sub(f)
+                                                      Dim buttons = f.Controls.OfType(Of ToolBar)().First()
+                                                      Invoke(buttons, "OnButtonClick", New ToolBarButtonClickEventArgs(buttons.Buttons(0)))
+                                                      f.Close()
+                                                  End Sub)
+                   list.BtnPrint.PerformClick()
+                   page = PrintedPage(marker)
+                   Assert.Contains("Total", page)
+                   Assert.Contains("30.60", page)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub PrintsTheFilteredListAndTheProductList()
         Ui.Run(Sub()

@@ -29,6 +29,11 @@ Public Class FrmMain
 
         ApplicationWaitCursor.Cursor = Cursors.WaitCursor
         Me.Text = My.Application.Info.ProductName
+        ' Printing under Mono (Settings.PrintingUnderMono), removed first so that it is joined once.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            Application.RemoveMessageFilter(PrintingUnderMono.Hook)
+            Application.AddMessageFilter(PrintingUnderMono.Hook)
+        End If
         ' Login is modal and must come first, because the serial check and ViewToolStrip both read
         ' the Settings.Username it sets.
         Load_Login()

@@ -337,4 +337,55 @@ Module Settings
         Dim WhatLineINHasGot As String = LineIN
         Return WhatLineINHasGot
     End Function
+
+    '****************************************
+    'PRINTING UNDER MONO
+    ''' <summary>
+    ''' Mono's printer pages take one drawing unit as one point (1/72 inch), not as the 1/100 inch
+    ''' of Windows, so each printer page is scaled by 72/100 before it is drawn. Mono draws every
+    ''' page of a job on the same Graphics, so the scale is set afresh on each page.
+    ''' </summary>
+    Public Class PrinterPageController
+        Inherits StandardPrintController
+        Public Overrides Function OnStartPage(ByVal document As PrintDocument, ByVal e As PrintPageEventArgs) As Graphics
+            Dim Page As Graphics = MyBase.OnStartPage(document, e)
+            Page.ResetTransform()
+            Page.ScaleTransform(0.72F, 0.72F)
+            Return Page
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Joined once by FrmMain under Mono as a message filter, so that it meets each window when the
+    ''' window first takes part in the program's messages. The window's printouts that print straight
+    ''' to the printer go through PrinterPageController (previews keep their own controller), and the
+    ''' print button of a print preview, which under Mono only writes "do print here", prints the
+    ''' preview's document.
+    ''' </summary>
+    Public Class PrintingUnderMono
+        Implements IMessageFilter
+        Public Shared ReadOnly Hook As New PrintingUnderMono
+        Private ReadOnly Joined As New List(Of Form)
+
+        Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            Joined.RemoveAll(Function(Done) Done.IsDisposed)
+            For Each Open As Form In Application.OpenForms
+                If Joined.Contains(Open) Then Continue For
+                Joined.Add(Open)
+                For Each Field In Open.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                    Dim Document = TryCast(If(Field.FieldType Is GetType(PrintDocument), Field.GetValue(Open), Nothing), PrintDocument)
+                    If Document IsNot Nothing AndAlso Document.PrintController.GetType() Is GetType(StandardPrintController) Then Document.PrintController = New PrinterPageController
+                Next
+                If TypeOf Open Is PrintPreviewDialog Then AddHandler Open.Controls.OfType(Of ToolBar)().First().ButtonClick, AddressOf PreviewPrint_Click
+            Next
+            Return False
+        End Function
+
+        Private Sub PreviewPrint_Click(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs)
+            If CType(sender, ToolBar).Buttons.IndexOf(e.Button) <> 0 Then Exit Sub
+            Dim Document As PrintDocument = CType(CType(sender, ToolBar).FindForm(), PrintPreviewDialog).Document
+            Document.PrintController = New PrinterPageController
+            Document.Print()
+        End Sub
+    End Class
 End Module
