@@ -341,8 +341,9 @@ Module Settings
     '****************************************
     'PRINTING UNDER MONO
     ''' <summary>
-    ''' Mono's printer pages take one drawing unit as one point (1/72 inch), not as the 1/100 inch
-    ''' of Windows, so each printer page is scaled by 72/100 before it is drawn. Mono draws every
+    ''' On Mono's printer pages text takes one drawing unit as one point (1/72 inch) whatever the
+    ''' page unit, while lines and pictures follow the page unit. With the page unit in points and
+    ''' the page scaled by 72/100, both take one unit as the 1/100 inch of Windows. Mono draws every
     ''' page of a job on the same Graphics, so the scale is set afresh on each page.
     ''' </summary>
     Public Class PrinterPageController
@@ -350,6 +351,7 @@ Module Settings
         Public Overrides Function OnStartPage(ByVal document As PrintDocument, ByVal e As PrintPageEventArgs) As Graphics
             Dim Page As Graphics = MyBase.OnStartPage(document, e)
             Page.ResetTransform()
+            Page.PageUnit = GraphicsUnit.Point
             Page.ScaleTransform(0.72F, 0.72F)
             Return Page
         End Function
