@@ -235,10 +235,13 @@ Public Class QuoteTests
         End Using
     End Sub
 
-    ' The print dialog's OK and, when a preview follows, its window closed once shown.
+    ' The print dialog's OK and, when a preview follows, its window painted (the document prints then) and closed.
     Private Shared Sub AnswerPrint(ByVal withPreview As Boolean)
         OnDialog("DialogForm", Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
-        If withPreview Then OnDialog("PrintPreviewDialog", Sub(f) f.Close())
+        If withPreview Then OnDialog("PrintPreviewDialog", Sub(f)
+                                                              f.Controls.OfType(Of PrintPreviewControl)().First().Refresh()
+                                                              f.Close()
+                                                          End Sub)
     End Sub
 
     <Fact>
