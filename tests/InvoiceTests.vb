@@ -31,12 +31,13 @@ Public Class InvoiceTests
         Return Forms.FrmInvoice
     End Function
 
-    ''' <summary>Clicks a line's Item Code cell, types a stock code and presses Enter, as the user does.</summary>
-    Private Shared Sub EnterStockCode(ByVal inv As SeldeBex.FrmInvoice, ByVal row As Integer, ByVal code As String)
-        inv.DtgInvDetails.CurrentCell = inv.DtgInvDetails.Item(1, row)
-        Invoke(inv, "DtgInvDetails_CellClick", inv.DtgInvDetails, New DataGridViewCellEventArgs(1, row))
-        inv.DtgInvDetails.Item("Stock Code", row).Value = code
-        inv.DtgInvDetails.CurrentCell = inv.DtgInvDetails.Item(1, row + 1)
+    ''' <summary>Clicks a line's cell in the named column, types the value and presses Enter on the next line, as the user does.</summary>
+    Private Shared Sub EnterCell(ByVal inv As SeldeBex.FrmInvoice, ByVal row As Integer, ByVal name As String, ByVal value As String)
+        Dim column = inv.DtgInvDetails.Columns(name).Index
+        inv.DtgInvDetails.CurrentCell = inv.DtgInvDetails.Item(column, row)
+        Invoke(inv, "DtgInvDetails_CellClick", inv.DtgInvDetails, New DataGridViewCellEventArgs(column, row))
+        inv.DtgInvDetails.Item(name, row).Value = value
+        inv.DtgInvDetails.CurrentCell = inv.DtgInvDetails.Item(column, row + 1)
         Invoke(inv, "DtgInvDetails_KeyUp", inv.DtgInvDetails, New KeyEventArgs(Keys.Enter))
     End Sub
 
@@ -46,8 +47,8 @@ Public Class InvoiceTests
         inv.BtnNewInv.PerformClick()
         inv.TxtCustAccno.Text = "acme1"
         Invoke(inv, "TxtCustAccno_KeyUp", inv.TxtCustAccno, New KeyEventArgs(Keys.Enter))
-        EnterStockCode(inv, 0, "HAM1")
-        EnterStockCode(inv, 1, "SAW1")
+        EnterCell(inv, 0, "Stock Code", "HAM1")
+        EnterCell(inv, 1, "Stock Code", "SAW1")
         OnInputBox("Delivered by van")
         inv.BtnFFText.PerformClick()
         inv.BtnSaveInv.PerformClick()
@@ -122,11 +123,7 @@ Public Class InvoiceTests
                    Assert.Equal({"Acme Tools", "1", "£30.60"}, {inv.TxtCustCompName.Text, inv.TxtInvNo.Text, inv.TxtTotal.Text})
                    Assert.Equal("Claw hammer", inv.DtgInvDetails.Item("Description", 0).Value)
                    ' Three hammers instead of one: the update keeps the invoice and takes two more from stock.
-                   inv.DtgInvDetails.CurrentCell = inv.DtgInvDetails.Item(4, 0)
-                   Invoke(inv, "DtgInvDetails_CellClick", inv.DtgInvDetails, New DataGridViewCellEventArgs(4, 0))
-                   inv.DtgInvDetails.Item("Quantity", 0).Value = "3"
-                   inv.DtgInvDetails.CurrentCell = inv.DtgInvDetails.Item(4, 1)
-                   Invoke(inv, "DtgInvDetails_KeyUp", inv.DtgInvDetails, New KeyEventArgs(Keys.Enter))
+                   EnterCell(inv, 0, "Quantity", "3")
                    Invoke(inv, "TxtCustNotes_KeyDown", inv.TxtInvNotes, New KeyEventArgs(Keys.C))
                    inv.TxtInvNotes.Text = "Call first"
                    inv.BtnSaveInv.PerformClick()
@@ -159,11 +156,7 @@ Public Class InvoiceTests
                    inv = Forms.FrmInvoice
                    OpenFromList(inv, 0)
                    Assert.Equal("£44.00", inv.TxtTotal.Text)
-                   inv.DtgInvDetails.CurrentCell = inv.DtgInvDetails.Item(4, 0)
-                   Invoke(inv, "DtgInvDetails_CellClick", inv.DtgInvDetails, New DataGridViewCellEventArgs(4, 0))
-                   inv.DtgInvDetails.Item("Quantity", 0).Value = "3"
-                   inv.DtgInvDetails.CurrentCell = inv.DtgInvDetails.Item(4, 1)
-                   Invoke(inv, "DtgInvDetails_KeyUp", inv.DtgInvDetails, New KeyEventArgs(Keys.Enter))
+                   EnterCell(inv, 0, "Quantity", "3")
                    inv.BtnSaveInv.PerformClick()
                    Assert.Equal({50D, 6D, 56D}, Sql("SELECT [Sell], [Tax], [Inc Sell] FROM tbInvoice").Rows(0).ItemArray)
                End Sub)
@@ -421,7 +414,7 @@ Public Class InvoiceTests
                    inv.BtnNewInv.PerformClick()
                    inv.TxtCustAccno.Text = "ACME1"
                    Invoke(inv, "TxtCustAccno_KeyUp", inv.TxtCustAccno, New KeyEventArgs(Keys.Enter))
-                   EnterStockCode(inv, 0, "HAM1")
+                   EnterCell(inv, 0, "Stock Code", "HAM1")
                    Dim line = ReadPort(master)
                    Assert.Contains("Claw hammer", line)
                    Assert.Contains("#12.00", line)
