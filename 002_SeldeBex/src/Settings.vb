@@ -375,7 +375,8 @@ Module Settings
                 If Joined.Contains(Open) Then Continue For
                 Joined.Add(Open)
                 For Each Field In Open.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                    Dim Document = TryCast(If(Field.FieldType Is GetType(PrintDocument), Field.GetValue(Open), Nothing), PrintDocument)
+                    If Field.FieldType IsNot GetType(PrintDocument) Then Continue For
+                    Dim Document = CType(Field.GetValue(Open), PrintDocument)
                     If Document IsNot Nothing AndAlso Document.PrintController.GetType() Is GetType(StandardPrintController) Then Document.PrintController = New PrinterPageController
                 Next
                 If TypeOf Open Is PrintPreviewDialog Then AddHandler Open.Controls.OfType(Of ToolBar)().First().ButtonClick, AddressOf PreviewPrint_Click
