@@ -37,6 +37,9 @@ Public Module Ui
                      Catch ex As Exception
                          err = ex
                      Finally
+                         ' What the body left is finalized now, while this thread waits (see test.runsettings).
+                         GC.Collect()
+                         GC.WaitForPendingFinalizers()
                          done.Set()
                      End Try
                  End Sub)
