@@ -176,8 +176,7 @@ Public Class ContactsTests
                    f.TCCustInfo.SelectedIndex = 2
                    Invoke(f, "TCCustInfo_Click", f.TCCustInfo, EventArgs.Empty)
                    f.DtgCustInvoices.ClearSelection()
-                   f.DtgCustInvoices.CurrentCell = f.DtgCustInvoices("Inv No", 1)
-                   Invoke(f, "DtgCustInvoices_MouseUp", f.DtgCustInvoices, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                   ClickCell(f, f.DtgCustInvoices, f.DtgCustInvoices.Columns("Inv No").Index, 1)
                    Assert.Equal(String.Format("{0:c}", 20), f.TxtCustAmountPaid.Text)
                    f.LstBoxCustPaymentMethods.SelectedItem = "Cash"
                    f.BtnEnterCustPayment.PerformClick()
@@ -210,12 +209,10 @@ Public Class ContactsTests
                    f.ChkBoxCustPartPayment.Checked = True
                    f.TxtCustAmountPaid.Text = "50"
                    f.LstBoxCustPaymentMethods.SelectedItem = "Cash"
-                   f.DtgCustInvoices.CurrentCell = f.DtgCustInvoices("Inv No", 0)
-                   Invoke(f, "DtgCustInvoices_MouseUp", f.DtgCustInvoices, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                   ClickCell(f, f.DtgCustInvoices, f.DtgCustInvoices.Columns("Inv No").Index, 0)
                    f.BtnEnterCustPayment.PerformClick()
                    ' Chosen again, the invoice tells what is left to pay and what has been paid.
-                   f.DtgCustInvoices.CurrentCell = f.DtgCustInvoices("Inv No", 0)
-                   Invoke(f, "DtgCustInvoices_MouseUp", f.DtgCustInvoices, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                   ClickCell(f, f.DtgCustInvoices, f.DtgCustInvoices.Columns("Inv No").Index, 0)
                    Assert.EndsWith(String.Format("{0:c}", 70) & " left to pay on this invoice. " & String.Format("{0:c}", 50) & " has been paid.", f.LblCustChosenInvTotal.Text)
                End Sub)
     End Sub
@@ -229,8 +226,7 @@ Public Class ContactsTests
                    Show(f, "BOL001")
                    f.TCSuppInfo.SelectedIndex = 1
                    Invoke(f, "TCSuppInfo_Click", f.TCSuppInfo, EventArgs.Empty)
-                   f.DtgSuppPO.CurrentCell = f.DtgSuppPO("PO No", 0)
-                   Invoke(f, "DtgSuppPO_MouseUp", f.DtgSuppPO, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                   ClickCell(f, f.DtgSuppPO, f.DtgSuppPO.Columns("PO No").Index, 0)
                    f.LstBoxSuppPaymentMethods.SelectedItem = "Cash"
                    f.BtnEnterSuppPayment.PerformClick()
                    Assert.Equal(80D, Value("SELECT SUM([Amount]) FROM tbPayments WHERE [PONumber]=501"))

@@ -147,6 +147,13 @@ Public Module Ui
         Loop While Date.Now < until
     End Sub
 
+    ''' <summary>A mouse click in a grid cell: the cell becomes current, then the grid's MouseUp.</summary>
+    Public Sub ClickCell(ByVal form As Form, ByVal grid As DataGridView, ByVal col As Integer, ByVal row As Integer)
+        grid.CurrentCell = grid(col, row)
+        Dim r = grid.GetCellDisplayRectangle(col, row, False)
+        Invoke(form, grid.Name & "_MouseUp", grid, New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0))
+    End Sub
+
     ''' <summary>Calls a form's Private event handler or method by name, as its control would.</summary>
     Public Function Invoke(ByVal target As Object, ByVal name As String, ParamArray args As Object()) As Object
         Dim m = target.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).

@@ -81,13 +81,6 @@ Public Class MoneyTests
         Pump(50)
     End Sub
 
-    ''' <summary>A mouse click in a grid cell: the cell becomes current, then the grid's MouseUp.</summary>
-    Private Shared Sub ClickCell(ByVal form As Form, ByVal grid As DataGridView, ByVal col As Integer, ByVal row As Integer)
-        grid.CurrentCell = grid(col, row)
-        Dim r = grid.GetCellDisplayRectangle(col, row, False)
-        Invoke(form, grid.Name & "_MouseUp", grid, New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0))
-    End Sub
-
     ''' <summary>Bookkeeping with the invoice payments listed, ticked and deposited into Current.</summary>
     Private Shared Function DepositSalesIncome() As SeldeBex.FrmBookKeeping
         Open(Function(m) m.TSBBookKeeping)
