@@ -154,6 +154,36 @@ Public Module Ui
         Invoke(form, grid.Name & "_MouseUp", grid, New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0))
     End Sub
 
+    ''' <summary>
+    ''' A user's left click in the middle of a rectangle of a control, then the action after. A user clicks a
+    ''' window that takes part in the program's messages, so the click is posted when the next message has
+    ''' passed the program's message filters: Mono dispatches messages without the filters while it shows a
+    ''' window, and in Application.DoEvents (so in Pump). The button's down and up, and then the action,
+    ''' go through Mono's message queue.
+    ''' </summary>
+    Public Sub UserClick(ByVal target As Control, ByVal area As Drawing.Rectangle, ByVal after As MethodInvoker)
+        Application.AddMessageFilter(New PostedClick With {.Target = target, .Area = area, .After = after})
+    End Sub
+
+    Private Class PostedClick
+        Implements IMessageFilter
+        Public Target As Control, Area As Drawing.Rectangle, After As MethodInvoker
+
+        Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            Application.RemoveMessageFilter(Me)
+            Dim forms = GetType(Control).Assembly
+            Dim post = forms.GetType("System.Windows.Forms.XplatUI").GetMethods(BindingFlags.NonPublic Or BindingFlags.Static).
+                First(Function(x) x.Name = "PostMessage" AndAlso x.GetParameters().Length = 4)
+            Dim at As New IntPtr((Area.Y + Area.Height \ 2) << 16 Or (Area.X + Area.Width \ 2))
+            ' WM_LBUTTONDOWN with MK_LBUTTON, then WM_LBUTTONUP.
+            For Each msg In {&H201, &H202}
+                post.Invoke(Nothing, {Target.Handle, [Enum].ToObject(forms.GetType("System.Windows.Forms.Msg"), msg), New IntPtr(&H202 - msg), at})
+            Next
+            Target.BeginInvoke(After)
+            Return False
+        End Function
+    End Class
+
     ''' <summary>Calls a form's Private event handler or method by name, as its control would.</summary>
     Public Function Invoke(ByVal target As Object, ByVal name As String, ParamArray args As Object()) As Object
         Dim m = target.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).
