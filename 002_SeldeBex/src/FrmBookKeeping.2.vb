@@ -10,6 +10,8 @@ Partial Public Class FrmBookKeeping
         FrmMain.TSBBookKeeping.CheckState = CheckState.Unchecked 'Make sure button is in correct state when form opened
         FrmMain.Current_ActiveMdiChild()
         GC.Collect()
+        ' Under Mono, libgdiplus breaks when fonts are released on the finalizer thread while the UI thread draws.
+        GC.WaitForPendingFinalizers()
     End Sub
 
     Private Sub FrmBookKeeping_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -15,6 +15,8 @@ Partial Public Class FrmContacts
         FrmMain.TSBContacts.CheckState = CheckState.Unchecked
         FrmMain.UnCheck_Toolbar_Buttons()
         GC.Collect()
+        ' Under Mono, libgdiplus breaks when fonts are released on the finalizer thread while the UI thread draws.
+        GC.WaitForPendingFinalizers()
     End Sub
 
     Private Sub FrmContacts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

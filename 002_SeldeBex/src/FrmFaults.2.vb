@@ -10,6 +10,8 @@ Partial Public Class FrmFaults
         FrmMain.TSBFaultReporting.CheckState = CheckState.Unchecked
         FrmMain.Current_ActiveMdiChild()
         GC.Collect()
+        ' Under Mono, libgdiplus breaks when fonts are released on the finalizer thread while the UI thread draws.
+        GC.WaitForPendingFinalizers()
     End Sub
 
     Private Sub FrmFaults_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -73,6 +73,8 @@ Public Class FrmInfoPanel
         FrmMain.Current_ActiveMdiChild()
         ' Call garbage collection to release memory
         GC.Collect()
+        ' Under Mono, libgdiplus breaks when fonts are released on the finalizer thread while the UI thread draws.
+        GC.WaitForPendingFinalizers()
         ' ****************************************************************************
     End Sub
 #End Region

@@ -13,6 +13,8 @@ Partial Public Class FrmInvoice
         FrmMain.TSBInvoice.CheckState = CheckState.Unchecked
         FrmMain.UnCheck_Toolbar_Buttons()
         GC.Collect()
+        ' Under Mono, libgdiplus breaks when fonts are released on the finalizer thread while the UI thread draws.
+        GC.WaitForPendingFinalizers()
     End Sub
 
     Private Sub FrmInvoice_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

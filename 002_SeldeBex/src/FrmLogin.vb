@@ -9,6 +9,8 @@ Public Class FrmLogin
     FrmMain.Opacity = 1
     Opacity = 1
     GC.Collect()
+    ' Under Mono, libgdiplus breaks when fonts are released on the finalizer thread while the UI thread draws.
+    GC.WaitForPendingFinalizers()
   End Sub
   Private Sub FrmLogin_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
     On Error Resume Next

@@ -20,6 +20,8 @@ Partial Public Class FrmPO
         ' GC.Collect forces a full, blocking collection of all generations on the UI thread.
         ' Closing can pause while it runs.
         GC.Collect()
+        ' Under Mono, libgdiplus breaks when fonts are released on the finalizer thread while the UI thread draws.
+        GC.WaitForPendingFinalizers()
     End Sub
 
 End Class

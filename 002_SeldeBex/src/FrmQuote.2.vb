@@ -15,6 +15,8 @@ Partial Public Class FrmQuote
         FrmMain.TSBQuote.CheckState = CheckState.Unchecked
         FrmMain.UnCheck_Toolbar_Buttons()
         GC.Collect()
+        ' Under Mono, libgdiplus breaks when fonts are released on the finalizer thread while the UI thread draws.
+        GC.WaitForPendingFinalizers()
     End Sub
 
     Private Sub FrmQuote_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load

@@ -17,6 +17,8 @@ Partial Public Class FrmRMA
         FrmMain.TSBRMA.CheckState = CheckState.Unchecked
         FrmMain.Current_ActiveMdiChild()
         System.GC.Collect()
+        ' Under Mono, libgdiplus breaks when fonts are released on the finalizer thread while the UI thread draws.
+        System.GC.WaitForPendingFinalizers()
     End Sub
 
     Private Sub FrmRMA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

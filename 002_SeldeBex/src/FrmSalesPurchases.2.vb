@@ -21,6 +21,8 @@ Partial Public Class FrmSalesPurchases
         FrmMain.Current_ActiveMdiChild()
         ' This forces a full garbage collection every time the form closes.
         GC.Collect()
+        ' Under Mono, libgdiplus breaks when fonts are released on the finalizer thread while the UI thread draws.
+        GC.WaitForPendingFinalizers()
 
     End Sub
     Private Sub FrmInvoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
