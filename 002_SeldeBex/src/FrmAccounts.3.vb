@@ -93,7 +93,7 @@ Partial Public Class FrmAccounts
         '=========================
 
         FilterPaymentsBy = ("SELECT [Invoice Number], [Company Name], [Document Date], [Sell], [Inc Sell], [Account Number] FROM [tbInvoice] " & _
-        "WHERE [Document Date] BETWEEN #" & DTPStart.Text & "# AND #" & DTPStop.Text & "# ORDER BY [Invoice Number] DESC")
+        "WHERE [Document Date] BETWEEN #" & DTPStart.Value.ToString("yyyy-MM-dd") & "# AND #" & DTPStop.Value.ToString("yyyy-MM-dd") & "# ORDER BY [Invoice Number] DESC")
 
         Dim dt As New DataTable
         Dim dgts As New DataGridTableStyle
