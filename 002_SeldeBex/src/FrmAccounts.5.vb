@@ -9,9 +9,9 @@ Partial Public Class FrmAccounts
     ''' Jan..Dec. It keeps the largest in MaxValue and sets the chart's scale labels.
     ''' </summary>
     Public Sub FindMaxValue()
-        ' Any runtime error skips to the next statement. A failed date conversion therefore leaves
-        ' the dates from the previous step in place, and the month is still queried.
-        On Error Resume Next
+        ' Any runtime error ends the run and is reported, so no month is queried with the dates
+        ' from the previous step.
+        On Error GoTo FindMaxValueError
         Dim TmpYear
         TmpYear = CmbBoxYear.Text
         Dim JanStartDate As Date = Nothing
@@ -78,7 +78,7 @@ Partial Public Class FrmAccounts
         End If
 
         If Settings.Country = "United States ($)" Then
-            JanStartDate = "03/01/" & TmpYear : JanEndDate = "31/03/" & TmpYear
+            JanStartDate = "03/01/" & TmpYear : JanEndDate = "03/31/" & TmpYear
         End If
 
         FilterTotals = "SELECT SUM([Inc Sell]) As [Gross Total] FROM [tbInvoice] WHERE [Document Date] BETWEEN " &
@@ -241,7 +241,10 @@ Partial Public Class FrmAccounts
         ' The midpoint label is half the maximum, so a 5000 maximum shows 2500.
         LblMid.Text = Split(String.Format("{0:c}", MaxValue / 2), ".")(0)
         LblMin.Text = Split(String.Format("{0:c}", 0), ".")(0)
+        Exit Sub
 
+FindMaxValueError:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     ''' <summary>
