@@ -69,8 +69,11 @@ Public Class FrmAddCategory
         Cmd = New OleDbCommand(Sql, Con)
         Cmd.Parameters.AddWithValue("@Description", Convert.ToString(LstBoxCat.SelectedItem))
         Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            Cmd.ExecuteNonQuery()
+        Finally
+            Con.Close()
+        End Try
 
         LstBoxCat.Items.Clear()
         Load_Category()
@@ -79,14 +82,19 @@ Public Class FrmAddCategory
 
     Public Sub AddCategory()
 
+        If Trim(TxtCatName.Text) = "" Then Exit Sub
+
         Sql = "INSERT INTO [tbCategories] ([Description]) " & _
               "VALUES (?)"
         Cmd = New OleDbCommand(Sql, Con)
         ' For example, "a/b's" is stored as "A\B`S".
         Cmd.Parameters.AddWithValue("@Description", UCase(Replace(Replace(TxtCatName.Text, "/", "\"), "'", "`")) & "")
         Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            Cmd.ExecuteNonQuery()
+        Finally
+            Con.Close()
+        End Try
         TxtCatName.Text = Nothing
         LstBoxCat.Items.Clear()
         Load_Category()
