@@ -72,8 +72,11 @@ Public Class FrmAddConSource
         Cmd = New OleDbCommand(Sql, Con)
         Cmd.Parameters.AddWithValue("@Source", Convert.ToString(LstBoxSource.SelectedItem))
         Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            Cmd.ExecuteNonQuery()
+        Finally
+            Con.Close()
+        End Try
 
         LstBoxSource.Items.Clear()
         Load_Source()
@@ -91,8 +94,11 @@ Public Class FrmAddConSource
         ' "WORD OF MOUTH`S". This text box sets no MaxLength.
         Cmd.Parameters.AddWithValue("@Source", UCase(Replace(TxtSourceName.Text, "'", "`")) & "")
         Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            Cmd.ExecuteNonQuery()
+        Finally
+            Con.Close()
+        End Try
         TxtSourceName.Text = Nothing
         LstBoxSource.Items.Clear()
         Load_Source()
