@@ -62,8 +62,11 @@ Public Class FrmAddManufacturer
         Cmd = New OleDbCommand(Sql, Con)
         Cmd.Parameters.AddWithValue("@Manufacturer", Convert.ToString(LstBoxMan.SelectedItem))
         Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            Cmd.ExecuteNonQuery()
+        Finally
+            Con.Close()
+        End Try
 
         LstBoxMan.Items.Clear()
         Load_Manufacturer()
@@ -72,14 +75,19 @@ Public Class FrmAddManufacturer
 
     Public Sub AddManufacturer()
 
+        If Trim(TxtManName.Text) = "" Then Exit Sub
+
         Sql = "INSERT INTO [tbManufacturer] ([Manufacturer]) " & _
               "VALUES (?)"
         Cmd = New OleDbCommand(Sql, Con)
         ' The text box caps input at 25 characters. For example, "o'neil" is stored as "O`NEIL".
         Cmd.Parameters.AddWithValue("@Manufacturer", UCase(Replace(TxtManName.Text, "'", "`")) & "")
         Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            Cmd.ExecuteNonQuery()
+        Finally
+            Con.Close()
+        End Try
         TxtManName.Text = Nothing
         ' Clear before reloading, or Load_Manufacturer appends duplicate entries.
         LstBoxMan.Items.Clear()
