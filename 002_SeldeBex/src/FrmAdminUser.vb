@@ -343,9 +343,14 @@ Public Class FrmAdminUser
         Cmd = New OleDb.OleDbCommand(Sql, Con)
         Cmd.Parameters.AddWithValue("?", ID)
 
+        Err.Clear()
         Con.Open()
         Cmd.ExecuteNonQuery()
         Con.Close()
+        If Err.Number <> 0 Then
+            MsgBox("Delete failed", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
 
         BtnAddUser.Visible = True
         BtnUpdateUser.Visible = False
@@ -383,8 +388,8 @@ Public Class FrmAdminUser
         AL.Add(UCase(TxtPassWord1.Text))
         AL.Add(UserRestrictions)
         AL.Add(TxtEmail.Text)
-        AL.Add(Nothing)
-        AL.Add(Nothing)
+        AL.Add(DtgUsers.Item("EPoS Password", Index).Value)
+        AL.Add(DtgUsers.Item("EPoS Restrictions", Index).Value)
 
         SB.Append(" WHERE [ID]=?")
         AL.Add(DtgUsers.Item("Id", Index).Value)
