@@ -385,6 +385,11 @@ Public Class FrmBookKeepSettings
         Settings.Cmd.ExecuteNonQuery()
         Settings.Con.Close()
 
+        If Err.Number <> 0 Then
+            MsgBox("Add account failed", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+
         ' The inputs go back to the designer defaults, and the balance date is reset to today.
         TxtAccName.Text = Nothing
         CmboBoxAccType.Text = "Select"
