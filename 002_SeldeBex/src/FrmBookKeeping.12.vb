@@ -382,8 +382,8 @@ Partial Public Class FrmBookKeeping
         Dim Dt As New DataTable
         Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Settings.Database)
         ' BETWEEN includes both the from and the to date.
-        Sql = "Select [Id], [Date], [Details], [Withdraw], [Deposit], [Balance] FROM [tbAccountStatements] WHERE [AccNoId]=" & AccNoId & " AND [Date] BETWEEN #" & DTPFromStatement.Text & "# AND #" & DTPToStatement.Text & "#"
-        FilterStatement = "Select [Id], [Date], [Details], [Withdraw], [Deposit], [Balance] FROM [tbAccountStatements] WHERE [AccNoId]=" & AccNoId & " AND [Date] BETWEEN #" & DTPFromStatement.Text & "# AND #" & DTPToStatement.Text & "#"
+        Sql = "Select [Id], [Date], [Details], [Withdraw], [Deposit], [Balance] FROM [tbAccountStatements] WHERE [AccNoId]=" & AccNoId & " AND [Date] BETWEEN #" & DTPFromStatement.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# AND #" & DTPToStatement.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
+        FilterStatement = "Select [Id], [Date], [Details], [Withdraw], [Deposit], [Balance] FROM [tbAccountStatements] WHERE [AccNoId]=" & AccNoId & " AND [Date] BETWEEN #" & DTPFromStatement.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# AND #" & DTPToStatement.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
         Da = New OleDbDataAdapter(Sql, Con)
         Da.Fill(Dt)
         DtgStatement.DataSource = Dt
