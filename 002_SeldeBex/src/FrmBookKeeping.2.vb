@@ -264,10 +264,10 @@ Partial Public Class FrmBookKeeping
 
 
         'Add values to drop down lists
-        On Error Resume Next
         Dim PayCount As Integer = -1
         Dim i As Integer = 0
         Dim MyValue As String = Nothing
+        Try
         'Custom method list
         For Each MyValue In Settings.PaymentTypes
             'Change 'Cheque' to 'Check' if user selects US.
@@ -286,6 +286,7 @@ Partial Public Class FrmBookKeeping
         ' both lists appears twice, with the settings entries first.
         Settings.Sql = "SELECT [Method] FROM [tbPaymentMethod] ORDER BY [Method] Asc"
         Settings.Cmd = New OleDb.OleDbCommand(Settings.Sql, Settings.Con)
+        If Settings.Con.State <> ConnectionState.Closed Then Settings.Con.Close()
         Settings.Con.Open()
         ' CloseConnection ties the connection to the reader. The Close call below shuts it again
         ' after the read loop.
@@ -293,16 +294,25 @@ Partial Public Class FrmBookKeeping
         While Settings.Reader.Read
             ' The query returns one field, so the loop leaves MyValue holding that field,
             ' [Method], for the current row.
+            MyValue = Nothing
             For i = 0 To Settings.Reader.FieldCount - 1
                 'Read the payment names into string
-                MyValue = Settings.Reader.Item(i)
+                If Not IsDBNull(Settings.Reader.Item(i)) Then MyValue = Settings.Reader.Item(i)
             Next
             ' As with the tax rate, a payment method loaded into a row must match one of these
             ' item strings.
-            ColPaymentMethod.Items.Add(MyValue)
-            PayCount = PayCount + 1
+            If MyValue IsNot Nothing Then
+                ColPaymentMethod.Items.Add(MyValue)
+                PayCount = PayCount + 1
+            End If
         End While
         Settings.Con.Close()
+        Catch ex As Exception
+            MsgBox("Payment methods could not be loaded: " & ex.Message)
+        Finally
+            If Settings.Reader IsNot Nothing Then Settings.Reader.Close()
+            Settings.Con.Close()
+        End Try
 
         Dim ColCategory As New DataGridViewComboBoxColumn
         ColCategory.Name = "Category"
@@ -311,6 +321,7 @@ Partial Public Class FrmBookKeeping
 
         ' Custom Category list
         Dim MyText As String = Nothing
+        Try
         For Each MyText In Settings.IncomeCategories
             ColCategory.Items.Add(MyText)
         Next
@@ -323,16 +334,26 @@ Partial Public Class FrmBookKeeping
         i = 0
         Settings.Sql = "SELECT [Income] FROM [tbBKCategories] ORDER BY [Income] Asc"
         Settings.Cmd = New OleDb.OleDbCommand(Settings.Sql, Settings.Con)
+        If Settings.Con.State <> ConnectionState.Closed Then Settings.Con.Close()
         Settings.Con.Open()
         Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
         While Settings.Reader.Read
+            MyText = Nothing
             For i = 0 To Settings.Reader.FieldCount - 1
-                MyText = Settings.Reader.Item(i)
+                If Not IsDBNull(Settings.Reader.Item(i)) Then MyText = Settings.Reader.Item(i)
             Next
-            ColCategory.Items.Add(MyText)
-            PayCount = PayCount + 1
+            If MyText IsNot Nothing Then
+                ColCategory.Items.Add(MyText)
+                PayCount = PayCount + 1
+            End If
         End While
         Settings.Con.Close()
+        Catch ex As Exception
+            MsgBox("Payment categories could not be loaded: " & ex.Message)
+        Finally
+            If Settings.Reader IsNot Nothing Then Settings.Reader.Close()
+            Settings.Con.Close()
+        End Try
 
         'Add delete row button
         Dim ColDelRow As New DataGridViewButtonColumn
