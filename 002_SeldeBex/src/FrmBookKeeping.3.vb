@@ -66,7 +66,6 @@ Partial Public Class FrmBookKeeping
             .Width = 120
         End With
 
-        On Error Resume Next
         MethodColIndex = -1
         returnString = Nothing
         For Each returnString In PaymentTypes
@@ -80,16 +79,21 @@ Partial Public Class FrmBookKeeping
         returnString = Nothing
         sql = "SELECT [Method] FROM [tbPaymentMethod] ORDER BY [Method] Asc"
         Cmd = New OleDbCommand(sql, Con)
-        Con.Open()
-        Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
-        While Reader.Read()
-            For J = 0 To Reader.FieldCount - 1
-                returnString = Reader.Item(J)
-            Next
-            PayMethodColumn.Items.Add(returnString)
-            MethodColIndex = MethodColIndex + 1
-        End While
-        Con.Close()
+        Try
+            Con.Open()
+            Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            While Reader.Read()
+                For J = 0 To Reader.FieldCount - 1
+                    returnString = Reader.Item(J)
+                Next
+                PayMethodColumn.Items.Add(returnString)
+                MethodColIndex = MethodColIndex + 1
+            End While
+        Catch ex As Exception
+            MsgBox("Load payment methods failed: " & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            Con.Close()
+        End Try
 
         ' DataGridView control declaration.
         Dim CategoryColumn As New DataGridViewComboBoxColumn
@@ -109,16 +113,25 @@ Partial Public Class FrmBookKeeping
         J = 0
         sql = "SELECT [Expenditure] FROM [tbBKCategories] ORDER BY [Expenditure] Asc"
         Cmd = New OleDbCommand(sql, Con)
-        Con.Open()
-        Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
-        While Reader.Read()
-            For J = 0 To Reader.FieldCount - 1
-                ExpensesItem = Reader.Item(J)
-            Next
-            CategoryColumn.Items.Add(ExpensesItem)
-            MethodColIndex = MethodColIndex + 1
-        End While
-        Con.Close()
+        Try
+            Con.Open()
+            Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            While Reader.Read()
+                ' Income category rows leave [Expenditure] Null; those rows are skipped.
+                ExpensesItem = Nothing
+                For J = 0 To Reader.FieldCount - 1
+                    If Not IsDBNull(Reader.Item(J)) Then ExpensesItem = Reader.Item(J)
+                Next
+                If ExpensesItem IsNot Nothing Then
+                    CategoryColumn.Items.Add(ExpensesItem)
+                    MethodColIndex = MethodColIndex + 1
+                End If
+            End While
+        Catch ex As Exception
+            MsgBox("Load payment categories failed: " & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            Con.Close()
+        End Try
 
         Dim DeleteButtonColumn As DataGridViewButtonColumn = New DataGridViewButtonColumn
         With DeleteButtonColumn
@@ -245,7 +258,12 @@ Partial Public Class FrmBookKeeping
         Try
             Cmd.ExecuteNonQuery()
         Catch
+            ' A failed balance update stops the deposit before any row is written.
             MsgBox("Update balance failed", MsgBoxStyle.Critical)
+            Con.Close()
+            TxtSalesInBalance.Text = String.Format("{0:c}", VarBankBalance)
+            FrmMain.PBarMain.Visible = False
+            Exit Sub
         Finally
 
         End Try
@@ -385,7 +403,12 @@ Partial Public Class FrmBookKeeping
         Try
             Cmd.ExecuteNonQuery()
         Catch
+            ' A failed balance update stops the deposit before any row is written.
             MsgBox("Update balance failed", MsgBoxStyle.Critical)
+            Con.Close()
+            TxtExtraInBalance.Text = String.Format("{0:c}", VarBankBalance)
+            FrmMain.PBarMain.Visible = False
+            Exit Sub
         Finally
 
         End Try
