@@ -19,6 +19,8 @@ Partial Public Class FrmBookKeeping
         Dim SqlBuilder As New StringBuilder        'Builds SQL insert statements
         Dim SqlData As New ArrayList        'Temporary holding ground for SQL data
         Dim Rowcount As Integer
+        Dim FailedCount As Integer  'Payments that could not be marked withdrawn
+        Dim FailedAmount As Double  'Total of those payments
 
         'Get rowcount
         NumOfRows = DtgPOExpenses.RowCount - 1
@@ -72,10 +74,14 @@ Partial Public Class FrmBookKeeping
 
         'Add data
         Try
-            ' A failed balance update only shows a message; the row writes still go ahead.
+            ' A failed balance update stops the withdrawal before any row is written.
             Cmd.ExecuteNonQuery()
         Catch
             MsgBox("Update balance failed", MsgBoxStyle.Critical)
+            Con.Close()
+            TxtExpensesOutBalance.Text = String.Format("{0:c}", CurrentBal)
+            FrmMain.PBarMain.Visible = False
+            Exit Sub
         End Try
 
         ' x restarts from 0 (reset above) because the counting loop left it one past NumOfRows.
@@ -107,6 +113,10 @@ Partial Public Class FrmBookKeeping
                     Cmd.ExecuteNonQuery()
                 Catch
                     MsgBox("Update payment info failed", MsgBoxStyle.Critical)
+                    'The payment stays listed, so its amount is put back below
+                    FailedCount += 1
+                    FailedAmount += CDbl(DtgPOExpenses.Item("PayOut", x).Value)
+                    Continue For
                 End Try
 
                 'Clear sql data
@@ -144,6 +154,22 @@ Partial Public Class FrmBookKeeping
             End If
 
         Next
+
+        'Put back the amount of payments that could not be marked withdrawn
+        If FailedCount > 0 Then
+            TxtExpensesOutBalance.Text = String.Format("{0:c}", CurrentBal - AmountWithdrawn + FailedAmount)
+            TxtPurchasedExpensesToWithdraw.Text = String.Format("{0:c}", AmountWithdrawn - FailedAmount)
+            Sql = "UPDATE [tbAccountNumbers] SET [Balance]=?, [Date]=? WHERE [Id]=?"
+            Cmd = New OleDbCommand(Sql, Con)
+            Cmd.Parameters.AddWithValue("?", TxtExpensesOutBalance.Text)
+            Cmd.Parameters.AddWithValue("?", DTPExpensesOutPayOut.Text)
+            Cmd.Parameters.AddWithValue("?", AccNoId)
+            Try
+                Cmd.ExecuteNonQuery()
+            Catch
+                MsgBox("Update balance failed", MsgBoxStyle.Critical)
+            End Try
+        End If
 
         'Clear sql data
         SqlBuilder = New StringBuilder
@@ -193,7 +219,7 @@ Partial Public Class FrmBookKeeping
 
     ''' <summary>
     ''' Unlike PO payments, every non-blank row is written here, not only ticked ones, and the grid
-    ''' is cleared rather than reloaded.
+    ''' is cleared, except for rows that could not be written, rather than reloaded.
     ''' </summary>
     Private Sub BtnWithdrawExtraPayments_Click(sender As System.Object, e As System.EventArgs) Handles BtnWithdrawExtraPayments.Click
         Dim x As Integer    'Counter Integer
@@ -202,6 +228,8 @@ Partial Public Class FrmBookKeeping
         Dim NumOfRows As Integer            'Number of rows in the datagrid
         Dim CurrentBal As Double            'Balance
         Dim AmountOut As Double     'Amount out
+        Dim FailedRows As New ArrayList     'Rows that could not be written
+        Dim FailedAmount As Double  'Total of rows that could not be written
 
         'Get rowcount
         NumOfRows = DtgExtraExpenses.RowCount - 1
@@ -239,9 +267,14 @@ Partial Public Class FrmBookKeeping
 
         'Add data
         Try
+            ' A failed balance update stops the withdrawal before any row is written.
             Cmd.ExecuteNonQuery()
         Catch
             MsgBox("Update balance failed", MsgBoxStyle.Critical)
+            Con.Close()
+            TxtExtraOutBalance.Text = String.Format("{0:c}", CurrentBal)
+            FrmMain.PBarMain.Visible = False
+            Exit Sub
         End Try
 
         ' x is already 0; this loop ends at the first row with an empty Description.
@@ -285,11 +318,29 @@ Partial Public Class FrmBookKeeping
                 Cmd.ExecuteNonQuery()
             Catch
                 MsgBox("Insert payment details failed", MsgBoxStyle.Critical)
+                FailedRows.Add(DtgExtraExpenses.Rows(x))
+                If IsNumeric(DtgExtraExpenses.Item("Total", x).Value) Then FailedAmount += CDbl(DtgExtraExpenses.Item("Total", x).Value)
             End Try
 
             'Update progress bar
             FrmMain.PBarMain.Value += 1
         Next
+
+        'Put back the amount of rows that could not be written
+        If FailedRows.Count > 0 Then
+            TxtExtraOutBalance.Text = String.Format("{0:c}", CurrentBal - AmountOut + FailedAmount)
+            TxtExtraExpensesToWithdraw.Text = String.Format("{0:c}", AmountOut - FailedAmount)
+            Sql = "UPDATE [tbAccountNumbers] SET [Balance]=?, [Date]=? WHERE [Id]=?"
+            Cmd = New OleDbCommand(Sql, Con)
+            Cmd.Parameters.AddWithValue("?", TxtExtraOutBalance.Text)
+            Cmd.Parameters.AddWithValue("?", DTPExtraOutPayOut.Text)
+            Cmd.Parameters.AddWithValue("?", AccNoId)
+            Try
+                Cmd.ExecuteNonQuery()
+            Catch
+                MsgBox("Update balance failed", MsgBoxStyle.Critical)
+            End Try
+        End If
 
         SqlBuilder = New StringBuilder
         SqlData = New ArrayList
@@ -319,10 +370,19 @@ Partial Public Class FrmBookKeeping
         Con.Close()
 
         'Clear Datagrid
-        DtgExtraExpenses.Rows.Clear()
+        If FailedRows.Count = 0 Then
+            DtgExtraExpenses.Rows.Clear()
+        Else
+            'Keep only the rows that could not be written
+            For x = DtgExtraExpenses.RowCount - 1 To 0 Step -1
+                If Not DtgExtraExpenses.Rows(x).IsNewRow AndAlso Not FailedRows.Contains(DtgExtraExpenses.Rows(x)) Then
+                    DtgExtraExpenses.Rows.RemoveAt(x)
+                End If
+            Next
+        End If
 
         'Clear totals
-        TxtExtraExpensesToWithdraw.Text = String.Format("{0:c}", 0.0)
+        TxtExtraExpensesToWithdraw.Text = String.Format("{0:c}", FailedAmount)
 
         FrmMain.PBarMain.Visible = False
         FrmMain.PBarMain.Value = 0
@@ -458,8 +518,8 @@ Partial Public Class FrmBookKeeping
         Row = 0
 
         'Create the filter
-        Dim FromDate As Object = Format(MonCalRepFromDate.SelectionRange.Start, "MM/dd/yyyy")
-        Dim ToDate As Object = Format(MonCalRepToDate.SelectionRange.End, "MM/dd/yyyy")
+        Dim FromDate As Object = Format(MonCalRepFromDate.SelectionRange.Start, "MM\/dd\/yyyy")
+        Dim ToDate As Object = Format(MonCalRepToDate.SelectionRange.End, "MM\/dd\/yyyy")
         FilterIncome = "SELECT [Invoice Number], [Company Name], [Received], [Paid In Date] FROM [tbSalesIncome] WHERE [Paid In Date] BETWEEN #" & FromDate & "# AND #" & ToDate & "#"
 
         PrintDialog1.Document = PrnRecSalesIn
