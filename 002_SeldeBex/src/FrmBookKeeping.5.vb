@@ -20,6 +20,9 @@ Partial Public Class FrmBookKeeping
 
 			ReceivedTotal = 0
 
+			'Close any reader left open by an unfinished print job, before Load_CompanyLogo reuses Reader
+			If Reader IsNot Nothing Then Reader.Close()
+
 			Load_CompanyLogo()
 
 			'Print the company logo?
@@ -161,8 +164,8 @@ Partial Public Class FrmBookKeeping
 
 		' Jet reads a #...# date literal as month/day/year whatever the Windows locale is, so the
 		' dates are formatted in that order. BETWEEN includes both end dates.
-		Dim FromDate As Object = Format(MonCalRepFromDate.SelectionRange.Start, "MM/dd/yyyy")
-		Dim ToDate As Object = Format(MonCalRepToDate.SelectionRange.End, "MM/dd/yyyy")
+		Dim FromDate As Object = Format(MonCalRepFromDate.SelectionRange.Start, "MM\/dd\/yyyy")
+		Dim ToDate As Object = Format(MonCalRepToDate.SelectionRange.End, "MM\/dd\/yyyy")
 
 		'Filter extra income and add it to a result set: Note # must come first for the date range to work. 
 		FilterIncome = "SELECT [Income Description], [Inc Sell], [Tax], [Sell], [Paid In Date] FROM [tbExtraIncome]" & " WHERE [Paid In Date] BETWEEN #" & FromDate & "# AND #" & ToDate & "#"
@@ -198,6 +201,9 @@ Partial Public Class FrmBookKeeping
 			NetTotal = 0
 			TAXTotal = 0
 			ReceivedTotal = 0
+
+			'Close any reader left open by an unfinished print job, before Load_CompanyLogo reuses Reader
+			If Reader IsNot Nothing Then Reader.Close()
 
 			Load_CompanyLogo()
 
@@ -345,8 +351,8 @@ Partial Public Class FrmBookKeeping
 		PageNo = 0
 		Row = 0
 
-		Dim FromDate As Object = Format(MonCalRepFromDate.SelectionRange.Start, "MM/dd/yyyy")
-		Dim ToDate As Object = Format(MonCalRepToDate.SelectionRange.End, "MM/dd/yyyy")
+		Dim FromDate As Object = Format(MonCalRepFromDate.SelectionRange.Start, "MM\/dd\/yyyy")
+		Dim ToDate As Object = Format(MonCalRepToDate.SelectionRange.End, "MM\/dd\/yyyy")
 
 		'Filter extra income of the selected category and add it to a result set: Note # must come first for the date range to work. 
 		FilterIncome = "SELECT [Income Description], [Inc Sell], [Tax], [Sell], [Paid In Date] FROM [tbExtraIncome]" & " WHERE [Paid In Date] BETWEEN #" & FromDate & "# AND #" & ToDate & "# AND [Category]='" & Replace(LstBoxCatIncome.SelectedItem.ToString(), "'", "''") & "'"
