@@ -23,6 +23,9 @@ Partial Public Class FrmBookKeeping
             ' report.
             NetTotal = 0 : TAXTotal = 0 : PaidTotal = 0
 
+            'Close any reader left open by an unfinished print job, before Load_CompanyLogo reuses Reader
+            If Reader IsNot Nothing Then Reader.Close()
+
             Load_CompanyLogo()
 
             ' A missing or unreadable logo must not stop the report, so drawing errors are ignored
@@ -88,9 +91,9 @@ Partial Public Class FrmBookKeeping
 
             ' The totals are summed from the currency-formatted strings, so each one relies on
             ' late-bound conversion of that text back to Double.
-            NetTotal += IncA        'LINES 3-5 ADD UP THE NET VALUES OF EVERY PRODUCT PRINTED UNTIL IT REACHES
-            TAXTotal += TaxA        'THE ROWLINE = 49, THEN THE CODE WILL OVERFLOW AND PRINT ANOTHER
-            PaidTotal += NetA       'ADDITIONAL PAGE THAT WILL PRINT REST OF THE INFO REQUIRED ON THE GRID
+            If IncA <> "" Then NetTotal += IncA 'LINES 3-5 ADD UP THE NET VALUES OF EVERY PRODUCT PRINTED UNTIL IT REACHES
+            If TaxA <> "" Then TAXTotal += TaxA 'THE ROWLINE = 49, THEN THE CODE WILL OVERFLOW AND PRINT ANOTHER
+            If NetA <> "" Then PaidTotal += NetA 'ADDITIONAL PAGE THAT WILL PRINT REST OF THE INFO REQUIRED ON THE GRID
             '                           AND PRINT THE NEW TOTAL VALUE AT THE SAME TIME AS PRINTING NEW PAGE
 
             RowLocation += 16    'LINES 1-3 DICTATE WHEN TO ADD AN ADDITIONAL PAGE ONLY WHEN MAXROWS IS MET,
@@ -156,9 +159,9 @@ Partial Public Class FrmBookKeeping
         Row = 0
 
         ' Jet reads #...# date literals as month/day/year.
-        Dim StartDate As Object = Format(MonCalRepFromDate.SelectionRange.Start, "MM/dd/yyyy")
+        Dim StartDate As Object = Format(MonCalRepFromDate.SelectionRange.Start, "MM\/dd\/yyyy")
         Dim result As DialogResult
-        Dim EndDate As Object = Format(MonCalRepToDate.SelectionRange.End, "MM/dd/yyyy")
+        Dim EndDate As Object = Format(MonCalRepToDate.SelectionRange.End, "MM\/dd\/yyyy")
 
         ' Single quotes in the category are doubled so the name cannot end the string literal.
         ' BETWEEN includes both end dates.
