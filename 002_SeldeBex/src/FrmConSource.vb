@@ -66,8 +66,11 @@ Public Class FrmConSource
         ' "O`NEIL".
         Cmd.Parameters.AddWithValue("@Source", UCase(Replace(TxtSourceName.Text, "'", "`")))
         Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            Cmd.ExecuteNonQuery()
+        Finally
+            Con.Close()
+        End Try
         TxtSourceName.Text = Nothing
         LstBoxSource.Items.Clear()
         Load_Source()
