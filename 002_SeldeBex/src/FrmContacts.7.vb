@@ -328,8 +328,9 @@ Partial Public Class FrmContacts
             InvoiceForm.LblInfo.Text = "CUSTOMER ON STOP"
         Else
             ' The colour checked here is the one set below, so once the form shows normal colours
-            ' a later fill exits early and CheckCredLim is not called again.
+            ' a later fill skips the colour reset but still calls CheckCredLim.
             If InvoiceForm.TxtCustAccno.BackColor = Color.PowderBlue Then
+                InvoiceForm.CheckCredLim()
                 Exit Sub
             End If
             InvoiceForm.TxtCustAccno.BackColor = Color.PowderBlue
