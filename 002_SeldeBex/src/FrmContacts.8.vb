@@ -118,10 +118,11 @@ Partial Public Class FrmContacts
                 NewQuoPage.TxtCustEmail.Text = Reader.Item("Email Address").ToString
                 FrmQuote.CustNotes.Text = Reader.Item("Notes").ToString
                 NewQuoPage.CmbBoxBand.Text = Reader.Item("SellNum").ToString
-                ' Credit Limit must hold a number, or Double.Parse throws. "{0:c}" formats it as
-                ' currency in the current culture, for example 1500 becomes "£1,500.00" under
+                ' When Credit Limit holds no number, the label is left as it was. "{0:c}" formats
+                ' it as currency in the current culture, for example 1500 becomes "£1,500.00" under
                 ' en-GB.
-                NewQuoPage.LblCredLim.Text = String.Format("{0:c}", Double.Parse(Reader("Credit Limit"))).ToString
+                Dim CredLim As Double
+                If Double.TryParse(Reader("Credit Limit").ToString, CredLim) Then NewQuoPage.LblCredLim.Text = String.Format("{0:c}", CredLim).ToString
                 FrmQuote.TAXExempt = Reader.Item("TAX Exempt").ToString
                 FrmQuote.PopupNotes.Checked = Reader.Item("Popup Notes").ToString
                 ' Assigning the string to Checked converts it to Boolean. Text that is not "True",
@@ -396,7 +397,8 @@ Partial Public Class FrmContacts
                 NewPOPage.TxtSuppTelephone.Text = Reader.Item("Telephone").ToString
                 NewPOPage.TxtSuppFax.Text = Reader.Item("Fax").ToString
                 NewPOPage.TxtSuppEmail.Text = Reader.Item("Email Address").ToString
-                NewPOPage.LblCredLim.Text = String.Format("{0:c}", Double.Parse(Reader("Credit Limit"))).ToString
+                Dim CredLim As Double
+                If Double.TryParse(Reader("Credit Limit").ToString, CredLim) Then NewPOPage.LblCredLim.Text = String.Format("{0:c}", CredLim).ToString
                 StopCust = Reader.Item("On Stop").ToString
 
             End If
