@@ -153,7 +153,7 @@ Partial Public Class FrmContacts
 
     Private Sub PrnCustInfo_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrnCustInfo.PrintPage
 
-        Dim intCurrentChar As Integer
+        Static intCurrentChar As Integer
 
         ' ReloadPage carries state between PrintPage calls. Each print button sets it True so the
         ' first page is the info sheet, and the info sheet sets it False only when notes exist.
@@ -167,9 +167,13 @@ Partial Public Class FrmContacts
             e.Graphics.DrawString("Acc Number: " & TxtCustAccNo.Text, New System.Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, 15, 120)
 
             RichTextBoxEx.StartPrinting = 60
-            ' intCurrentChar is a fresh local, so the notes always start from character 0.
-            ' HasMorePages is not set on this page, so the notes occupy at most this one page.
+            ' intCurrentChar is kept between pages and set to 0 when the info sheet is printed.
+            ' While notes remain, another notes page follows.
             intCurrentChar = RTBCustNotes.FormatRange(False, e, intCurrentChar, RTBCustNotes.TextLength)
+            If intCurrentChar < RTBCustNotes.TextLength Then
+                e.HasMorePages = True
+                ReloadPage = False
+            End If
             Exit Sub
         End If
 
@@ -250,6 +254,7 @@ Partial Public Class FrmContacts
         If RTBCustNotes.Text <> Nothing Then
             e.HasMorePages = True
             ReloadPage = False
+            intCurrentChar = 0
         End If
 
     End Sub
@@ -272,7 +277,7 @@ Partial Public Class FrmContacts
 
     Private Sub PrnSuppInfo_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrnSuppInfo.PrintPage
 
-        Dim intCurrentChar As Integer
+        Static intCurrentChar As Integer
 
         If ReloadPage = False Then
             ReloadPage = True
@@ -283,6 +288,10 @@ Partial Public Class FrmContacts
 
             RichTextBoxEx.StartPrinting = 60
             intCurrentChar = RTBSuppNotes.FormatRange(False, e, intCurrentChar, RTBSuppNotes.TextLength)
+            If intCurrentChar < RTBSuppNotes.TextLength Then
+                e.HasMorePages = True
+                ReloadPage = False
+            End If
             Exit Sub
         End If
 
@@ -351,6 +360,7 @@ Partial Public Class FrmContacts
         If RTBSuppNotes.Text <> Nothing Then
             e.HasMorePages = True
             ReloadPage = False
+            intCurrentChar = 0
         End If
 
     End Sub
