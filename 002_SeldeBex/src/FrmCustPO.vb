@@ -166,23 +166,27 @@ Public Class FrmCustPO
     Private Sub BtnSave_Click(sender As System.Object, e As System.EventArgs) Handles BtnSave.Click
         'save positioning
 
-        'Clear the table of records
-        Sql = "DELETE * FROM [tbCustPOHeader]"
-        ' The delete must run before the insert. Otherwise the UPDATE would write the same
-        ' positions into every old row as well.
-        Cmd = New OleDbCommand(Sql, Con)
-        Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            'Clear the table of records
+            Sql = "DELETE * FROM [tbCustPOHeader]"
+            ' The delete must run before the insert. Otherwise the UPDATE would write the same
+            ' positions into every old row as well.
+            Cmd = New OleDbCommand(Sql, Con)
+            Con.Open()
+            Cmd.ExecuteNonQuery()
+            Con.Close()
 
-        'Insert one default record that the update below fills in.
-        Sql = "INSERT INTO [tbCustPOHeader] ([Logo]) VALUES ('0,0')"
-        ' The UPDATE changes existing rows only, so this row has to exist first. If the UPDATE
-        ' fails, the table is left holding just this row with Logo '0,0'.
-        Cmd = New OleDbCommand(Sql, Con)
-        Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+            'Insert one default record that the update below fills in.
+            Sql = "INSERT INTO [tbCustPOHeader] ([Logo]) VALUES ('0,0')"
+            ' The UPDATE changes existing rows only, so this row has to exist first. If the UPDATE
+            ' fails, the table is left holding just this row with Logo '0,0'.
+            Cmd = New OleDbCommand(Sql, Con)
+            Con.Open()
+            Cmd.ExecuteNonQuery()
+            Con.Close()
+        Finally
+            Con.Close()
+        End Try
 
         ' STR holds the SQL template and ARD holds its sixteen values.
         Dim STR As New Text.StringBuilder
