@@ -23,8 +23,8 @@ Public Class FrmEmail
     Dim SendCount As Integer = 0
     Private Sub BtnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSend.Click
         ' Any error from here on, such as a bad address, a missing attachment or a server failure,
-        ' jumps to L0 and ends the handler with no message. The signature may already have been
-        ' added to the body by then.
+        ' jumps to L0, which shows the error. The signature is added to a copy of the body, not
+        ' to the box itself.
         On Error GoTo L0
         If TxtFrom.Text = "Type your email address here" Then
             MsgBox("Please fill in the 'From email' box at the bottom" & vbCrLf & "Please use a valid email address otherwise" & vbCrLf & "your mailshot will not be sent", vbCritical)
@@ -33,13 +33,13 @@ Public Class FrmEmail
             MsgBox("Please fill in Subject and Message", vbCritical)
             Exit Sub
         End If
-        RTBBody.Text = RTBBody.Text & vbCrLf & vbCrLf
+        Dim BodyText As String = RTBBody.Text & vbCrLf & vbCrLf
         If Settings.UrCompanyName = Nothing Then
-            RTBBody.Text = RTBBody.Text & "From " & Settings.Username & vbCrLf
+            BodyText = BodyText & "From " & Settings.Username & vbCrLf
         Else
-            RTBBody.Text = RTBBody.Text & "From " & Settings.Username & " of " & Settings.UrCompanyName & vbCrLf
+            BodyText = BodyText & "From " & Settings.Username & " of " & Settings.UrCompanyName & vbCrLf
         End If
-        RTBBody.Text = RTBBody.Text & "Tel:- " & Settings.UrCompanyTelephone & vbCrLf & vbCrLf
+        BodyText = BodyText & "Tel:- " & Settings.UrCompanyTelephone & vbCrLf & vbCrLf
 
         Dim FromAddress As New System.Net.Mail.MailAddress(TxtFrom.Text, Settings.Username, System.Text.Encoding.UTF8)
         Dim ReplyToAddress As New System.Net.Mail.MailAddress(TxtFrom.Text, Settings.Username, System.Text.Encoding.UTF8)
@@ -56,7 +56,7 @@ Public Class FrmEmail
         msg.Subject = TxtSubject.Text
         ' Only the plain Text of the box is sent, so fonts, colours and bullets set with the
         ' toolbar do not appear in the email.
-        msg.Body = RTBBody.Text
+        msg.Body = BodyText
 
         If TxtAttach.Text <> Nothing Then
             Dim attachedFile As New System.Net.Mail.Attachment(TxtAttach.Text)
@@ -75,11 +75,18 @@ Public Class FrmEmail
         smtp.Send(msg)
 
         MsgBox(SendCount & " emails sent to customers", vbInformation)
-        ' The list is built only in Load, so after this reset another send from the same open form
-        ' has no recipients.
+        ' The list is cleared and built again, so another send from the same open form has
+        ' recipients.
         EmailAddresses = Nothing
         SendCount = 0
+        Call GetCustomersEmails()
+        msg.Dispose()
+        smtp.Dispose()
+        Exit Sub
 L0:
+        MsgBox("The mailshot was not sent." & vbCrLf & Err.Description, vbCritical)
+        If msg IsNot Nothing Then msg.Dispose()
+        If smtp IsNot Nothing Then smtp.Dispose()
     End Sub
 
     Private Sub BtnAttach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAttach.Click
@@ -93,8 +100,8 @@ L0:
     End Sub
 
     Public Sub GetCustomersEmails()
-        ' A failure skips to the next statement, which can leave the list and count partly built.
-        On Error Resume Next
+        ' A failure goes to L0, which closes the connection and tells the user.
+        On Error GoTo L0
         Dim Result As Object = Nothing
         ' [Mail Shot]=-1 is the Access value for a ticked Yes/No field.
         Sql = "SELECT [Email Address] FROM [tbContacts] WHERE [Email Address]<>'' AND [Contact Type]='CUSTOMER' AND [Mail Shot]=-1 AND [On Stop]=0" 'get only certain fields
@@ -114,15 +121,17 @@ L0:
             Next
         End While
         Con.Close()
-
+        Exit Sub
+L0:
+        Con.Close()
+        MsgBox("The customer email list could not be read." & vbCrLf & Err.Description, vbCritical)
     End Sub
     Private Sub TxtFrom_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TxtFrom.MouseClick
-        TxtFrom.Text = Nothing
+        If TxtFrom.Text = "Type your email address here" Then TxtFrom.Text = Nothing
     End Sub
 
     Private Sub BtnTextColour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTextColour.Click
-        ColorDialog1.ShowDialog()
-        RTBBody.SelectionColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then RTBBody.SelectionColor = ColorDialog1.Color
         RTBBody.Focus()
     End Sub
 
@@ -219,9 +228,9 @@ L0:
         Dim OutStr As String
         Dim LineLen As Integer
         objWord = CreateObject("Word.Basic")
-        ' Only the creation of Word is covered by L0. Errors after this point are raised as
-        ' normal.
-        On Error GoTo 0
+        ' Only the creation of Word is covered by L0. Errors after this point go to L1, which
+        ' closes Word.
+        On Error GoTo L1
         objWord.FileNew()
         objWord.Insert(RTBBody.Text)
         objWord.ToolsSpelling()
@@ -248,6 +257,15 @@ L0:
         End If
 L0:
         MsgBox("Opening Word.", vbInformation)
+        Exit Sub
+L1:
+        ' GoTo -1 ends the handled error, so a failing FileExit (Word already closed or gone) is
+        ' skipped and the first error is still shown.
+        Dim WordErr As String = Err.Description
+        On Error GoTo -1
+        On Error Resume Next
+        objWord.FileExit(2)
+        MsgBox(WordErr, vbCritical)
 
     End Sub
 
