@@ -428,6 +428,11 @@ Error_returnkeydown:
                 "WHERE [Allocated To] LIKE'%" & SearchText & "%' AND [Accepted Date] BETWEEN #" & Format(StartDate, "MM/dd/yyyy") & "# AND #" & Format(StopDate, "MM/dd/yyyy") & "# ORDER BY [Fault Number] ASC", myConnection)
                 FilterFaultsBy = "SELECT [Id], [Fault Number], [Accepted Date], [Description], [Status], [Company Name] FROM [tbFault] " & _
                 "WHERE [Allocated To] LIKE'%" & SearchText & "%' AND [Accepted Date] BETWEEN #" & Format(StartDate, "MM/dd/yyyy") & "# AND #" & Format(StopDate, "MM/dd/yyyy") & "# ORDER BY [Fault Number] ASC"
+            Case 5 ' Search by Spares Info
+                DA = New OleDb.OleDbDataAdapter("SELECT [Id], [Fault Number], [Accepted Date], [Description], [Status], [Company Name] FROM [tbFault] " & _
+                "WHERE [SpareInfo] LIKE'%" & SearchText & "%' AND [Accepted Date] BETWEEN #" & Format(StartDate, "MM/dd/yyyy") & "# AND #" & Format(StopDate, "MM/dd/yyyy") & "# ORDER BY [Fault Number] ASC", myConnection)
+                FilterFaultsBy = "SELECT [Id], [Fault Number], [Accepted Date], [Description], [Status], [Company Name] FROM [tbFault] " & _
+                "WHERE [SpareInfo] LIKE'%" & SearchText & "%' AND [Accepted Date] BETWEEN #" & Format(StartDate, "MM/dd/yyyy") & "# AND #" & Format(StopDate, "MM/dd/yyyy") & "# ORDER BY [Fault Number] ASC"
         End Select
 
         FilterDataGrid()
