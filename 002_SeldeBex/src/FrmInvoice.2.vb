@@ -29,8 +29,9 @@ Partial Public Class FrmInvoice
         ' totals out from all but its last line; the invoice tab's grids' windows are made first.
         Dim Made As Long = DtgInvDetails.Handle.ToInt64 + DtgPreInv.Handle.ToInt64
 
-        ' Any failure below, such as a missing database or table, is skipped silently. The tax
-        ' rates and settings then keep whatever values they held before.
+        ' A failure while reading the tax rates, such as a missing database or table, is reported
+        ' to the user; other failures below are skipped silently. The tax rates and settings then
+        ' keep whatever values they held before.
         On Error Resume Next
         If Country = "United States ($)" Then
             DTPPayRecDate.CustomFormat = "MM-dd-yyyy"
@@ -52,6 +53,10 @@ Partial Public Class FrmInvoice
                 USCanTax3 = Reader.Item("Rate 3").ToString()
             End If
             Con.Close()
+            If Err.Number <> 0 Then
+                MsgBox("The tax rates could not be read from the database. " & Err.Description, MsgBoxStyle.Exclamation)
+                Err.Clear()
+            End If
         Else
             LblPostZip.Text = "Postcode:"
             LblPostZip2.Text = "Postcode:"
@@ -77,6 +82,10 @@ Partial Public Class FrmInvoice
                 USCanTax3 = Reader.Item("Rate 3").ToString()
             End If
             Con.Close()
+            If Err.Number <> 0 Then
+                MsgBox("The tax rates could not be read from the database. " & Err.Description, MsgBoxStyle.Exclamation)
+                Err.Clear()
+            End If
         End If
 
         Dim TxtCol As String = ReadSettingsLine("Inv Results Text = ")
