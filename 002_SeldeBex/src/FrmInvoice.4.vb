@@ -352,6 +352,7 @@ Partial Public Class FrmInvoice
             Con.Open()
             Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
 
+            Try
             If Reader.Read Then
 
                 ConIDNo = Reader.Item("Id").ToString
@@ -376,7 +377,7 @@ Partial Public Class FrmInvoice
                 ' SellNum is put in the combo text here and turned into a SelectedIndex further
                 ' down, after the balance is loaded.
                 CmbBoxBand.Text = Reader.Item("SellNum").ToString
-                LblCredLim.Text = String.Format("{0:c}", Double.Parse(Reader.Item("Credit Limit"))).ToString()
+                LblCredLim.Text = String.Format("{0:c}", If(IsDBNull(Reader.Item("Credit Limit")), 0.0, CDbl(Reader.Item("Credit Limit")))).ToString()
                 TAXExempt = Reader.Item("TAX Exempt").ToString
                 ' The column text must convert to a Boolean, such as "True" or "False".
                 PopupNotes.Checked = CBool(Reader.Item("Popup Notes").ToString)
@@ -400,8 +401,33 @@ Partial Public Class FrmInvoice
 
                 CustCountry = Reader.Item("Country").ToString
 
+            Else
+                ' No contact has this account number, so nothing from the previous customer is kept.
+                ' Id 0 belongs to no contact, so no payments are counted against this account.
+                ConIDNo = 0
+                TAXExempt = Nothing
+                TxtCustCompName.Text = Nothing
+                TxtCustName.Text = Nothing
+                TxtCustAddress.Text = Nothing
+                TxtCustPostCode.Text = Nothing
+                TxtCustDelCompName.Text = Nothing
+                TxtCustDelName.Text = Nothing
+                TxtCustDelAddress.Text = Nothing
+                TxtCustDelPostCode.Text = Nothing
+                TxtCustTelephone.Text = Nothing
+                TxtCustFax.Text = Nothing
+                TxtCustEmail.Text = Nothing
+                TxtCustDelTelephone.Text = Nothing
+                TxtCustDelEmail.Text = Nothing
+                CustNotes.Text = Nothing
+                PopupNotes.Checked = False
+                CmbBoxBand.Text = Nothing
+                LblCredLim.Text = String.Format("{0:c}", 0.0)
+                CustCountry = Nothing
             End If
-            Con.Close()
+            Finally
+                Con.Close()
+            End Try
             ChangeToEdit()
 
             If PopupNotes.Checked = True Then
