@@ -192,6 +192,18 @@ Partial Public Class FrmInvoice
   Private Sub DtgDescription_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtgDescription.DoubleClick
     On Error Resume Next
 
+    'Make sure the price and cost that will be used for this item are numbers before filling the invoice line
+    Dim PriceCol As String = "Sell"
+    If CmbBoxBand.SelectedIndex = 1 Then PriceCol = "Sell2"
+    If CmbBoxBand.SelectedIndex = 2 Then PriceCol = "Sell3"
+    If CmbBoxBand.SelectedIndex = 0 And DtgDescription.Rows(DtgDescription.CurrentCell.RowIndex).Cells("Special Offer").Value.ToString Then
+      PriceCol = "Sell2"
+    End If
+    If Not IsNumeric(DtgDescription.Rows(DtgDescription.CurrentCell.RowIndex).Cells(PriceCol).Value) Or Not IsNumeric(DtgDescription.Rows(DtgDescription.CurrentCell.RowIndex).Cells("Cost").Value) Then
+      MsgBox("The sell price or cost for this item is missing or is not a number.", MsgBoxStyle.Exclamation)
+      Exit Sub
+    End If
+
     'Open Selected Description from Datagridview
     With DtgInvDetails
       .Item("Stock Code", DtgInvDetails.CurrentCell.RowIndex).Value = DtgDescription.Rows(DtgDescription.CurrentCell.RowIndex).Cells("Stock Code").Value.ToString
