@@ -87,9 +87,12 @@ Partial Public Class FrmInvoice
         If Result = MsgBoxResult.No Then
             Exit Sub
         End If
-        ' PostInvoice locks the form even when UpdatePostInvoice reports a failure, because that
-        ' failure is caught inside it.
+        ' UpdatePostInvoice catches its own failure, so the check box shows whether the update
+        ' succeeded before the form is locked.
         UpdatePostInvoice()
+        If ChkBoxPosted.Checked = False Then
+            Exit Sub
+        End If
         Load_InvoiceList()
         PostInvoice()
     End Sub
@@ -361,12 +364,15 @@ Partial Public Class FrmInvoice
                 Settings.Reader = Settings.Cmd.ExecuteReader
                 ' A missing or unreadable In Stock value is skipped rather than aborting the whole
                 ' return.
+                NoOf = 0
+                StockContr = False
                 On Error Resume Next
                 If Settings.Reader.Read Then
                     NoOf = Settings.Reader("In Stock")
                     StockContr = Settings.Reader("Stock Controlled").ToString
                 End If
-                On Error GoTo 0
+                Settings.Reader.Close()
+                On Error GoTo L0
                 If NoOf = Nothing Then
                     NoOf = "0"
                 End If
@@ -392,12 +398,15 @@ Partial Public Class FrmInvoice
                 Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
                 Settings.Cmd.Parameters.AddWithValue("?", "" & DtgInvDetails.Item("Stock Code", I).Value)
                 Settings.Reader = Settings.Cmd.ExecuteReader
+                NoOf = 0
+                StockContr = False
                 On Error Resume Next
                 If Settings.Reader.Read Then
                     NoOf = Settings.Reader("In Stock")
                     StockContr = Settings.Reader("Stock Controlled").ToString
                 End If
-                On Error GoTo 0
+                Settings.Reader.Close()
+                On Error GoTo L0
                 If NoOf = Nothing Then
                     NoOf = "0"
                 End If
@@ -414,6 +423,8 @@ Partial Public Class FrmInvoice
         Settings.Con.Close()
         ChangeToEdit()
 L0:
+        If Settings.Reader IsNot Nothing Then Settings.Reader.Close()
+        If Settings.Con IsNot Nothing Then Settings.Con.Close()
     End Sub
 
     Private Sub ChkBoxState_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBoxTax1.CheckedChanged
