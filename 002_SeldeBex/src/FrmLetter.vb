@@ -114,37 +114,42 @@ Public Class FrmLetter
             e.Graphics.DrawImage(UrCompanyLogo, 10, 10, UrCompanyLogoWidth, UrCompanyLogoHeight) 'Company logo 
             On Error GoTo 0
 
-            e.Graphics.DrawString(UrCompanyName, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, 778, 20, AlignText)  'Company name
-            e.Graphics.DrawString(UrCompanyAddress1, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 778, 40, AlignText)  'Company address line 1
-            e.Graphics.DrawString(UrCompanyAddress2, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 778, 60, AlignText)  'Company address line 2
-            e.Graphics.DrawString(UrCompanyAddress3, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 778, 80, AlignText)  'Company address line 3
-            e.Graphics.DrawString(UrCompanyAddress4, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 778, 100, AlignText)  'Company address line 4
+            Dim ArialBold12 As New Font("Arial", 12, FontStyle.Bold)
+            Dim ArialReg12 As New Font("Arial", 12, FontStyle.Regular)
+            Dim ArialBold10 As New Font("Arial", 10, FontStyle.Bold)
+            Dim ArialReg10 As New Font("Arial", 10, FontStyle.Regular)
+            Dim GreetFont As New Font(CmbBoxFont.Text, 10, FontStyle.Bold)
+            e.Graphics.DrawString(UrCompanyName, ArialBold12, Brushes.Black, 778, 20, AlignText)  'Company name
+            e.Graphics.DrawString(UrCompanyAddress1, ArialReg12, Brushes.Black, 778, 40, AlignText)  'Company address line 1
+            e.Graphics.DrawString(UrCompanyAddress2, ArialReg12, Brushes.Black, 778, 60, AlignText)  'Company address line 2
+            e.Graphics.DrawString(UrCompanyAddress3, ArialReg12, Brushes.Black, 778, 80, AlignText)  'Company address line 3
+            e.Graphics.DrawString(UrCompanyAddress4, ArialReg12, Brushes.Black, 778, 100, AlignText)  'Company address line 4
             If UrCompanyAddress4 = Nothing Then
-                e.Graphics.DrawString(UrCompanyAddress5, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 778, 100, AlignText) 'Company address line 5
+                e.Graphics.DrawString(UrCompanyAddress5, ArialReg12, Brushes.Black, 778, 100, AlignText) 'Company address line 5
             Else
-                e.Graphics.DrawString(UrCompanyAddress5, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 778, 120, AlignText) 'Company address line 5
+                e.Graphics.DrawString(UrCompanyAddress5, ArialReg12, Brushes.Black, 778, 120, AlignText) 'Company address line 5
             End If
-            e.Graphics.DrawString("Tel:  " & UrCompanyTelephone, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 778, 150, AlignText) 'Company telephone number
-            If Not UrCompanyFax = Nothing Then e.Graphics.DrawString("Fax: " & UrCompanyFax, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 778, 170, AlignText) 'Company fax number
+            e.Graphics.DrawString("Tel:  " & UrCompanyTelephone, ArialReg12, Brushes.Black, 778, 150, AlignText) 'Company telephone number
+            If Not UrCompanyFax = Nothing Then e.Graphics.DrawString("Fax: " & UrCompanyFax, ArialReg12, Brushes.Black, 778, 170, AlignText) 'Company fax number
             If UrCompanyNumber <> Nothing Then
-                e.Graphics.DrawString("Comp No: " & UrCompanyNumber, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 778, 200, AlignText) 'Company number
+                e.Graphics.DrawString("Comp No: " & UrCompanyNumber, ArialReg12, Brushes.Black, 778, 200, AlignText) 'Company number
             End If
             If UrCompanyVATNumber <> Nothing Then
-                e.Graphics.DrawString("VAT No: " & UrCompanyVATNumber, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 778, 220, AlignText) 'Company VAT number
+                e.Graphics.DrawString("VAT No: " & UrCompanyVATNumber, ArialReg12, Brushes.Black, 778, 220, AlignText) 'Company VAT number
             End If
 
             'Prepare letter and print it
-            e.Graphics.DrawString(Date.Today, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 580, 260)
+            e.Graphics.DrawString(Date.Today, ArialReg12, Brushes.Black, 580, 260)
 
             ' Load Customer company name, address and contact name
             'In case there is no contact name, move address up
             If CustContName = Nothing Then
-                e.Graphics.DrawString(CustCompName, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, 70, 180)
+                e.Graphics.DrawString(CustCompName, ArialBold12, Brushes.Black, 70, 180)
             Else
-                e.Graphics.DrawString(CustCompName, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, 70, 160)
+                e.Graphics.DrawString(CustCompName, ArialBold12, Brushes.Black, 70, 160)
             End If
-            e.Graphics.DrawString(CustContName, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 70, 180)
-            e.Graphics.DrawString(InvAddress, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 70, 200)
+            e.Graphics.DrawString(CustContName, ArialReg12, Brushes.Black, 70, 180)
+            e.Graphics.DrawString(InvAddress, ArialReg12, Brushes.Black, 70, 200)
 
             'Count multiline address
             Line = Nothing
@@ -155,12 +160,12 @@ Public Class FrmLetter
 
             ' Each address line takes 19 units, so the postcode goes below them: 3 lines gives 200
             ' + 3 * 19 = 257.
-            e.Graphics.DrawString(InvPostCode, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, 70, (200 + (InvCounter * 19)))
+            e.Graphics.DrawString(InvPostCode, ArialReg12, Brushes.Black, 70, (200 + (InvCounter * 19)))
 
             ' Subject and greeting follow the address: with 3 lines the subject is at 180 + 7 * 19
             ' = 313 and the greeting at 175 + 9 * 19 - 2 = 344.
-            e.Graphics.DrawString(TxtSubject.Text, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 20, ((180 + ((InvCounter + 4) * 19))))
-            e.Graphics.DrawString("Dear " & CustCompName & ",", New Font(CmbBoxFont.Text, 10, FontStyle.Bold), Brushes.Black, 20, (175 + ((((InvCounter + 6) * 19) - (2)))))
+            e.Graphics.DrawString(TxtSubject.Text, ArialBold10, Brushes.Black, 20, ((180 + ((InvCounter + 4) * 19))))
+            e.Graphics.DrawString("Dear " & CustCompName & ",", GreetFont, Brushes.Black, 20, (175 + ((((InvCounter + 6) * 19) - (2)))))
 
             ' Print Your text body
             RichTextBoxEx.StartPrinting = 75 + ((InvCounter + 7) * 19)
@@ -169,9 +174,14 @@ Public Class FrmLetter
             numChars = RTBMessage.FormatRange(False, e, numChars, RTBMessage.TextLength)
 
             'Print end part of letter
-            e.Graphics.DrawString("Yours sincerely", New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 20, 1040)
-            e.Graphics.DrawString(Username, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 20, 1060)
-            e.Graphics.DrawString(UrCompanyName, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 20, 1080)
+            e.Graphics.DrawString("Yours sincerely", ArialReg10, Brushes.Black, 20, 1040)
+            e.Graphics.DrawString(Username, ArialReg10, Brushes.Black, 20, 1060)
+            e.Graphics.DrawString(UrCompanyName, ArialBold10, Brushes.Black, 20, 1080)
+            ArialBold12.Dispose()
+            ArialReg12.Dispose()
+            ArialBold10.Dispose()
+            ArialReg10.Dispose()
+            GreetFont.Dispose()
 
 
             ' Another page is requested only when there is another customer; after the last one
@@ -219,8 +229,9 @@ NoFile:
     ' Lets the user pick colors for typing.
 
     Private Sub BtnTextColour_Click(sender As System.Object, e As System.EventArgs) Handles BtnTextColour.Click
-        ColorDialog1.ShowDialog()
-        RTBMessage.SelectionColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            RTBMessage.SelectionColor = ColorDialog1.Color
+        End If
         RTBMessage.Focus()
     End Sub
 
@@ -331,7 +342,7 @@ NoFile:
         Dim Location As Integer
         ' If Word cannot be started, control goes to noword.
         Dim Word = CreateObject("Word.Basic")
-        On Error GoTo 0
+        On Error GoTo wordfail
 
         Word.FileNew()
         Word.Insert(RTBMessage.Text)
@@ -340,30 +351,42 @@ NoFile:
         MyStr = CStr(Word.Selection)
         ' Closes Word without saving the temporary document.
         Word.FileExit(2)
+        On Error GoTo 0
 
         ' Remove trailing carriage return
         If Strings.Right(MyStr, 1) = vbCr Then
 
             MyStr = Strings.Left(MyStr, Len(MyStr) - 1)
-            Result = ""
-
-            ' Get location of next carriage return
-            Location = InStr(MyStr, vbCr)
-            While Location > 0
-                ' Example: "ab" & vbCr & "cd" becomes "ab" & vbNewLine & "cd".
-                Result = Result & Strings.Left(MyStr, Location - 1) & vbNewLine
-                MyStr = Strings.Right(MyStr, Len(MyStr) - Location)
-                Location = InStr(MyStr, vbCr)
-            End While
-            Result = Result & MyStr
-            ' Setting Text drops any formatting the message had.
-            RTBMessage.Text = Result
-            MsgBox("Spell check complete", MsgBoxStyle.Information)
-            Exit Sub
         End If
+        Result = ""
+
+        ' Get location of next carriage return
+        Location = InStr(MyStr, vbCr)
+        While Location > 0
+            ' Example: "ab" & vbCr & "cd" becomes "ab" & vbNewLine & "cd".
+            Result = Result & Strings.Left(MyStr, Location - 1) & vbNewLine
+            MyStr = Strings.Right(MyStr, Len(MyStr) - Location)
+            Location = InStr(MyStr, vbCr)
+        End While
+        Result = Result & MyStr
+        ' Setting Text drops any formatting the message had.
+        RTBMessage.Text = Result
+        MsgBox("Spell check complete", MsgBoxStyle.Information)
+        Exit Sub
 
 noword:
         MsgBox("Opening Word.", MsgBoxStyle.Information)
+        Exit Sub
+
+wordfail:
+        ' Word is closed before the error is passed on. GoTo -1 ends the handled error, so that
+        ' Resume Next also covers a failing FileExit.
+        Dim WordErr As Exception = Err.GetException()
+        On Error GoTo -1
+        On Error Resume Next
+        Word.FileExit(2)
+        On Error GoTo 0
+        Throw WordErr
     End Sub
 
 End Class
