@@ -234,7 +234,9 @@ L0:
     Cmd.Parameters.AddWithValue("@PassWord", TxtPassword.Text)
     Con.Open()
     Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
-    If Reader.Read Then
+    Dim LoginOK As Boolean = False
+    LoginOK = Reader.Read
+    If LoginOK Then
       Restrictions = Reader("Restrictions").ToString
       Username = Reader("FullName").ToString
       Useremail = Reader("Email").ToString
@@ -335,8 +337,8 @@ L0:
     End If
     Con.Close()
     USCanTax1 = TaxBand1
-    USCanTax2 = TaxBand1
-    USCanTax3 = TaxBand1
+    USCanTax2 = TaxBand2
+    USCanTax3 = TaxBand3
     If UrCompanyURL = Nothing Then
       FrmMain.TSMIYourHomePage.Visible = False
     Else
