@@ -13,17 +13,19 @@ Public Class FrmMessaging
         Sql = "SELECT [FullName] FROM [tbUsers] ORDER BY [FullName] Asc"
         Cmd = New OleDbCommand(Sql, Con)
         Con.Open()
-
-        Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
-        While Reader.Read = True
-            ' Only the last field is kept; the query returns one column, the full name.
-            For Ctr = 0 To Reader.FieldCount - 1
-                Str = Reader(Ctr)
-            Next
-            CmbBoxUsers.Items.Add(Str)
-            Count = Count + 1
-        End While
-        Con.Close()
+        Try
+            Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            While Reader.Read = True
+                ' Only the last field is kept; the query returns one column, the full name.
+                For Ctr = 0 To Reader.FieldCount - 1
+                    Str = Reader(Ctr)
+                Next
+                CmbBoxUsers.Items.Add(Str)
+                Count = Count + 1
+            End While
+        Finally
+            Con.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -60,8 +62,11 @@ Public Class FrmMessaging
         Cmd.Parameters.AddWithValue("@Subject", TxtSubject.Text)
         Cmd.Parameters.AddWithValue("@Message", TxtMessage.Text)
         Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            Cmd.ExecuteNonQuery()
+        Finally
+            Con.Close()
+        End Try
         Close()
     End Sub
 
