@@ -19,6 +19,11 @@ Public Class FrmOnlineSettings
     ''' </summary>
     Dim newkey As Microsoft.Win32.RegistryKey = key.CreateSubKey("RaldaTo\\SeldeBex\\Online\\Front Offers")
 
+    Private Sub FrmOnlineSettings_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        newkey.Close()
+        key.Close()
+    End Sub
+
     Private Sub TxtFr1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFr1.TextChanged
         newkey.SetValue("FR1", "" & TxtFr1.Text & "")
     End Sub
@@ -43,11 +48,13 @@ Public Class FrmOnlineSettings
         ' Load_Settings finds no key.
         Dim newkey As Microsoft.Win32.RegistryKey = key.CreateSubKey("RaldaTo\\SeldeBex\\Online\\Settings")
         newkey.SetValue("PayEmail", "" & TxtPaymentEmail.Text & "")
+        newkey.Close()
     End Sub
 
     Private Sub TxtRegEmail_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtRegEmail.TextChanged
         Dim newkey As Microsoft.Win32.RegistryKey = key.CreateSubKey("RaldaTo\\SeldeBex\\Online\\Settings")
         newkey.SetValue("RegEmail", "" & TxtRegEmail.Text & "")
+        newkey.Close()
     End Sub
     Private Sub Load_Prices()
         Dim regKey As Microsoft.Win32.RegistryKey
@@ -62,6 +69,7 @@ Public Class FrmOnlineSettings
         TxtFr4.Text = regKey.GetValue("FR4")
         TxtFr5.Text = regKey.GetValue("FR5")
         TxtFr6.Text = regKey.GetValue("FR6")
+        regKey.Close()
 
 
     End Sub
@@ -78,6 +86,7 @@ Public Class FrmOnlineSettings
         ' above.
         TxtPaymentEmail.Text = regKey.GetValue("Payemail")
         TxtRegEmail.Text = regKey.GetValue("RegEmail")
+        regKey.Close()
 
     End Sub
 End Class
