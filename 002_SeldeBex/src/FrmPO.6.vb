@@ -342,9 +342,14 @@ Partial Public Class FrmPO
             Con = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
             Cmd = New OleDb.OleDbCommand(Sql, Con)
             Cmd.Parameters.AddWithValue("@SMTP", CStr(SmtpPrompt))
-            Con.Open()
-            Cmd.ExecuteNonQuery()
-            Con.Close()
+            Try
+                Con.Open()
+                Cmd.ExecuteNonQuery()
+            Catch
+                MsgBox("Update failed", MsgBoxStyle.Critical)
+            Finally
+                Con.Close()
+            End Try
             Settings.SMTP = SmtpPrompt
         End If
 
@@ -418,6 +423,7 @@ Partial Public Class FrmPO
             Cmd.ExecuteNonQuery()
             Con.Close()
 SendMailError:
+            If Err.Number <> 0 Then MsgBox("Email error" & vbNewLine & Err.Description, MsgBoxStyle.Critical)
             On Error Resume Next
             Attachment.Dispose()
             TcPODetails.SelectedIndex = 0
