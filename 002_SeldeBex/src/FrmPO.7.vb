@@ -447,7 +447,7 @@ L0:
     End Sub
 
     Private Sub BtnDelItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelItem.Click
-        On Error Resume Next
+        On Error GoTo L0
         Dim Letter As Char
         If Restrictions = "" Then
             'No restrictions
@@ -470,7 +470,7 @@ L0:
 
         Con.Open()
         ' The same Id from the selected row is used for the product, its pictures and its specs;
-        ' with On Error Resume Next a failing statement does not stop the ones after it.
+        ' a failing statement stops the ones after it and the user is told.
         Sql = "DELETE FROM [tbProdDesc] WHERE [ID]=?"
         Cmd = New OleDbCommand(Sql, Con)
         Cmd.Parameters.AddWithValue("?", CInt(DtgDescription.Rows(DtgDescription.CurrentCell.RowIndex).Cells("Id").Value.ToString))
@@ -489,6 +489,10 @@ L0:
 
         PnlDescription.Visible = False
         DtgPODetails.Focus()
+        Exit Sub
+L0:
+        If Con IsNot Nothing Then Con.Close()
+        MsgBox("The item could not be deleted. " & Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub BtnNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNewItem.Click
