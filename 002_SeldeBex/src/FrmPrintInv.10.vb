@@ -244,6 +244,7 @@ Partial Public Class FrmPrintInv
             e.Graphics.DrawLine(Drawing.Pens.Black, 698, 340, 698, 980)
 
             ' Invoice Total
+            On Error GoTo 0
             Settings.Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Settings.Database)
             Settings.Sql = "SELECT [Sell], [Inc Sell], [Discount Amount], [Tax Total 1], [Tax Total 2], [Tax Total 3], [Discount Percent], [Invoice Text] FROM [tbInvoice] WHERE [Id]=?"
             Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
