@@ -122,8 +122,6 @@ Partial Public Class FrmInvoice
 
         BtnSendEmail.Enabled = False
 
-        Kill(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Logo.bmp")
-
         Kill(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Invoice number - " & TxtInvNo.Text & ".pdf")
 
     End Sub

@@ -35,10 +35,11 @@ Partial Public Class FrmPrintInv
         'Company Logo
         Settings.Load_CompanyLogo()
 
-        ' The logo is written to Logo.bmp in Documents on every export, replacing any file of that
-        ' name, and then read back from there.
-        File.WriteAllBytes(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\Logo.bmp", Settings.Photo)
-        LogoImage = PDF.AddImageFromFilename(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\Logo.bmp")
+        ' The logo is written to a uniquely named temporary .bmp file on every export, read back
+        ' from there and deleted once the PDF is written.
+        Dim LogoPath As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".bmp")
+        File.WriteAllBytes(LogoPath, Settings.Photo)
+        LogoImage = PDF.AddImageFromFilename(LogoPath)
         ' Layout values are "x,y" strings in form units; dividing by 1.4 gives PDF units, e.g. 350
         ' / 1.4 = 250. A value without a comma fails on index (1).
         X = Split(Logo, ",")(0)
@@ -159,6 +160,7 @@ Partial Public Class FrmPrintInv
             ' database reads, propagate to the caller with the document still open.
             On Error GoTo 0
         End If
+        On Error GoTo 0
 
         If CmbBoxDocText.Text = "Pro Forma" Then
             'Proforma number
@@ -255,6 +257,7 @@ Partial Public Class FrmPrintInv
         PDF.PDFPAGE_SetActiveFont("Arial", False, False, False, False, 12.0!)
         PDF.PDFPAGE_TextOut(7.142857142857143, 250, 0, "____________________________________________________________________________________")
 
+        On Error GoTo CloseData
         Settings.Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Settings.Database)
         Settings.Sql = "SELECT [Sell], [Inc Sell], [Discount Amount], [Tax Total 1], [Tax Total 2], [Tax Total 3], [Discount Percent], [Invoice Text] FROM [tbInvoice] WHERE [Id]=?"
         Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
@@ -416,6 +419,13 @@ Partial Public Class FrmPrintInv
         ResetPage()
 
         PDF.EndDoc()
+        File.Delete(LogoPath)
+        Exit Sub
+
+CloseData:
+        If Settings.Reader IsNot Nothing Then Settings.Reader.Close()
+        If Settings.Con IsNot Nothing Then Settings.Con.Close()
+        Throw Err.GetException()
     End Sub
 
 End Class

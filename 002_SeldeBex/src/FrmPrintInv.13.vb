@@ -40,14 +40,12 @@ Partial Public Class FrmPrintInv
             End If
         End If
 
-        ' PrintDPF is raised only while CreateInvoicePDF runs. The branch deletes the Logo.bmp
-        ' that CreateInvoicePDF wrote to Documents and exits before the UPDATE, so a PDF never
-        ' marks the invoice printed.
+        ' PrintDPF is raised only while CreateInvoicePDF runs. The branch exits before the
+        ' UPDATE, so a PDF never marks the invoice printed.
         If RadButPDF.Checked = True Then
             PrintDPF = True
             CreateInvoicePDF()
             PrintDPF = False
-            Kill(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\Logo.bmp")
             Me.Close()
             Exit Sub
         End If
