@@ -190,6 +190,7 @@ Partial Public Class FrmPrintInv
         ' Reached by the standard, coupon, TAX, remittance, address, balance, pro-forma and plus
         ' layouts. It runs whether or not the print dialog was confirmed. Printed is written as
         ' the text '1'.
+        On Error GoTo DbFailed
         Sql = "UPDATE [tbInvoice] SET [Printed]='1' WHERE [ID]=?"
         Con = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
         Cmd = New OleDb.OleDbCommand(Sql, Con)
@@ -205,6 +206,10 @@ Partial Public Class FrmPrintInv
 
         Con.Close()
         Me.Close()
+        Exit Sub
+DbFailed:
+        MessageBox.Show(Err.Description)
+        Con.Close()
     End Sub
 
 End Class
