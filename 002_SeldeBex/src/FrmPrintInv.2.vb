@@ -163,6 +163,8 @@ Partial Public Class FrmPrintInv
             e.Graphics.DrawLine(Pens.Black, 10, 369, 778, 369)
 
             'Print line items
+            If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
+            If Con IsNot Nothing Then Con.Close()
             Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
 
             Sql = "SELECT [Stock Code], [Description], [Quantity], [Location] FROM [tbInvoicePart] WHERE [DocumentId]=? ORDER BY [Id] ASC"
