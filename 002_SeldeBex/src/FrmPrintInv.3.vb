@@ -74,6 +74,7 @@ Partial Public Class FrmPrintInv
                 e.Graphics.DrawString("VAT No: " & Settings.UrCompanyVATNumber, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, X, Y)
             End If
 
+            On Error GoTo 0
             If Not CustPONo = Nothing Then
                 On Error Resume Next
                 X = Split(PCustPONo, ",")(0)
@@ -177,6 +178,7 @@ Partial Public Class FrmPrintInv
         End If
 
         Dim ColOne, ColTwo, ColThree As Object
+        Using RowFont As New Font("Arial", 10, FontStyle.Regular)
         Do While Settings.Reader.Read = True
             ' Truncating to 10 and 60 characters keeps the code and description inside their
             ' columns.
@@ -185,11 +187,11 @@ Partial Public Class FrmPrintInv
             ColThree = Settings.Reader("Quantity").ToString
             ' "BLANK" rows print only their description, and their quantity is cleared.
             If ColOne = "BLANK" Then ColOne = Nothing : ColThree = Nothing
-            e.Graphics.DrawString(ColOne, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 53, RowLocation)
-            e.Graphics.DrawString(ColTwo, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 200, RowLocation)
+            e.Graphics.DrawString(ColOne, RowFont, Brushes.Black, 53, RowLocation)
+            e.Graphics.DrawString(ColTwo, RowFont, Brushes.Black, 200, RowLocation)
             ' With the right-to-left format, 680 is the right edge, so quantities line up under
             ' the Qty header.
-            e.Graphics.DrawString(ColThree, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 680, RowLocation, Settings.AlignText)
+            e.Graphics.DrawString(ColThree, RowFont, Brushes.Black, 680, RowLocation, Settings.AlignText)
             QtyTotal = QtyTotal + ColThree
             RowLocation = RowLocation + 16
             Row = Row + 1
@@ -220,6 +222,7 @@ Partial Public Class FrmPrintInv
                 Exit Sub
             End If
         Loop
+        End Using
 
         Settings.Con.Close()
 
