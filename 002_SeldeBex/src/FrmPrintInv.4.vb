@@ -46,9 +46,8 @@ Partial Public Class FrmPrintInv
 
         On Error GoTo 0
 
-        ' Resume Next stays in force until the On Error GoTo 0 inside the PO block. When CustPONo
-        ' is empty, it covers the rest of the handler, and later failures are passed over
-        ' silently.
+        ' Resume Next stays in force until the On Error GoTo 0 after the PO block. Failures
+        ' after that point are not passed over.
         On Error Resume Next
 
         X = Split(InvText, ",")(0)
@@ -150,6 +149,7 @@ Partial Public Class FrmPrintInv
             If Split(CustPONo, vbCrLf)(1) <> Nothing Then e.Graphics.DrawString("Cust Ref No: " & Split(CustPONo, vbCrLf)(1), New Font("Arial", 12, FontStyle.Regular), Brushes.Black, X, Y + 20)
             On Error GoTo 0
         End If
+        On Error GoTo 0
 
         'INVOICE No
         If CmbBoxDocText.Text = "Sales Order" Then
@@ -379,11 +379,13 @@ Point1:
                 LineTotal = Nothing
             End If
 
-            e.Graphics.DrawString(SellTotal1, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 53, RowLocation)
-            e.Graphics.DrawString(Desc, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 156, RowLocation)
-            e.Graphics.DrawString(Qty, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 617, RowLocation, Settings.AlignText)
-            e.Graphics.DrawString(Sell, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 698, RowLocation, Settings.AlignText)
-            e.Graphics.DrawString(LineTotal, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 778, RowLocation, Settings.AlignText)
+            Using RowFont As New Font("Arial", 10, FontStyle.Regular)
+                e.Graphics.DrawString(SellTotal1, RowFont, Brushes.Black, 53, RowLocation)
+                e.Graphics.DrawString(Desc, RowFont, Brushes.Black, 156, RowLocation)
+                e.Graphics.DrawString(Qty, RowFont, Brushes.Black, 617, RowLocation, Settings.AlignText)
+                e.Graphics.DrawString(Sell, RowFont, Brushes.Black, 698, RowLocation, Settings.AlignText)
+                e.Graphics.DrawString(LineTotal, RowFont, Brushes.Black, 778, RowLocation, Settings.AlignText)
+            End Using
 
             RowLocation = RowLocation + 16
 
