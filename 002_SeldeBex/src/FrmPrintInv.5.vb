@@ -461,11 +461,13 @@ Partial Public Class FrmPrintInv
             End If
 
             '   Print Rows
-            e.Graphics.DrawString(Code, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 53, RowLocation)                  'Stock Code
-            e.Graphics.DrawString(Description, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 156, RowLocation)          'Description
-            e.Graphics.DrawString(Qty, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 617, RowLocation, Settings.AlignText)         'Qty
-            e.Graphics.DrawString(Sell, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 698, RowLocation, Settings.AlignText)         'Unit
-            e.Graphics.DrawString(NetSell, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 778, RowLocation, Settings.AlignText)         'Net
+            Using RowFont As New Font("Arial", 10, FontStyle.Regular)
+                e.Graphics.DrawString(Code, RowFont, Brushes.Black, 53, RowLocation)                  'Stock Code
+                e.Graphics.DrawString(Description, RowFont, Brushes.Black, 156, RowLocation)          'Description
+                e.Graphics.DrawString(Qty, RowFont, Brushes.Black, 617, RowLocation, Settings.AlignText)         'Qty
+                e.Graphics.DrawString(Sell, RowFont, Brushes.Black, 698, RowLocation, Settings.AlignText)         'Unit
+                e.Graphics.DrawString(NetSell, RowFont, Brushes.Black, 778, RowLocation, Settings.AlignText)         'Net
+            End Using
             ' Rows are 16 apart. The bottom rule is drawn just below the last row, at RowLocation
             ' + 2 on a page break and + 4 at the end.
             RowLocation += 16
