@@ -109,6 +109,7 @@ Partial Public Class FrmPrintInv
             End If
             On Error GoTo 0
         End If
+        On Error GoTo 0
         'Print Invoice No & Date (or Sales Order No & Date)
         If CmbBoxDocText.Text = "Sales Order" Then
             X = Split(PInvNo, ",")(0) : Y = Split(PInvNo, ",")(1)
@@ -318,13 +319,15 @@ NextLine:
             ' A "BLANK" stock code prints only the description, leaving code, quantity and prices
             ' empty. The row still counts toward MaxRows.
             If Sc = "BLANK" Then Sc = Nothing : Qty = Nothing : Sel = Nothing : Tot = Nothing
-            e.Graphics.DrawString(Sc, New Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, 53, RowLocation)
-            e.Graphics.DrawString(Desc, New Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, 156, RowLocation)
+            Using RowFont As New Drawing.Font("Arial", 10, FontStyle.Regular)
+            e.Graphics.DrawString(Sc, RowFont, Brushes.Black, 53, RowLocation)
+            e.Graphics.DrawString(Desc, RowFont, Brushes.Black, 156, RowLocation)
             ' AlignText is right-to-left, so x is the right edge and the figures line up at 617,
             ' 698 and 778.
-            e.Graphics.DrawString(Qty, New Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, 617, RowLocation, Settings.AlignText)
-            e.Graphics.DrawString(Sel, New Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, 698, RowLocation, Settings.AlignText)
-            e.Graphics.DrawString(Tot, New Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, 778, RowLocation, Settings.AlignText)
+            e.Graphics.DrawString(Qty, RowFont, Brushes.Black, 617, RowLocation, Settings.AlignText)
+            e.Graphics.DrawString(Sel, RowFont, Brushes.Black, 698, RowLocation, Settings.AlignText)
+            e.Graphics.DrawString(Tot, RowFont, Brushes.Black, 778, RowLocation, Settings.AlignText)
+            End Using
             ' Rows are 16 apart. A continuation page starting at 48 puts its 63rd row at 1040 and
             ' its closing rule at 1058.
             RowLocation += 16
