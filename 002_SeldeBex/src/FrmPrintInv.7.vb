@@ -97,6 +97,7 @@ Partial Public Class FrmPrintInv
                 e.Graphics.DrawString("VAT No: " & Settings.UrCompanyVATNumber, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, X, Y)
             End If
 
+            On Error GoTo 0
             If Not CustPONo = Nothing Then
                 On Error Resume Next
                 X = Split(PCustPONo, ",")(0)
@@ -325,7 +326,7 @@ Partial Public Class FrmPrintInv
             Qty = Settings.Reader("Quantity").ToString
             Sell = String.Format("{0:c}", Settings.Reader("Sell")).ToString
             ' Tot is quantity times unit price, for example 3 x 2.50 = 7.50.
-            Tot = String.Format("{0:c}", Qty * Sell).ToString
+            Tot = String.Format("{0:c}", Qty * Settings.Reader("Sell")).ToString
 
             ' BLANK rows are text-only lines, so only the description is printed and all numeric
             ' columns stay empty.
@@ -337,19 +338,21 @@ Partial Public Class FrmPrintInv
                 Tot = Nothing
             End If
 
-            e.Graphics.DrawString(StockCode, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 53, RowLocation)                   'Stock Code
-            e.Graphics.DrawString(PartDesc, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 156, RowLocation)                   'Part Description
-            e.Graphics.DrawString(Qty, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 545, RowLocation, Settings.AlignText)          'Qty
-            e.Graphics.DrawString(Sell, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 625, RowLocation, Settings.AlignText)         'each
+            Using RowFont As New Font("Arial", 10, FontStyle.Regular)
+            e.Graphics.DrawString(StockCode, RowFont, Brushes.Black, 53, RowLocation)                   'Stock Code
+            e.Graphics.DrawString(PartDesc, RowFont, Brushes.Black, 156, RowLocation)                   'Part Description
+            e.Graphics.DrawString(Qty, RowFont, Brushes.Black, 545, RowLocation, Settings.AlignText)          'Qty
+            e.Graphics.DrawString(Sell, RowFont, Brushes.Black, 625, RowLocation, Settings.AlignText)         'each
             ' An empty stock code also equals Nothing, so such a row shows its raw VAT percent
             ' instead of the tax amount. For BLANK rows VATPer is Nothing, so nothing shows.
             If StockCode = Nothing Then
-                e.Graphics.DrawString(VATPer, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 698, RowLocation, Settings.AlignText)                'VAT %
+                e.Graphics.DrawString(VATPer, RowFont, Brushes.Black, 698, RowLocation, Settings.AlignText)                'VAT %
             Else
                 ' Line tax is Qty x Sell x VATPer / 100, for example 3 x 2.50 x 20 / 100 = 1.50.
-                e.Graphics.DrawString(String.Format("{0:c}", ((((Qty * Sell) * VATPer) / 100))), New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 698, RowLocation, Settings.AlignText)                'VAT %
+                e.Graphics.DrawString(String.Format("{0:c}", ((((Qty * Settings.Reader("Sell")) * VATPer) / 100))), RowFont, Brushes.Black, 698, RowLocation, Settings.AlignText)                'VAT %
             End If
-            e.Graphics.DrawString(Tot, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 778, RowLocation, Settings.AlignText)     'Total
+            e.Graphics.DrawString(Tot, RowFont, Brushes.Black, 778, RowLocation, Settings.AlignText)     'Total
+            End Using
 
             'This bit does rows of data so the next one prints under each other :-)
             RowLocation = RowLocation + 16
