@@ -6,6 +6,8 @@ Imports PDFCreatorPilot2
 Partial Public Class FrmPrintInv
     Inherits System.Windows.Forms.Form
 
+    Private ItemRowPending As Boolean
+
     Private Sub PrnStdInvBalance_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrnStdInvBalance.PrintPage
 
         ' With right-to-left direction, text drawn at a point ends at that x. This lines amounts
@@ -433,6 +435,7 @@ Partial Public Class FrmPrintInv
                 Settings.Cmd.Parameters.AddWithValue("?", CInt(FrmInvoice.InvIdNo))
                 Settings.Con.Open()
             Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            ItemRowPending = False
         End If
 
         Dim PCode As Object
@@ -441,36 +444,42 @@ Partial Public Class FrmPrintInv
         Dim PSell As Object
         Dim PNet As Object
 
-        While Settings.Reader.Read
-            ' Code and description are cut to 10 and 60 characters to fit their columns.
-            PCode = Microsoft.VisualBasic.Left(Settings.Reader("Stock Code"), 10).ToString
-            PDes = Microsoft.VisualBasic.Left(Settings.Reader("Description"), 60).ToString
-            Pqty = Settings.Reader("Quantity").ToString
-            PSell = String.Format("{0:c}", Settings.Reader("Sell")).ToString
-            ' Net is quantity times unit price, e.g. 3 at 2.50 gives 7.50.
-            PNet = String.Format("{0:c}", Pqty * PSell).ToString
-            ' A BLANK stock code marks a text-only line, on which only the description is printed.
-            If PCode = "BLANK" Then
-                PCode = Nothing
-                Pqty = Nothing
-                PSell = Nothing
-                PNet = Nothing
+        While ItemRowPending OrElse Settings.Reader.Read
+            ' A row read once the page is full is held over and drawn first on the next page.
+            ItemRowPending = Row >= MaxRows
+            If Not ItemRowPending Then
+                ' Code and description are cut to 10 and 60 characters to fit their columns.
+                PCode = Microsoft.VisualBasic.Left(Settings.Reader("Stock Code"), 10).ToString
+                PDes = Microsoft.VisualBasic.Left(Settings.Reader("Description"), 60).ToString
+                Pqty = Settings.Reader("Quantity").ToString
+                PSell = String.Format("{0:c}", Settings.Reader("Sell")).ToString
+                ' Net is quantity times unit price, e.g. 3 at 2.50 gives 7.50.
+                PNet = String.Format("{0:c}", Pqty * PSell).ToString
+                ' A BLANK stock code marks a text-only line, on which only the description is printed.
+                If PCode = "BLANK" Then
+                    PCode = Nothing
+                    Pqty = Nothing
+                    PSell = Nothing
+                    PNet = Nothing
+                End If
+                Using RowFont As New Font("Arial", 10, FontStyle.Regular)
+                    e.Graphics.DrawString(PCode, RowFont, Brushes.Black, 53, RowLocation)
+                    e.Graphics.DrawString(PDes, RowFont, Brushes.Black, 156, RowLocation)
+                    e.Graphics.DrawString(Pqty, RowFont, Brushes.Black, 617, RowLocation, Settings.AlignText)
+                    e.Graphics.DrawString(PSell, RowFont, Brushes.Black, 698, RowLocation, Settings.AlignText)
+                    e.Graphics.DrawString(PNet, RowFont, Brushes.Black, 778, RowLocation, Settings.AlignText)
+                End Using
+
+                ' Each item row is 16 units high.
+                RowLocation += 16
+                Row += 1
             End If
-            e.Graphics.DrawString(PCode, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 53, RowLocation)
-            e.Graphics.DrawString(PDes, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 156, RowLocation)
-            e.Graphics.DrawString(Pqty, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 617, RowLocation, Settings.AlignText)
-            e.Graphics.DrawString(PSell, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 698, RowLocation, Settings.AlignText)
-            e.Graphics.DrawString(PNet, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 778, RowLocation, Settings.AlignText)
 
-            ' Each item row is 16 units high.
-            RowLocation += 16
-            Row += 1
-
-            ' When Row reaches MaxRows the page ends without closing the reader. HasMorePages asks
+            ' When another row is read after Row has reached MaxRows, the page ends without closing the reader. HasMorePages asks
             ' for another page, and ReloadPage False makes that page use the short continuation
             ' layout. On a continuation page rows start at 48, so the 63rd row sits at 1040 and
             ' the closing rule at 1058, above the footer rules at 1074.
-            If Row >= MaxRows Then
+            If ItemRowPending Then
                 'bottom of the page
                 e.Graphics.DrawLine(Pens.Black, 50, RowLocation + 2, 778, RowLocation + 2)
                 e.HasMorePages = True
