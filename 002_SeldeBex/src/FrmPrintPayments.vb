@@ -38,11 +38,12 @@ Public Class FrmPrintPayments
 
         Dim Method, CompanyName, Amount, InvNo
         ' ReloadPage False means this call continues a report. The reader from the earlier page is
-        ' still open and is read on from the next row. Resume Next stays in force for the rest of
-        ' this call.
+        ' still open and is read on from the next row. Resume Next covers only the reopen; later
+        ' errors in this call close the reader and are raised.
         If ReloadPage = False Then
             On Error Resume Next
             Con.Open()
+            On Error GoTo PageFailed
         Else
             ReloadPage = True
             RowLocation = 256
@@ -98,6 +99,7 @@ Public Class FrmPrintPayments
             ' CloseConnection ties the connection to the reader. The reader is kept open across
             ' PrintPage calls, so each page reads on where the last one stopped.
             Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            On Error GoTo PageFailed
         End If
 
         While Reader.Read
@@ -192,6 +194,10 @@ Public Class FrmPrintPayments
         ' Without HasMorePages this is the last page. ReloadPage True makes the next run, such as
         ' printing from the preview, start over with the letterhead and a new query.
         ReloadPage = True
+        Exit Sub
+PageFailed:
+        Reader.Close()
+        Throw Err.GetException()
     End Sub
     ''' <summary>
     ''' Same layout and paging as the invoice report, keyed on PONumber for supplier payments.
@@ -204,6 +210,7 @@ Public Class FrmPrintPayments
         If ReloadPage = False Then
             On Error Resume Next
             Con.Open()
+            On Error GoTo PageFailed
         Else
             ReloadPage = True
             RowLocation = 256
@@ -253,6 +260,7 @@ Public Class FrmPrintPayments
 
             Con.Open()
             Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            On Error GoTo PageFailed
         End If
 
         While Reader.Read
@@ -324,6 +332,10 @@ Public Class FrmPrintPayments
         PageNo = 0
         Row = 0
         ReloadPage = True
+        Exit Sub
+PageFailed:
+        Reader.Close()
+        Throw Err.GetException()
     End Sub
     Private Sub PrnPeriodPayments_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrnPeriodPayments.PrintPage
 
@@ -333,6 +345,7 @@ Public Class FrmPrintPayments
         If ReloadPage = False Then
             On Error Resume Next
             Con.Open()
+            On Error GoTo PageFailed
         Else
             ' This branch does not reset RowLocation, MaxRows, PageNo or Row. The first run uses
             ' 256 and 42 from BtnPrint_Click, and a later run of the same document uses the 300
@@ -384,6 +397,7 @@ Public Class FrmPrintPayments
 
             Con.Open()
             Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            On Error GoTo PageFailed
         End If
 
         While Reader.Read
@@ -435,11 +449,15 @@ Public Class FrmPrintPayments
         PageNo = 0
         Row = 0
         ReloadPage = True
+        Exit Sub
+PageFailed:
+        Reader.Close()
+        Throw Err.GetException()
     End Sub
 
     Private Sub BtnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
-        ' Any error in this handler is skipped, and the form still closes at the end.
-        On Error Resume Next
+        ' Any error in this handler is reported, and the form still closes at the end.
+        On Error GoTo PrintFailed
 
         If RadButInvPayments.Checked = True Then
 
@@ -449,7 +467,7 @@ Public Class FrmPrintPayments
             FilterPaymentDates = "SELECT [InvoiceNumber], [Amount], [Paydate], [Method], [ContactId], [Company Name] " _
                                     & "FROM [tbPayments], [tbContacts] " _
                                     & "WHERE [PayDate]" _
-                                    & " BETWEEN #" & Format(StartDate, "MM/dd/yyyy") & "# AND #" & Format(StopDate, "MM/dd/yyyy") & "# " _
+                                    & " BETWEEN #" & Format(StartDate, "MM\/dd\/yyyy") & "# AND #" & Format(StopDate, "MM\/dd\/yyyy") & "# " _
                                     & "AND [ContactId]=[tbContacts.Id] AND [tbPayments.Contact Type]='CUSTOMER' ORDER BY [PayDate] DESC"
 
             ' Set up a fresh run. ReloadPage True makes the first PrintPage call draw the
@@ -487,7 +505,7 @@ Public Class FrmPrintPayments
             FilterPaymentDates = "SELECT [PONumber], [Amount], [Paydate], [Method], [ContactId], [Company Name] " _
                                     & "FROM [tbPayments], [tbContacts] " _
                                     & "WHERE [PayDate]" _
-                                    & " BETWEEN #" & Format(StartDate, "MM/dd/yyyy") & "# AND #" & Format(StopDate, "MM/dd/yyyy") & "# " _
+                                    & " BETWEEN #" & Format(StartDate, "MM\/dd\/yyyy") & "# AND #" & Format(StopDate, "MM\/dd\/yyyy") & "# " _
                                     & "AND [ContactId]=[tbContacts.Id] AND [tbPayments.Contact Type]='SUPPLIER' ORDER BY [PayDate] DESC"
 
             ReloadPage = True
@@ -544,6 +562,10 @@ Public Class FrmPrintPayments
         End If
 
         ' The form closes after one attempt, whether or not the user cancelled the print dialog.
+        Me.Close()
+        Exit Sub
+PrintFailed:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Me.Close()
     End Sub
 
