@@ -228,6 +228,17 @@ Partial Public Class FrmQuote
 
 
     End Sub
+
+    Private Sub PrnQuoList_EndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrnQuoList.EndPrint
+        ' Releases the reader and connection when a job ends early and restores first-page values.
+        If Settings.Reader IsNot Nothing AndAlso Not Settings.Reader.IsClosed Then Settings.Reader.Close()
+        If Settings.Con IsNot Nothing AndAlso Settings.Con.State = Data.ConnectionState.Open Then Settings.Con.Close()
+        RowLocation = 280
+        MaxRows = 49
+        PageNo = 0
+        Row = 0
+        ReloadPage = True
+    End Sub
 #End Region
 
 
@@ -298,12 +309,14 @@ Partial Public Class FrmQuote
                 Settings.Reader = Settings.Cmd.ExecuteReader
 
                 'CHECK IF STOCK CONTROLLED
+                TotalIns = 0
                 On Error Resume Next
                 If Settings.Reader.Read Then
                     TotalIns = Settings.Reader("In Stock")
                     StockControlled = Settings.Reader("Stock Controlled").ToString
                 End If
                 On Error GoTo 0
+                Settings.Reader.Close()
 
                 If TotalIns = False Then
                     TotalIns = "0"
