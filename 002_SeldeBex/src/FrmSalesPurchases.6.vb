@@ -28,6 +28,7 @@ Partial Public Class FrmSalesPurchases
             Con = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
             Sql = "SELECT COUNT(*) AS [RowCount] FROM [tbInvoice] WHERE [Paid]=0"
             Cmd = New OleDb.OleDbCommand(Sql, Con)
+            On Error GoTo CloseCon
             Con.Open()
             Reader = Cmd.ExecuteReader
             If Reader.Read Then
@@ -36,6 +37,7 @@ Partial Public Class FrmSalesPurchases
                 FrmMain.PBarMain.Maximum = Reader("RowCount")
                 FrmMain.PBarMain.Visible = True
             End If
+            Reader.Close()
 
             TvUnpaidInv.Nodes.Clear()
             Sql = "SELECT [Invoice Number], [Company Name], [Document Date], [Telephone], [Inc Sell] FROM [tbInvoice] WHERE [Paid]=0 ORDER BY [Company Name] ASC"
@@ -113,6 +115,10 @@ Partial Public Class FrmSalesPurchases
         ' The bar is hidden and reset whichever tab was clicked.
         FrmMain.PBarMain.Visible = False
         FrmMain.PBarMain.Value = 0
+        Exit Sub
+CloseCon:
+        Con.Close()
+        Throw Err.GetException()
     End Sub
 
     Private Sub TcStats_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TcStats.Click
