@@ -7,7 +7,7 @@ Partial Public Class FrmStock
     ''' </summary>
     Public Sub GetCompleteItemStat()
         ' available  on selecting item via click or keyboard
-        On Error Resume Next
+        On Error GoTo ErrHandler
 
         ' Nothing assigned to a Double is zero, so every total starts at zero.
         Dim SoldCount As Double = Nothing
@@ -129,13 +129,20 @@ Partial Public Class FrmStock
         ' The bar is hidden and rewound so the next run starts at zero.
         FrmMain.PBarMain.Visible = False
         FrmMain.PBarMain.Value = 0
+        Exit Sub
+
+ErrHandler:
+        If Settings.Con IsNot Nothing Then Settings.Con.Close()
+        FrmMain.PBarMain.Visible = False
+        FrmMain.PBarMain.Value = 0
+        MsgBox("The item statistics could not be loaded: " & Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     'search Items within specified time period
     Private Sub BtnSearchItemByDate_Click(sender As System.Object, e As System.EventArgs) Handles BtnSearchItemByDate.Click
         ' Figures are limited to the chosen dates only when ChkBoxDate is ticked. Otherwise the
         ' all-time figures are shown.
-        On Error Resume Next
+        On Error GoTo ErrHandler
 
         'variables for the proc
         Dim SoldCount As Double = Nothing
@@ -147,10 +154,10 @@ Partial Public Class FrmStock
         Dim LastDocNum As Integer = Nothing
 
         'date variables
-        Dim FromDate = Format(MonCalRepFromDate.SelectionRange.Start, "MM/dd/yyyy")
+        Dim FromDate = MonCalRepFromDate.SelectionRange.Start.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture)
         ' The range runs from the start of the From selection to the end of the To selection.
         ' BETWEEN includes both ends.
-        Dim ToDate = Format(MonCalRepToDate.SelectionRange.End, "MM/dd/yyyy")
+        Dim ToDate = MonCalRepToDate.SelectionRange.End.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture)
 
         'check if form load function has not passed invalid value
         If TxtStockCode.Text = Nothing Then Exit Sub
@@ -254,6 +261,13 @@ Partial Public Class FrmStock
             'execute complete item search
             GetCompleteItemStat()
         End If
+        Exit Sub
+
+ErrHandler:
+        If Settings.Con IsNot Nothing Then Settings.Con.Close()
+        FrmMain.PBarMain.Visible = False
+        FrmMain.PBarMain.Value = 0
+        MsgBox("The item statistics could not be loaded: " & Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
 End Class
