@@ -43,10 +43,13 @@ Partial Public Class FrmStock
         For Index As Integer = 0 To Query.Count - 1
             Cmd.Parameters.Add(New OleDbParameter("@P" & Index, Query(Index)))
         Next
-        Con.Open()
-        Cmd.ExecuteNonQuery()
-        MsgBox("Printer offset settings saved.")
-        Con.Close()
+        Try
+            Con.Open()
+            Cmd.ExecuteNonQuery()
+            MsgBox("Printer offset settings saved.")
+        Finally
+            Con.Close()
+        End Try
     End Sub
 #End Region
 
@@ -345,7 +348,7 @@ Partial Public Class FrmStock
             ' Only one column is selected, so Supplier ends up as the Company Name of the current
             ' row.
             For col As Integer = 0 To Reader.FieldCount - 1
-                Supplier = Reader.Item(col)
+                Supplier = Reader.Item(col).ToString
             Next
             Me.CmbBoxSuppliers.Items.Add(Supplier)
         Loop
@@ -439,7 +442,8 @@ Partial Public Class FrmStock
     Private Sub BtnDeleteCat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDeleteCat.Click
         On Error Resume Next
         Dim Answer As MsgBoxResult = MsgBox("Delete Category " & TvCategories.SelectedNode.FullPath & "?", MsgBoxStyle.YesNo)
-        If Answer = MsgBoxResult.No Then
+        If Answer <> MsgBoxResult.Yes Then
+            If Err.Number <> 0 Then MsgBox(Err.Description)
             Exit Sub
         Else
             Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
@@ -451,6 +455,7 @@ Partial Public Class FrmStock
             Cmd.Parameters.Add(New OleDbParameter("@Description", TvCategories.SelectedNode.FullPath))
             Con.Open()
             Cmd.ExecuteNonQuery()
+            If Err.Number <> 0 Then MsgBox(Err.Description)
             Con.Close()
             Load_TreeView()
         End If
@@ -475,9 +480,12 @@ Partial Public Class FrmStock
                 ' "\" as its separator. BtnDeleteCat matches rows by that FullPath. The text is
                 ' upper-cased before saving, and there is no duplicate check.
                 Cmd.Parameters.Add(New OleDbParameter("@Description", UCase(Replace(Replace(TxtAddCategory.Text, "/", "\"), "'", "`"))))
-                Con.Open()
-                Cmd.ExecuteNonQuery()
-                Con.Close()
+                Try
+                    Con.Open()
+                    Cmd.ExecuteNonQuery()
+                Finally
+                    Con.Close()
+                End Try
                 Load_TreeView()
                 TxtAddCategory.Text = Nothing
             End If
