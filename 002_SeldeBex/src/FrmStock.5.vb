@@ -68,6 +68,7 @@ Partial Public Class FrmStock
             Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
 
             Settings.Con.Open()
+            Try
 
             ' CloseConnection ties the connection to the reader, so closing the reader also closes
             ' the connection.
@@ -95,6 +96,9 @@ Partial Public Class FrmStock
                 End Try
 
             End If
+            Finally
+                Settings.Con.Close()
+            End Try
 
         End If
 
