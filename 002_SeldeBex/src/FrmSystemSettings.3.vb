@@ -273,6 +273,7 @@ Partial Public Class FrmSystemSettings
             MsgBox("Settings saved", MsgBoxStyle.Information)
         Catch
             MsgBox("Update settings failed", MsgBoxStyle.Critical)
+            Exit Sub
         Finally
             Con.Close()
         End Try
@@ -297,6 +298,7 @@ Partial Public Class FrmSystemSettings
                 ' rework net prices and keep the final prices the same.
                 eVat.PreviousVATAmount = DefaultVATChanged
                 eVat.Show()
+                DefaultVATChanged = TxtTax1.Text
             End If
         End If
 
@@ -324,6 +326,7 @@ Partial Public Class FrmSystemSettings
         If fs.Length > 64000 Then
             MsgBox("Your logo file size is " & FormatNumber(fs.Length / 1024, 1) & " KB. Please try to keep your logo file size to less than 64.0 KB" & vbCrLf & "We recommend you use JPEG images .jpg extension" & vbCrLf & "Supported file types are gif, jpg, bmp, wmf and png" & vbCrLf & "Please re-optimise your logo then try again" & vbCrLf & vbCrLf & "Thank you", MsgBoxStyle.Information)
             fs.Close()
+            OpenFileDialog1.FileName = ""
             Exit Sub
         End If
 
@@ -331,8 +334,15 @@ Partial Public Class FrmSystemSettings
 
         ' Only the preview changes here. The file is read again and stored by Save_Logo when Save
         ' is pressed.
-        Dim bm As Image = Image.FromFile(OpenFileDialog1.FileName)
+        Dim bm As Image
+        Using ms As New MemoryStream(File.ReadAllBytes(OpenFileDialog1.FileName))
+            Using img As Image = Image.FromStream(ms)
+                bm = New Bitmap(img)
+            End Using
+        End Using
+        Dim oldImage As Image = PicBoxLogo.Image
         PicBoxLogo.Image = bm
+        If oldImage IsNot Nothing AndAlso oldImage IsNot Settings.UrCompanyLogo Then oldImage.Dispose()
 
     End Sub
 
@@ -388,8 +398,14 @@ Partial Public Class FrmSystemSettings
         Settings.Sql = "UPDATE [tbHouseKeeping] SET [Header Bitmap]='/9j/4AAQSkZJRgABAgAAZABkAAD/7AARRHVja3kAAQAEAAAAMgAA/+4ADkFkb2JlAGTAAAAAAf/bAIQACAYGBgYGCAYGCAwIBwgMDgoICAoOEA0NDg0NEBEMDg0NDgwRDxITFBMSDxgYGhoYGCMiIiIjJycnJycnJycnJwEJCAgJCgkLCQkLDgsNCw4RDg4ODhETDQ0ODQ0TGBEPDw8PERgWFxQUFBcWGhoYGBoaISEgISEnJycnJycnJycn/8AAEQgACgAKAwEiAAIRAQMRAf/EAE4AAQEAAAAAAAAAAAAAAAAAAAAHAQEAAAAAAAAAAAAAAAAAAAAAEAEAAwAAAAAAAAAAAAAAAAAAEUFhEQEAAAAAAAAAAAAAAAAAAAAA/9oADAMBAAIRAxEAPwC/E4UA/9kA'"
         Settings.Cmd = New OleDbCommand(Settings.Sql, Con)
         Con.Open()
-        Settings.Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            Settings.Cmd.ExecuteNonQuery()
+        Catch
+            MsgBox("Delete logo failed", MsgBoxStyle.Critical)
+            Exit Sub
+        Finally
+            Con.Close()
+        End Try
 
         PicBoxLogo.Image = Nothing
 
@@ -398,7 +414,7 @@ Partial Public Class FrmSystemSettings
     Private Sub TxtLogoHeight_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtLogoHeight.TextChanged
         On Error Resume Next
         ' The 155 maximum height and the 355 maximum width match the area used to centre the logo.
-        If TxtLogoHeight.Text > 155 Then
+        If IsNumeric(TxtLogoHeight.Text) AndAlso CDbl(TxtLogoHeight.Text) > 155 Then
             MsgBox("Logo to high. 155 Max")
             Exit Sub
         End If
@@ -407,7 +423,7 @@ Partial Public Class FrmSystemSettings
 
     Private Sub TxtLogoWidth_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtLogoWidth.TextChanged
         On Error Resume Next
-        If TxtLogoWidth.Text > 355 Then
+        If IsNumeric(TxtLogoWidth.Text) AndAlso CDbl(TxtLogoWidth.Text) > 355 Then
             MsgBox("Logo to wide. 355 Max")
             Exit Sub
         End If
