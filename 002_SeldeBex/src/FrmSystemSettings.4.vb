@@ -90,6 +90,7 @@ Partial Public Class FrmSystemSettings
                 LblNameRate3.Text = "Your City Rate:"
                 TxtTax1.Text = "0"
                 TxtTax2.Text = "0"
+                TxtTax3.Text = "0"
                 LblNameRate3.Visible = True
                 TxtTaxName3.Visible = True
                 TxtTax3.Visible = True
@@ -293,16 +294,16 @@ Partial Public Class FrmSystemSettings
     ''' fixed choice for clearing the default text, so saved texts start at index 1.
     ''' </summary>
     Private Sub CmbBoxInvText_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CmbBoxInvText.MouseDown
-        ' Any failure, such as a missing database or a bad field, skips that statement and carries
-        ' on. The list can then be left holding only the clear entry.
-        On Error Resume Next
+        ' Any failure, such as a missing database, stops the load and tells the user. The list can
+        ' then be left holding only the clear entry.
+        On Error GoTo InvTextError
         Dim f, i As Integer
         Dim c As String = Nothing
         i = -1
         CmbBoxInvText.Items.Clear()
         CmbBoxInvText.Items.Add("-- CLEAR DEFAULT INVOICE TEXT --")
         Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
-        Sql = "SELECT [Invoice Text] FROM [tbInvQuoText] ORDER BY [Invoice Text] Asc"
+        Sql = "SELECT [Invoice Text] FROM [tbInvQuoText] WHERE [Invoice Text] IS NOT NULL ORDER BY [Invoice Text] Asc"
         Cmd = New OleDbCommand(Sql, Con)
         Con.Open()
         ' CloseConnection ties the connection to the reader, so closing the reader also closes the
@@ -313,11 +314,15 @@ Partial Public Class FrmSystemSettings
             ' columns it would keep only the last one.
             For f = 0 To Reader.FieldCount - 1
 
-                c = Reader(f)
+                c = Reader(f).ToString()
             Next
             CmbBoxInvText.Items.Add(c)
             i = i + 1
         Loop
         Con.Close()
+        Exit Sub
+InvTextError:
+        If Con IsNot Nothing Then Con.Close()
+        MsgBox("Unable to load invoice texts: " & Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 End Class
