@@ -177,12 +177,13 @@ Module Settings
             End If
         End If
         Con.Close()
-        ' Returning early with an empty Photo leaves UrCompanyLogo as Nothing. Sql is not restored
-        ' on this path.
+        ' Returning early with an empty Photo leaves UrCompanyLogo as Nothing. Sql is restored
+        ' on this path too.
         If Photo.Length = 0 Then
             '--------------------------------------
             UrCompanyLogo = Nothing
             '--------------------------------------
+            Sql = SqlSAVE
             Exit Sub
         End If
         '--------------------------------------
@@ -265,18 +266,18 @@ Module Settings
     '**********************************
     Public Function RoundUpNumber(ByVal WholeNumber As Integer)
         ' For example, 57 gives 60, 450 gives 500 and 3200 gives 4000. Values outside 0 to
-        ' 1,000,000 match no case and return 0.
+        ' 999,999 match no case and return 0.
         Dim TwoPlacedWholeNumber = 0
         Select Case WholeNumber
-            Case 0 To 100
+            Case 0 To 99
                 TwoPlacedWholeNumber = CStr(CDbl(Strings.Left(CStr(Val(WholeNumber)), 1)) + 1) & "0"
-            Case 100 To 1000
+            Case 100 To 999
                 TwoPlacedWholeNumber = CStr(CDbl(Strings.Left(CStr(Val(WholeNumber)), 1)) + 1) & "00"
-            Case 1000 To 10000
+            Case 1000 To 9999
                 TwoPlacedWholeNumber = CStr(CDbl(Strings.Left(CStr(Val(WholeNumber)), 1)) + 1) & "000"
-            Case 10000 To 100000
+            Case 10000 To 99999
                 TwoPlacedWholeNumber = CStr(CDbl(Strings.Left(CStr(Val(WholeNumber)), 1)) + 1) & "0000"
-            Case 100000 To 1000000
+            Case 100000 To 999999
                 TwoPlacedWholeNumber = CStr(CDbl(Strings.Left(CStr(Val(WholeNumber)), 1)) + 1) & "00000"
         End Select
         Return TwoPlacedWholeNumber
@@ -286,6 +287,7 @@ Module Settings
     Public Function DeleteSettingsLine(ByVal SettingsLine As String)
         ' Every line that does not start with SettingsLine is copied to SI Temp.inf, which then
         ' replaces the settings file.
+        File.AppendText(Replace(SISettingsFile, "\SI Settings.inf", "\SI Temp.inf")).Close()
         ReadFile = File.OpenText(SISettingsFile)
         Do While ReadFile.Peek <> -1
             LineIN = ReadFile.ReadLine
