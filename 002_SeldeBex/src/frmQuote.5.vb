@@ -391,9 +391,12 @@ Partial Public Class FrmQuote
             Settings.Con = New OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database)
             Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
             Settings.Cmd.Parameters.AddWithValue("@SMTP", SmtpServer)
-            Settings.Con.Open()
-            Settings.Cmd.ExecuteNonQuery()
-            Settings.Con.Close()
+            Try
+                Settings.Con.Open()
+                Settings.Cmd.ExecuteNonQuery()
+            Finally
+                Settings.Con.Close()
+            End Try
 
             Settings.SMTP = SmtpServer
         End If
@@ -475,8 +478,10 @@ Partial Public Class FrmQuote
 ' This runs after both success and failure. Missing files and a Nothing attachment are passed over
 ' by Resume Next.
 TheEnd:
+        If Err.Number <> 0 Then MsgBox("The email could not be completed" & vbNewLine & Err.Description, MsgBoxStyle.Critical)
         'Dispose of pdf file
         On Error Resume Next
+        Settings.Con.Close()
         ' Disposing the attachment releases its hold on the PDF, so this must come before the Kill
         ' below. If the error happened before the attachment existed, this line is skipped.
         MailAtt.Dispose()
