@@ -143,9 +143,10 @@ Partial Public Class FrmContacts
     End Sub
 
     ''' <summary>
-    ''' Same layout as the supplier sheet; the notes follow on a second page.
+    ''' Same layout as the supplier sheet; the notes follow from a second page on.
     ''' </summary>
     Private Sub PrnOtherInfo_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrnOtherInfo.PrintPage
+        Static intCurrentChar As Integer
         Dim v_intLine As Integer = TxtOtherAddress.Lines.Length
         If ReloadPage = False Then
             ReloadPage = True
@@ -153,7 +154,11 @@ Partial Public Class FrmContacts
             e.Graphics.DrawString("Contact Name: " & TxtOtherCompName.Text, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 15, 100)
             e.Graphics.DrawString("Acc Number: " & TxtOtherAccNo.Text, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 15, 120)
             RichTextBoxEx.StartPrinting = 60
-            RTBOtherNotes.FormatRange(False, e, 0, RTBOtherNotes.TextLength)
+            intCurrentChar = RTBOtherNotes.FormatRange(False, e, intCurrentChar, RTBOtherNotes.TextLength)
+            If intCurrentChar < RTBOtherNotes.TextLength Then
+                e.HasMorePages = True
+                ReloadPage = False
+            End If
             Exit Sub
         End If
         PrintCompanyHeader(e, "Contact Info")
@@ -173,6 +178,7 @@ Partial Public Class FrmContacts
         If RTBOtherNotes.Text <> Nothing Then
             e.HasMorePages = True
             ReloadPage = False
+            intCurrentChar = 0
         End If
     End Sub
 #End Region
