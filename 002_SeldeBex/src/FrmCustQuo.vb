@@ -164,9 +164,12 @@ Public Class FrmCustQuo
         Sql = "DELETE * FROM [tbCustQuoHeader]" 'Clear the current record before adding changes
         Cmd = New OleDb.OleDbCommand(Sql, Con)
 
-        Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            Con.Open()
+            Cmd.ExecuteNonQuery()
+        Finally
+            Con.Close()
+        End Try
 
         ' The row has to exist before the UPDATE below. That UPDATE has no WHERE clause and writes
         ' every row, which after the DELETE is only this one, so the table is kept to a single
@@ -174,9 +177,12 @@ Public Class FrmCustQuo
         Sql = "INSERT INTO [tbCustQuoHeader] ([Logo]) VALUES ('0,0')" 'Add blank record to the table before updating
         Cmd = New OleDb.OleDbCommand(Sql, Con)
 
-        Con.Open()
-        Cmd.ExecuteNonQuery()
-        Con.Close()
+        Try
+            Con.Open()
+            Cmd.ExecuteNonQuery()
+        Finally
+            Con.Close()
+        End Try
 
         Dim Buffer As New System.Text.StringBuilder
 
@@ -210,7 +216,8 @@ Public Class FrmCustQuo
         Sql = String.Format(Buffer.ToString, parms.ToArray)
 
         Cmd = New OleDb.OleDbCommand(Sql, Con)
-        ' Only this final UPDATE is inside Try. The DELETE and INSERT above run outside it.
+        ' Only this final UPDATE reports a failure. The DELETE and INSERT above only close the
+        ' connection when they fail.
         Try
             Con.Open()
             Cmd.ExecuteNonQuery()
