@@ -200,16 +200,22 @@ Public Class FrmCustInv
         'Delete previous layout if exists
         Settings.Sql = "DELETE * FROM [tbCustInvHeader]"
         Settings.Cmd = New OleDb.OleDbCommand(Settings.Sql, Settings.Con)
-        Settings.Con.Open()
-        Settings.Cmd.ExecuteNonQuery()
-        Settings.Con.Close()
+        Try
+            Settings.Con.Open()
+            Settings.Cmd.ExecuteNonQuery()
+        Finally
+            Settings.Con.Close()
+        End Try
 
         'Create new line to update
         Settings.Sql = "INSERT INTO [tbCustInvHeader] ([Logo]) VALUES ('0,0')"
         Settings.Cmd = New OleDb.OleDbCommand(Settings.Sql, Settings.Con)
-        Settings.Con.Open()
-        Settings.Cmd.ExecuteNonQuery()
-        Settings.Con.Close()
+        Try
+            Settings.Con.Open()
+            Settings.Cmd.ExecuteNonQuery()
+        Finally
+            Settings.Con.Close()
+        End Try
 
         Dim UpdateStr As New System.Text.StringBuilder
         ' Placeholder {n} must match the nth PicStr.Add below. Reordering either list writes
