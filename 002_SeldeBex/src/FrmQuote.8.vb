@@ -388,7 +388,7 @@ Partial Public Class FrmQuote
             TxtCustEmail.Text = Settings.Reader("Email Address").ToString
             CustNotes.Text = Settings.Reader("Notes").ToString
             CmbBoxBand.Text = Settings.Reader("SellNum").ToString
-            LblCredLim.Text = String.Format("{0:c}", CDbl(Settings.Reader("Credit Limit")))
+            LblCredLim.Text = String.Format("{0:c}", Num(Settings.Reader("Credit Limit")))
             TAXExempt = Settings.Reader("TAX Exempt").ToString
             PopupNotes.Checked = CBool(Settings.Reader("Popup Notes").ToString)
             Settings.USCanTax1 = Settings.Reader("TAX RATE 1").ToString
@@ -399,6 +399,14 @@ Partial Public Class FrmQuote
             ChkBoxTax3.Checked = Settings.USCanTax3
             OnStop = Settings.Reader("On Stop").ToString
             CustCountry = Settings.Reader("Country").ToString
+        Else
+            ' No contact has this account number, so nothing from the previous customer is kept.
+            ConIDNo = Nothing : TAXExempt = Nothing : CustCountry = Nothing : CustNotes.Text = Nothing : PopupNotes.Checked = False
+            For Each Box As TextBox In New TextBox() {TxtCustCompName, TxtCustName, TxtCustAddress, TxtCustPostCode, TxtCustTelephone, TxtCustFax, TxtCustEmail}
+                Box.Text = Nothing
+            Next
+            CmbBoxBand.Text = Nothing
+            LblCredLim.Text = String.Format("{0:c}", 0.0)
         End If
         Settings.Con.Close()
         If Settings.Country = "United States ($)" Or Settings.Country = "Canadian ($)" Then
@@ -807,7 +815,7 @@ Partial Public Class FrmQuote
     ''' (restriction E).
     ''' </summary>
     Private Sub BtnDelItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnDelItem.Click
-        On Error Resume Next
+        On Error GoTo L0
         If Restricted("E") Then Exit Sub
         Dim Item As DataGridViewRow = DtgDescription.Rows(DtgDescription.CurrentCell.RowIndex)
         If MsgBox("Delete item " & Item.Cells("Description").Value.ToString & ".", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
@@ -821,6 +829,10 @@ Partial Public Class FrmQuote
         Settings.Con.Close()
         PnlDescription.Visible = False
         DtgQuoDetails.Focus()
+        Exit Sub
+L0:
+        If Settings.Con IsNot Nothing Then Settings.Con.Close()
+        MsgBox("The item could not be deleted. " & Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub CmbBoxBand_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CmbBoxBand.SelectedIndexChanged
