@@ -475,7 +475,7 @@ x:
     End Sub
 
     Private Sub BtnDelItem_Click(sender As System.Object, e As System.EventArgs) Handles BtnDelItem.Click
-        On Error Resume Next
+        On Error GoTo L0
         If Settings.Restrictions = "" Then
         Else
             Dim c As Char
@@ -497,8 +497,7 @@ x:
             Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
             Settings.Cmd.Parameters.AddWithValue("@Id", DtgDescription.Rows.Item(DtgDescription.CurrentCell.RowIndex).Cells.Item("Id").Value)
             ' The product, its pictures and its specs are deleted by the same Id on one
-            ' connection. Under On Error Resume Next, a failed delete does not stop the later
-            ' ones.
+            ' connection. A failed delete stops the later ones and the user is told.
             Settings.Cmd.ExecuteNonQuery()
             'Delete image records
             Settings.Sql = "DELETE FROM [tbProdPics] WHERE [ProdDesc_Id]=?"
@@ -514,6 +513,10 @@ x:
             PnlDescription.Visible = False
             DtgInvDetails.Focus()
         End If
+        Exit Sub
+L0:
+        If Settings.Con IsNot Nothing Then Settings.Con.Close()
+        MsgBox("The item could not be deleted. " & Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub BtnNewItem_Click(sender As System.Object, e As System.EventArgs) Handles BtnNewItem.Click
