@@ -84,14 +84,17 @@ Partial Public Class FrmInvoice
                 Cmd = New OleDbCommand(Sql, Con)
                 Reader = Cmd.ExecuteReader
 
-                ' Errors while reading or converting these two columns are skipped, and the
-                ' variables keep the values they already held.
+                ' Errors while reading or converting these two columns are skipped. The variables
+                ' start empty for each row, so a failed read never reuses the previous row's values.
+                CostInStock = 0
+                StockCont = Nothing
                 On Error Resume Next
                 If Reader.Read Then
                     CostInStock = Reader.Item("In Stock")
                     StockCont = Reader.Item("Stock Controlled").ToString
                 End If
                 On Error GoTo 0
+                Reader.Close()
 
                 If CostInStock = Nothing Then
                     CostInStock = "0"
