@@ -165,6 +165,14 @@ Partial Public Class FrmPO
 
     End Sub
 
+    Private Sub PrnPOList_EndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrnPOList.EndPrint
+        ' A run that ends early (cancelled, or a row failed) leaves the Reader open; it is closed and
+        ' the next run starts again at the first page.
+        If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
+        If Con IsNot Nothing Then Con.Close()
+        RowLocation = 280 : MaxRows = 49 : PageNo = 0 : Row = 0 : ReloadPage = True
+    End Sub
+
 #End Region
 
 #End Region
