@@ -256,6 +256,18 @@ Public Class FrmPrintInvList
         ReloadPage = True
     End Sub
 
+    ' A run that ends early (cancelled, or a row failed) leaves the Reader open; it is closed and
+    ' the next run starts again at the first page.
+    Private Sub PrnInvList_EndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrnInvList.EndPrint
+        If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
+        If Con IsNot Nothing Then Con.Close()
+        RowLocation = 280
+        MaxRows = 49
+        PageNo = 0
+        Row = 0
+        ReloadPage = True
+    End Sub
+
     'Print product list
     Private Sub PrnProdList_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrnProdList.PrintPage
 
