@@ -100,9 +100,10 @@ Partial Public Class FrmInvoice
         Settings.Cmd.ExecuteNonQuery()
         Settings.Con.Close()
 
-    ' Both a successful send and any error raised after On Error GoTo land here. No error message
-    ' is shown, and the reset below runs either way.
+    ' Both a successful send and any error raised after On Error GoTo land here. An error is
+    ' reported, and the reset below runs either way.
     DispError:
+        If Err.Number <> 0 Then MsgBox("The email could not be completed" & vbNewLine & Err.Description, MsgBoxStyle.Critical)
 
         ' Resume Next lets every cleanup step run even when an earlier one fails, for example when
         ' the error came before the attachment was created and AttachmentList is still Nothing.
