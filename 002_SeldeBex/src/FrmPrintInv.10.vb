@@ -364,10 +364,9 @@ Partial Public Class FrmPrintInv
             Description = Strings.Left(Settings.Reader("Description"), 60).ToString
             ItemQty = Settings.Reader("Quantity").ToString
             ItemPrice = String.Format("{0:c}", Settings.Reader("Sell")).ToString
-            ' ItemPrice is already a currency-formatted string here. The product depends on
-            ' late-bound conversion of that string and ItemQty back to numbers, since both are
-            ' Object.
-            SubtotalPrice = String.Format("{0:c}", ItemQty * ItemPrice).ToString
+            ' ItemPrice is already a currency-formatted string here, rounded to whole pence, so the
+            ' product uses the stored price.
+            SubtotalPrice = String.Format("{0:c}", ItemQty * Settings.Reader("Sell")).ToString
             ' A "BLANK" item code prints a text-only line showing the description with no code,
             ' quantity or prices.
             If ItemCode = "BLANK" Then

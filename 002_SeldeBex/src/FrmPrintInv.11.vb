@@ -396,7 +396,7 @@ Partial Public Class FrmPrintInv
             Dim Desc As Object = Microsoft.VisualBasic.Left(Reader("Description"), 60).ToString
             Dim Qty As Object = Reader("Quantity").ToString
             Dim Price As Object = String.Format("{0:c}", Reader("Sell")).ToString
-            Dim Total As Object = String.Format("{0:c}", Qty * Price).ToString
+            Dim Total As Object = String.Format("{0:c}", Qty * Reader("Sell")).ToString
 
             ' A "BLANK" stock code marks a description-only line. Its code, quantity, price and
             ' total are cleared so that only the text prints.

@@ -357,7 +357,7 @@ Partial Public Class FrmPrintInv
             Desc = Strings.Left(Settings.Reader("Description"), 60).ToString
             Quan = Settings.Reader("Quantity").ToString
             UnitP = String.Format("{0:c}", Settings.Reader("Sell")).ToString
-            NetP = String.Format("{0:c}", Quan * UnitP).ToString
+            NetP = String.Format("{0:c}", Quan * Settings.Reader("Sell")).ToString
 
             ' A "BLANK" stock code marks a text-only row: only the description is printed.
             If StkCode = "BLANK" Then

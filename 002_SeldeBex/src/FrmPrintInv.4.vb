@@ -369,7 +369,7 @@ Point1:
             Desc = CStr(Strings.Left(Settings.Reader.Item("Description"), 60).ToString)
             Qty = Settings.Reader.Item("Quantity").ToString
             Sell = String.Format("{0:c}", Settings.Reader.Item("Sell")).ToString
-            LineTotal = String.Format("{0:c}", Qty * Sell).ToString
+            LineTotal = String.Format("{0:c}", Qty * Settings.Reader.Item("Sell")).ToString
 
             ' A "BLANK" stock code marks a text-only row, so only the description prints.
             If SellTotal1 = "BLANK" Then

@@ -449,7 +449,7 @@ Partial Public Class FrmPrintInv
             Qty = Settings.Reader("Quantity").ToString
             Sell = String.Format("{0:c}", Settings.Reader("Sell")).ToString
             ' The net figure is quantity times unit price, e.g. 3 x 2.50 gives 7.50.
-            NetSell = String.Format("{0:c}", Qty * Sell).ToString
+            NetSell = String.Format("{0:c}", Qty * Settings.Reader("Sell")).ToString
 
             ' A "BLANK" code marks a description-only line. Code, quantity and prices are cleared
             ' so only the text prints.

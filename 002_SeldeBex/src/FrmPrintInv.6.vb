@@ -315,7 +315,7 @@ NextLine:
             ' Code and description are cut to 10 and 60 characters to fit their columns.
             Dim Sc As Object = Microsoft.VisualBasic.Left(Settings.Reader("Stock Code"), 10).ToString
             Dim Desc As Object = Microsoft.VisualBasic.Left(Settings.Reader("Description"), 60).ToString
-            Dim Qty As Object = Settings.Reader("Quantity").ToString : Dim Sel As Object = String.Format("{0:c}", Settings.Reader("Sell")).ToString : Dim Tot As Object = String.Format("{0:c}", Qty * Sel).ToString
+            Dim Qty As Object = Settings.Reader("Quantity").ToString : Dim Sel As Object = String.Format("{0:c}", Settings.Reader("Sell")).ToString : Dim Tot As Object = String.Format("{0:c}", Qty * Settings.Reader("Sell")).ToString
             ' A "BLANK" stock code prints only the description, leaving code, quantity and prices
             ' empty. The row still counts toward MaxRows.
             If Sc = "BLANK" Then Sc = Nothing : Qty = Nothing : Sel = Nothing : Tot = Nothing

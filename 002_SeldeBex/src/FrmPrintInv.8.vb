@@ -452,7 +452,7 @@ Partial Public Class FrmPrintInv
             Sell = String.Format("{0:c}", Reader("Sell")).ToString
             ' Net is worked out from quantity and unit price at print time, not read from the
             ' table.
-            Net = String.Format("{0:c}", Quantity * Sell).ToString
+            Net = String.Format("{0:c}", Quantity * Reader("Sell")).ToString
 
             ' Clear unwanted from the output
             If ItemCode = "BLANK" Then

@@ -454,7 +454,7 @@ Partial Public Class FrmPrintInv
                 Pqty = Settings.Reader("Quantity").ToString
                 PSell = String.Format("{0:c}", Settings.Reader("Sell")).ToString
                 ' Net is quantity times unit price, e.g. 3 at 2.50 gives 7.50.
-                PNet = String.Format("{0:c}", Pqty * PSell).ToString
+                PNet = String.Format("{0:c}", Pqty * Settings.Reader("Sell")).ToString
                 ' A BLANK stock code marks a text-only line, on which only the description is printed.
                 If PCode = "BLANK" Then
                     PCode = Nothing
