@@ -354,11 +354,13 @@ Partial Public Class FrmPrintInv
             Settings.Cmd.Parameters.AddWithValue("@DocumentId", FrmInvoice.InvIdNo)
             Settings.Con.Open()
             Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            ItemRowPending = False
         End If
 
         ' This loop runs on every page against the same Settings.Reader, so each call resumes
         ' where the last page stopped.
-        While Settings.Reader.Read
+        While ItemRowPending OrElse Settings.Reader.Read
+            ItemRowPending = False
             ' Code and description are cut to 10 and 60 characters to fit their column widths.
             ItemCode = Strings.Left(Settings.Reader("Stock Code"), 10).ToString
             Description = Strings.Left(Settings.Reader("Description"), 60).ToString
@@ -390,7 +392,10 @@ Partial Public Class FrmPrintInv
             ' reader open. The next call then skips the query and carries on from the following
             ' row. Row is reset to 0, and ReloadPage False gives later pages the continuation
             ' layout.
-            If Row >= MaxRows Then
+            If Row >= MaxRows AndAlso Settings.Reader.Read Then
+                ' The page ends only when a row is left. That row, already read, is printed first
+                ' on the next page, so a list that just fills the page adds no empty one.
+                ItemRowPending = True
                 e.HasMorePages = True
                 Row = 0
                 ReloadPage = False

@@ -385,11 +385,13 @@ Partial Public Class FrmPrintInv
             ' This reader is read by the loop below and across later pages, so it must stay open
             ' until every row is consumed.
             Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            ItemRowPending = False
         End If
 
         ' The reader opened on the first page stays open between calls, so each later page resumes
         ' at the next unread row without querying again.
-        While Reader.Read
+        While ItemRowPending OrElse Reader.Read
+            ItemRowPending = False
             ' The code is cut to 10 characters and the description to 60 so that each fits its
             ' column.
             Dim StockCode As Object = Microsoft.VisualBasic.Left(Reader("Stock Code"), 10).ToString
@@ -417,7 +419,10 @@ Partial Public Class FrmPrintInv
             Row = Row + 1
 
             ' If the row variable is equal or greater than maxrows variable
-            If Row >= MaxRows Then
+            If Row >= MaxRows AndAlso Reader.Read Then
+                ' The page ends only when a row is left. That row, already read, is printed first
+                ' on the next page, so a list that just fills the page adds no empty one.
+                ItemRowPending = True
                 e.HasMorePages = True
                 Row = 0
                 ' Setting this to False makes the next call take the continuation layout: headings

@@ -348,10 +348,12 @@ Partial Public Class FrmPrintInv
         Dim NetP
 
         Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+        ItemRowPending = False
 
         'Invoice Body
 
-        While Settings.Reader.Read()
+        While ItemRowPending OrElse Settings.Reader.Read()
+            ItemRowPending = False
             ' Stock codes are cut to 10 characters and descriptions to 60 to fit their columns.
             StkCode = Strings.Left(Settings.Reader("Stock Code"), 10).ToString
             Desc = Strings.Left(Settings.Reader("Description"), 60).ToString
@@ -378,7 +380,10 @@ Partial Public Class FrmPrintInv
             Row = Row + 1
             ' After a page break, continuation pages start at RowLocation 48 and allow 63 rows;
             ' the limit for the first page comes from the values set before the loop.
-            If Row >= MaxRows Then
+            If Row >= MaxRows AndAlso Settings.Reader.Read() Then
+                ' The page ends only when a row is left. That row, already read, is printed first
+                ' on the next page, so a list that just fills the page adds no empty one.
+                ItemRowPending = True
                 PDF.PDFPAGE_SetActiveFont("Arial", False, False, False, False, 12.0!)
                 PDF.PDFPAGE_TextOut(7.142857142857143, RowLocation / 1.42, 0, "____________________________________________________________________________________")
                 PDF.PDFPAGE_SetActiveFont("Arial", False, False, False, False, 10.0!)

@@ -355,13 +355,15 @@ Partial Public Class FrmPrintInv
         Settings.Con.Open()
         ' This reader is opened once and read across every page of the document.
         Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+        ItemRowPending = False
 
         Dim SellTotal1, Desc, Qty, Sell, LineTotal As Object
 
         'PF continuation page, built in to save space
 Point1:
 
-        Do While Settings.Reader.Read()
+        Do While ItemRowPending OrElse Settings.Reader.Read()
+            ItemRowPending = False
 
             ' Stock code and description are cut to 10 and 60 characters to stay inside their
             ' columns.
@@ -391,7 +393,10 @@ Point1:
 
             Row = Row + 1
             ' Row counts the rows on the current page only and is reset at each break.
-            If Row >= MaxRows Then
+            If Row >= MaxRows AndAlso Settings.Reader.Read() Then
+                ' The page ends only when a row is left. That row, already read, is printed first
+                ' on the next page, so a list that just fills the page adds no empty one.
+                ItemRowPending = True
                 e.Graphics.DrawLine(Pens.Black, 50, RowLocation + 10, 778, RowLocation + 10)
                 e.HasMorePages = True
                 Row = 0

@@ -433,6 +433,7 @@ Partial Public Class FrmPrintInv
             Settings.Cmd.Parameters.AddWithValue("@DocumentId", CInt(FrmInvoice.InvIdNo))
             Settings.Con.Open()
             Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            ItemRowPending = False
 
         End If
         Dim Code As Object
@@ -441,7 +442,8 @@ Partial Public Class FrmPrintInv
         Dim Sell As Object
         Dim NetSell As Object
 
-        Do While Settings.Reader.Read()
+        Do While ItemRowPending OrElse Settings.Reader.Read()
+            ItemRowPending = False
             ' Stock code is cut to 10 characters and description to 60, so they stay inside their
             ' columns.
             Code = Microsoft.VisualBasic.Left(Settings.Reader("Stock Code"), 10).ToString
@@ -477,7 +479,10 @@ Partial Public Class FrmPrintInv
 
             ' The page is full. The next call continues from the same open reader, so the
             ' connection must not be closed or the reader replaced before the last row.
-            If Row >= MaxRows Then
+            If Row >= MaxRows AndAlso Settings.Reader.Read() Then
+                ' The page ends only when a row is left. That row, already read, is printed first
+                ' on the next page, so a list that just fills the page adds no empty one.
+                ItemRowPending = True
 
                 ' Draw bottom line 
                 e.Graphics.DrawLine(Pens.Black, 50, RowLocation + 2, 778, RowLocation + 2)

@@ -307,11 +307,13 @@ Partial Public Class FrmPrintInv
         Settings.Con.Open()
         ' Settings.Reader is replaced here by the item reader, which later pages read from.
         Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+        ItemRowPending = False
 ' Continuation pages jump here from the top with Settings.Reader still open on the item query and
 ' positioned after the last row printed, so the reader and its connection must stay open between
 ' pages.
 NextLine:
-        Do While (Settings.Reader.Read)
+        Do While ItemRowPending OrElse (Settings.Reader.Read)
+            ItemRowPending = False
             ' Code and description are cut to 10 and 60 characters to fit their columns.
             Dim Sc As Object = Microsoft.VisualBasic.Left(Settings.Reader("Stock Code"), 10).ToString
             Dim Desc As Object = Microsoft.VisualBasic.Left(Settings.Reader("Description"), 60).ToString
@@ -334,7 +336,10 @@ NextLine:
             Row += 1 'Set Row Counter
             ' Row carries over between calls and is only reset here, so a page breaks after
             ' exactly MaxRows rows, blank rows included.
-            If Row >= MaxRows Then '<---- THIS CAUSES THE PAGE BREAK!
+            If Row >= MaxRows AndAlso Settings.Reader.Read Then '<---- THIS CAUSES THE PAGE BREAK!
+                ' The page ends only when a row is left. That row, already read, is printed first
+                ' on the next page, so a list that just fills the page adds no empty one.
+                ItemRowPending = True
                 ' The closing rule sits 2 under the last row of a full page; the end of the list
                 ' uses 4.
                 e.Graphics.DrawLine(Pens.Black, 50, RowLocation + 2, 778, RowLocation + 2)

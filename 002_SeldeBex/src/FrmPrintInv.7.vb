@@ -312,12 +312,14 @@ Partial Public Class FrmPrintInv
             Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
             Settings.Con.Open()
             Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            ItemRowPending = False
         End If
 
         ' Both branches reach this loop. On the first page the reader was just opened. On a
         ' continuation page it is the same Settings.Reader left open by the previous call, so
         ' reading resumes at the next unprinted item.
-        Do While Settings.Reader.Read()
+        Do While ItemRowPending OrElse Settings.Reader.Read()
+            ItemRowPending = False
             VATPer = Settings.Reader("VAT Percent").ToString
             ' The stock code and description are cut to 10 and 60 characters so they fit their
             ' columns.
@@ -361,7 +363,10 @@ Partial Public Class FrmPrintInv
             ' This is the page break. HasMorePages asks for another page, and ReloadPage = False
             ' makes that page print only the short column headings instead of the full document
             ' header.
-            If Row >= MaxRows Then
+            If Row >= MaxRows AndAlso Settings.Reader.Read() Then
+                ' The page ends only when a row is left. That row, already read, is printed first
+                ' on the next page, so a list that just fills the page adds no empty one.
+                ItemRowPending = True
                 e.Graphics.DrawLine(Pens.Black, 50, RowLocation + 10, 778, RowLocation + 10)
                 e.HasMorePages = True
                 Row = 0

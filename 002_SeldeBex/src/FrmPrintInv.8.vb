@@ -436,13 +436,15 @@ Partial Public Class FrmPrintInv
             Cmd.Parameters.AddWithValue("@DocumentId", FrmInvoice.InvIdNo)
             Con.Open()
             Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            ItemRowPending = False
 
         End If
 
         ' Reader and Con carry over from earlier calls. On continuation pages no query runs here,
         ' and Read continues where the previous page stopped, so nothing may close or replace them
         ' between pages.
-        Do While Reader.Read
+        Do While ItemRowPending OrElse Reader.Read
+            ItemRowPending = False
 
             ' Item code and description are cut to 10 and 60 characters so they stay inside their
             ' columns.
@@ -475,7 +477,10 @@ Partial Public Class FrmPrintInv
             ' Ending the page with Exit Sub keeps the reader open for the next PrintPage call. Row
             ' goes back to 0 and ReloadPage to False, so that call draws the short header and
             ' allows 63 rows.
-            If Row >= MaxRows Then
+            If Row >= MaxRows AndAlso Reader.Read Then
+                ' The page ends only when a row is left. That row, already read, is printed first
+                ' on the next page, so a list that just fills the page adds no empty one.
+                ItemRowPending = True
 
                 e.Graphics.DrawLine(Pens.Black, 50, RowLocation + 2, 778, RowLocation + 2)
 
