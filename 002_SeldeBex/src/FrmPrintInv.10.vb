@@ -378,11 +378,13 @@ Partial Public Class FrmPrintInv
                 SubtotalPrice = Nothing
             End If
 
-            e.Graphics.DrawString(ItemCode, New Drawing.Font("Arial", 10, Drawing.FontStyle.Regular), Drawing.Brushes.Black, 53, RowLocation)
-            e.Graphics.DrawString(Description, New Drawing.Font("Arial", 10, Drawing.FontStyle.Regular), Drawing.Brushes.Black, 156, RowLocation)
-            e.Graphics.DrawString(ItemQty, New Drawing.Font("Arial", 10, Drawing.FontStyle.Regular), Drawing.Brushes.Black, 617, RowLocation, Settings.AlignText)
-            e.Graphics.DrawString(ItemPrice, New Drawing.Font("Arial", 10, Drawing.FontStyle.Regular), Drawing.Brushes.Black, 698, RowLocation, Settings.AlignText)
-            e.Graphics.DrawString(SubtotalPrice, New Drawing.Font("Arial", 10, Drawing.FontStyle.Regular), Drawing.Brushes.Black, 778, RowLocation, Settings.AlignText)
+            Using RowFont As New Drawing.Font("Arial", 10, Drawing.FontStyle.Regular)
+                e.Graphics.DrawString(ItemCode, RowFont, Drawing.Brushes.Black, 53, RowLocation)
+                e.Graphics.DrawString(Description, RowFont, Drawing.Brushes.Black, 156, RowLocation)
+                e.Graphics.DrawString(ItemQty, RowFont, Drawing.Brushes.Black, 617, RowLocation, Settings.AlignText)
+                e.Graphics.DrawString(ItemPrice, RowFont, Drawing.Brushes.Black, 698, RowLocation, Settings.AlignText)
+                e.Graphics.DrawString(SubtotalPrice, RowFont, Drawing.Brushes.Black, 778, RowLocation, Settings.AlignText)
+            End Using
 
             ' Rows are 16 apart. On a continuation page the 63rd row sits at 48 + 62 × 16 = 1040,
             ' inside the grid bottom of 1070.

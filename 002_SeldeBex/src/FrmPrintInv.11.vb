@@ -409,12 +409,14 @@ Partial Public Class FrmPrintInv
                 Total = Nothing
             End If
 
-            e.Graphics.DrawString(StockCode, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 53, RowLocation)                           'Stock Code
-            e.Graphics.DrawString(Desc, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 156, RowLocation)                               'Description
-            ' These three columns are right-aligned against the grid lines at 617, 698 and 778.
-            e.Graphics.DrawString(Qty, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 617, RowLocation, AlignText)                     'Quantity
-            e.Graphics.DrawString(Price, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 698, RowLocation, AlignText)                   'Price
-            e.Graphics.DrawString(Total, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 778, RowLocation, AlignText)                   'Total
+            Using RowFont As New Font("Arial", 10, FontStyle.Regular)
+                e.Graphics.DrawString(StockCode, RowFont, Brushes.Black, 53, RowLocation)                           'Stock Code
+                e.Graphics.DrawString(Desc, RowFont, Brushes.Black, 156, RowLocation)                               'Description
+                ' These three columns are right-aligned against the grid lines at 617, 698 and 778.
+                e.Graphics.DrawString(Qty, RowFont, Brushes.Black, 617, RowLocation, AlignText)                     'Quantity
+                e.Graphics.DrawString(Price, RowFont, Brushes.Black, 698, RowLocation, AlignText)                   'Price
+                e.Graphics.DrawString(Total, RowFont, Brushes.Black, 778, RowLocation, AlignText)                   'Total
+            End Using
             RowLocation = RowLocation + 16
             Row = Row + 1
 

@@ -195,13 +195,15 @@ Partial Public Class FrmPrintInv
             Loc = Reader.Item("Location").ToString
 
             'Print rows
-            e.Graphics.DrawString(StockCode, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 53, RowLocation)
-            e.Graphics.DrawString(Descrip, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 156, RowLocation)
-            e.Graphics.DrawString(Loc, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 515, RowLocation)
-            ' With right-to-left formatting the quantity ends at x=660, so numbers of different
-            ' lengths line up on their right edge.
-            e.Graphics.DrawString(Qty, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 660, RowLocation, AlignText)
-            e.Graphics.DrawString("YES / NO", New Font("Arial", 10, FontStyle.Regular), Brushes.Black, 700, RowLocation)
+            Using RowFont As New Font("Arial", 10, FontStyle.Regular)
+                e.Graphics.DrawString(StockCode, RowFont, Brushes.Black, 53, RowLocation)
+                e.Graphics.DrawString(Descrip, RowFont, Brushes.Black, 156, RowLocation)
+                e.Graphics.DrawString(Loc, RowFont, Brushes.Black, 515, RowLocation)
+                ' With right-to-left formatting the quantity ends at x=660, so numbers of different
+                ' lengths line up on their right edge.
+                e.Graphics.DrawString(Qty, RowFont, Brushes.Black, 660, RowLocation, AlignText)
+                e.Graphics.DrawString("YES / NO", RowFont, Brushes.Black, 700, RowLocation)
+            End Using
 
             'Add up item quantity
             QtyTotal = QtyTotal + Qty

@@ -465,11 +465,13 @@ Partial Public Class FrmPrintInv
             End If
 
             ' PRINT STOCK LINES ON TO THE INVOICE
-            e.Graphics.DrawString(ItemCode, New Font("Arial", 10, System.Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, 53, CInt(RowLocation))
-            e.Graphics.DrawString(Description, New Font("Arial", 10, System.Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, 156, CInt(RowLocation))
-            e.Graphics.DrawString(Quantity, New Font("Arial", 10, System.Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, 617, CInt(RowLocation), Settings.AlignText)
-            e.Graphics.DrawString(Sell, New Font("Arial", 10, System.Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, 698, CInt(RowLocation), Settings.AlignText)
-            e.Graphics.DrawString(Net, New Font("Arial", 10, System.Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, 778, CInt(RowLocation), Settings.AlignText)
+            Using RowFont As New Font("Arial", 10, System.Drawing.FontStyle.Regular)
+                e.Graphics.DrawString(ItemCode, RowFont, System.Drawing.Brushes.Black, 53, CInt(RowLocation))
+                e.Graphics.DrawString(Description, RowFont, System.Drawing.Brushes.Black, 156, CInt(RowLocation))
+                e.Graphics.DrawString(Quantity, RowFont, System.Drawing.Brushes.Black, 617, CInt(RowLocation), Settings.AlignText)
+                e.Graphics.DrawString(Sell, RowFont, System.Drawing.Brushes.Black, 698, CInt(RowLocation), Settings.AlignText)
+                e.Graphics.DrawString(Net, RowFont, System.Drawing.Brushes.Black, 778, CInt(RowLocation), Settings.AlignText)
+            End Using
 
             RowLocation = RowLocation + 16 'Next Row
             Row = Row + 1 'increment row count
