@@ -7,6 +7,8 @@ Partial Public Class FrmPrintInv
     ''' Puts the layout counters back to their starting values for a new job.
     ''' </summary>
     Public Sub ResetPage()
+        ' A job stopped after a page break leaves its item reader, and so its connection, open.
+        If Settings.Reader IsNot Nothing AndAlso Not Settings.Reader.IsClosed Then Settings.Reader.Close()
         RowLocation = 373
         ReloadPage = True
         MaxRows = 37
