@@ -431,7 +431,6 @@ SendMailError:
             TxtBody.Text = Nothing
             TxtFromEmail.Text = Nothing
             BtnSendEmail.Enabled = False
-            Kill(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\" & "Logo.bmp")
             Kill(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\" & "PO number - " & TxtPONo.Text & ".pdf")
         End If
     End Sub

@@ -748,11 +748,12 @@ Public Class FrmPrintPO
 
         'Process Graphic Header
         Load_CompanyLogo()
-        ' The logo bytes are written to a file because the image is added by file name.
-        ' BtnPrint_Click deletes the file after this method returns.
-        File.WriteAllBytes(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Logo.bmp", Photo)
+        ' The logo bytes are written to a uniquely named temporary .bmp file because the image is
+        ' added by file name. The file is deleted once the PDF is written.
+        Dim LogoPath As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".bmp")
+        File.WriteAllBytes(LogoPath, Photo)
 
-        Result = PDF.AddImageFromFilename(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Logo.bmp", 0)
+        Result = PDF.AddImageFromFilename(LogoPath, 0)
 
         'Split image coordinates
         X = Split(Logo, ",")(0)
@@ -997,6 +998,7 @@ Public Class FrmPrintPO
 
         'End the DOC
         PDF.EndDoc()
+        File.Delete(LogoPath)
     End Sub
 
 #Region "Reset Page"
@@ -1053,10 +1055,6 @@ Public Class FrmPrintPO
             PrintDPF = True
             CreatePOPDF()
             PrintDPF = False
-            ' CreatePOPDF writes this logo file only after the save dialog is accepted. When it
-            ' was cancelled the file does not exist, and the error from Kill is passed over by On
-            ' Error Resume Next.
-            Kill(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\" & "Logo.bmp")
             Me.Close()
             Exit Sub
         End If

@@ -618,8 +618,7 @@ Public Class FrmPrintQuo
             SaveFileDialog1.FileName = UrCompanyName & " - " & " Quote number " & QuoNo
             SaveFileDialog1.Filter = "PDF File|*.PDF"
             strresult = SaveFileDialog1.ShowDialog()
-            ' Cancelling returns before BeginDoc, so no file is written and Logo.bmp is not
-            ' created.
+            ' Cancelling returns before BeginDoc, so no file is written.
             If strresult = DialogResult.Cancel Then
                 Exit Sub
             End If
@@ -629,10 +628,11 @@ Public Class FrmPrintQuo
         End If
         PDF.BeginDoc()
         Load_CompanyLogo()
-        ' The logo is added from a file path, so the bytes are written to Logo.bmp in My Documents
-        ' first. BtnPrint_Click deletes that file after the PDF is made.
-        File.WriteAllBytes(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Logo.bmp", Photo)
-        Dim LogoImage As Object = PDF.AddImageFromFilename(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Logo.bmp", PDFCreatorPilot2.TxImageCompressionType.itFlate)
+        ' The logo is added from a file path, so the bytes are written to a uniquely named
+        ' temporary .bmp file first, deleted once the PDF is written.
+        Dim LogoPath As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".bmp")
+        File.WriteAllBytes(LogoPath, Photo)
+        Dim LogoImage As Object = PDF.AddImageFromFilename(LogoPath, PDFCreatorPilot2.TxImageCompressionType.itFlate)
         X = Split(Logo, ",")(0)
         Y = Split(Logo, ",")(1)
         PDF.PDFPAGE_ShowImage(LogoImage, X / 1.4, Y / 1.4, UrCompanyLogoWidth / 1.4, UrCompanyLogoHeight / 1.4, 0)
@@ -828,6 +828,7 @@ Public Class FrmPrintQuo
         PDF.PDFPAGE_SetActiveFont("Arial", False, False, False, False, 10, 0)
         ResetPage()
         PDF.EndDoc()
+        File.Delete(LogoPath)
     End Sub
 
     ''' <summary>
@@ -873,9 +874,6 @@ Public Class FrmPrintQuo
             PrintDPF = True
             CreateQuotePDF()
             PrintDPF = False
-            ' If the save was cancelled, Logo.bmp does not exist. Resume Next at the top lets the
-            ' form still close.
-            Kill(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Logo.bmp")
             Me.Close()
             Exit Sub
         End If

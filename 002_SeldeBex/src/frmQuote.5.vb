@@ -492,7 +492,6 @@ TheEnd:
         TxtFromEmail.Text = Nothing
         BtnSendEmail.Enabled = False
 
-        Kill(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Logo.bmp")
         Kill(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Quote number - " & TxtQuoNo.Text & ".pdf")
 
     End Sub
