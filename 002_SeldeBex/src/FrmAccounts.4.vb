@@ -13,7 +13,7 @@ Partial Public Class FrmAccounts
     Sub InvoicePayments()
         On Error Resume Next
 
-        FilterPaymentsBy = "SELECT [InvoiceNumber], [Amount], [Paydate], [Method], [ContactId], [Company Name] FROM [tbPayments], [tbContacts] WHERE [PayDate] BETWEEN #" & DTPStart.Text & "# AND #" & DTPStop.Text & "# AND [ContactId]=[tbContacts.Id] AND [tbPayments.Contact Type]='CUSTOMER' ORDER BY [PayDate] DESC"
+        FilterPaymentsBy = "SELECT [InvoiceNumber], [Amount], [Paydate], [Method], [ContactId], [Company Name] FROM [tbPayments], [tbContacts] WHERE [PayDate] BETWEEN #" & DTPStart.Value.ToString("yyyy-MM-dd") & "# AND #" & DTPStop.Value.ToString("yyyy-MM-dd") & "# AND [ContactId]=[tbContacts.Id] AND [tbPayments.Contact Type]='CUSTOMER' ORDER BY [PayDate] DESC"
 
         ' create the DataTable
         Dim Dt As New DataTable()
@@ -76,7 +76,7 @@ Partial Public Class FrmAccounts
         Me.DtgInvPayments.DataSource = Dt
         'Invoice Gross 
         Con = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database & "")
-        Sql = "SELECT SUM(Amount) AS [Gross] FROM [tbPayments] WHERE [Paydate] BETWEEN #" & DTPStart.Text & "# AND #" & DTPStop.Text & "# AND [Contact Type]='CUSTOMER'"
+        Sql = "SELECT SUM(Amount) AS [Gross] FROM [tbPayments] WHERE [Paydate] BETWEEN #" & DTPStart.Value.ToString("yyyy-MM-dd") & "# AND #" & DTPStop.Value.ToString("yyyy-MM-dd") & "# AND [Contact Type]='CUSTOMER'"
         Cmd = New OleDb.OleDbCommand(Sql, Con)
         Con.Open()
         ' With CloseConnection, closing the reader also closes the connection, and the Close call
@@ -106,7 +106,7 @@ Partial Public Class FrmAccounts
     ''' </summary>
     Sub POPurchases()
         On Error Resume Next
-        FilterPaymentsBy = "SELECT [PO Number], [Company Name], [Document Date], [Cost], [Inc Cost], [Account Number] FROM [tbPO] WHERE [Document Date] BETWEEN #" & DTPStart.Text & "# AND #" & DTPStop.Text & "# ORDER BY [PO Number] DESC"
+        FilterPaymentsBy = "SELECT [PO Number], [Company Name], [Document Date], [Cost], [Inc Cost], [Account Number] FROM [tbPO] WHERE [Document Date] BETWEEN #" & DTPStart.Value.ToString("yyyy-MM-dd") & "# AND #" & DTPStop.Value.ToString("yyyy-MM-dd") & "# ORDER BY [PO Number] DESC"
 
         ' create the DataTable
         Dim Dt As New DataTable()
@@ -173,7 +173,7 @@ Partial Public Class FrmAccounts
         Me.DtgPOPurchases.TableStyles.Add(Ts)
         Me.DtgPOPurchases.DataSource = Dt
         Con = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database & "")
-        Sql = "SELECT SUM([Cost]) AS [Net], SUM([Inc Cost]) AS [Gross] FROM [tbPO] WHERE [Document Date] BETWEEN #" & DTPStart.Text & "# AND #" & DTPStop.Text & "#"
+        Sql = "SELECT SUM([Cost]) AS [Net], SUM([Inc Cost]) AS [Gross] FROM [tbPO] WHERE [Document Date] BETWEEN #" & DTPStart.Value.ToString("yyyy-MM-dd") & "# AND #" & DTPStop.Value.ToString("yyyy-MM-dd") & "#"
         Cmd = New OleDb.OleDbCommand(Sql, Con)
         Con.Open()
         Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
@@ -205,7 +205,7 @@ Partial Public Class FrmAccounts
         'Orders Paid
         On Error Resume Next
 
-        FilterPaymentsBy = "SELECT [PONumber], [Amount], [Paydate], [Method], [ContactId], [Company Name] FROM [tbPayments], [tbContacts] WHERE [PayDate] BETWEEN #" & DTPStart.Text & "# AND #" & DTPStop.Text & "# AND [ContactId]=[tbContacts.Id] AND [tbPayments.Contact Type]='SUPPLIER' ORDER BY [PayDate] DESC"
+        FilterPaymentsBy = "SELECT [PONumber], [Amount], [Paydate], [Method], [ContactId], [Company Name] FROM [tbPayments], [tbContacts] WHERE [PayDate] BETWEEN #" & DTPStart.Value.ToString("yyyy-MM-dd") & "# AND #" & DTPStop.Value.ToString("yyyy-MM-dd") & "# AND [ContactId]=[tbContacts.Id] AND [tbPayments.Contact Type]='SUPPLIER' ORDER BY [PayDate] DESC"
         ' create the DataTable
         Dim Dt As New DataTable()
         ' create the DataGridTable style
@@ -264,7 +264,7 @@ Partial Public Class FrmAccounts
         Con = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;data source=" & Database & "")
         ' Like the customer total, this sums all SUPPLIER payments in the range, whether or not
         ' the contact joins.
-        Sql = "SELECT SUM(Amount) AS [Gross] FROM [tbPayments] WHERE [Paydate] BETWEEN #" & DTPStart.Text & "# AND #" & DTPStop.Text & "# AND [Contact Type]='SUPPLIER'"
+        Sql = "SELECT SUM(Amount) AS [Gross] FROM [tbPayments] WHERE [Paydate] BETWEEN #" & DTPStart.Value.ToString("yyyy-MM-dd") & "# AND #" & DTPStop.Value.ToString("yyyy-MM-dd") & "# AND [Contact Type]='SUPPLIER'"
         Cmd = New OleDb.OleDbCommand(Sql, Con)
         Con.Open()
         Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
