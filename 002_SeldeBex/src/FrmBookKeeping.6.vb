@@ -17,6 +17,8 @@ Partial Public Class FrmBookKeeping
             NetTotal = 0
             TAXTotal = 0
             ReceivedTotal = 0
+            'Close any reader left open by an unfinished print job, before Load_CompanyLogo reuses Reader
+            If Settings.Reader IsNot Nothing Then Settings.Reader.Close()
             Settings.Load_CompanyLogo()
             ' A missing or unloadable logo must not stop the report, so drawing errors are ignored
             ' for this one call only.
@@ -140,8 +142,8 @@ Partial Public Class FrmBookKeeping
 
         ' Jet reads dates between # signs as month/day/year, whatever the machine's locale.
         ' BETWEEN includes both end dates.
-        Dim dateFrom = Format(MonCalRepFromDate.SelectionRange.Start, "MM/dd/yyyy")
-        Dim dateTo = Format(MonCalRepToDate.SelectionRange.End, "MM/dd/yyyy")
+        Dim dateFrom = Format(MonCalRepFromDate.SelectionRange.Start, "MM\/dd\/yyyy")
+        Dim dateTo = Format(MonCalRepToDate.SelectionRange.End, "MM\/dd\/yyyy")
 
         FilterExpenditure = "SELECT [PO Number], [Company Name], [Paid], [Paid Out Date] FROM [tbPurchaseExpenditure] WHERE [Paid Out Date] BETWEEN #" & dateFrom & "# AND #" & dateTo & "#"
         ' The print dialog only chooses the printer for the document. No Print call is made here;
@@ -167,6 +169,8 @@ Partial Public Class FrmBookKeeping
             ' Only PaidTotal is used by this report, so it is the only total reset when the report
             ' starts.
             PaidTotal = 0
+            'Close any reader left open by an unfinished print job, before Load_CompanyLogo reuses Reader
+            If Settings.Reader IsNot Nothing Then Settings.Reader.Close()
             Settings.Load_CompanyLogo()
             On Error Resume Next
             e.Graphics.DrawImage(Settings.UrCompanyLogo, 10, 10, Settings.UrCompanyLogoWidth, Settings.UrCompanyLogoHeight)
@@ -274,8 +278,8 @@ Partial Public Class FrmBookKeeping
         PageNo = 0
         Row = 0
 
-        Dim dateFrom = Format(MonCalRepFromDate.SelectionRange.Start, "MM/dd/yyyy")
-        Dim dateTo = Format(MonCalRepToDate.SelectionRange.End, "MM/dd/yyyy")
+        Dim dateFrom = Format(MonCalRepFromDate.SelectionRange.Start, "MM\/dd\/yyyy")
+        Dim dateTo = Format(MonCalRepToDate.SelectionRange.End, "MM\/dd\/yyyy")
 
         ' This overwrites the shared FilterExpenditure, so the purchased-expenses query is
         ' replaced until that button is pressed again.

@@ -27,6 +27,9 @@ Partial Public Class FrmBookKeeping
             ' The totals start again with each report, also when the preview prints it.
             NetTotal = 0 : TAXTotal = 0 : PaidTotal = 0
 
+            'Close any reader left open by an unfinished print job, before Load_CompanyLogo reuses Reader
+            If Reader IsNot Nothing Then Reader.Close()
+
             Load_CompanyLogo()
             ' Write Company Logo to print
             On Error Resume Next
@@ -103,9 +106,9 @@ Partial Public Class FrmBookKeeping
 
             ' The totals are summed from the currency-formatted strings. They therefore depend on
             ' VB converting those strings back to Double with the current culture.
-            NetTotal = NetTotal + NetVal
-            TAXTotal = TAXTotal + TAXVal
-            PaidTotal = PaidTotal + PaidVal
+            If NetVal <> "" Then NetTotal = NetTotal + NetVal
+            If TAXVal <> "" Then TAXTotal = TAXTotal + TAXVal
+            If PaidVal <> "" Then PaidTotal = PaidTotal + PaidVal
 
             ' Each row takes 16 units. The first page starts at 280 and holds 49 rows, ending near
             ' 1064. Later pages start at 20 and hold 65 rows, ending near 1060. Both stay above

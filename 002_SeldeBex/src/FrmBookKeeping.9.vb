@@ -195,6 +195,8 @@ Partial Public Class FrmBookKeeping
         ' where the previous page stopped.
         If ReloadPage = False Then
         Else
+            'Close any reader left open by an unfinished print job, before Load_CompanyLogo reuses Reader
+            If Reader IsNot Nothing Then Reader.Close()
             Call Load_CompanyLogo()
 
             ' The logo is drawn with errors ignored, so a logo that cannot be drawn leaves a blank
