@@ -456,6 +456,23 @@ Public Class ContactsTests
     End Sub
 
     <Fact>
+    Public Sub InvoicePickerChecksTheChosenCustomersCreditLimit()
+        Ui.Run(Sub()
+                   StartFresh()
+                   Seed()
+                   Value("UPDATE tbContacts SET [Credit Limit]=20 WHERE [Account Number]='ACM001'")
+                   Value("INSERT INTO tbInvoice ([Invoice Number], [Document Date], [Inc Sell], [Paid], [ContactId], [Account Number]) VALUES (1001,?,30,0,?,'ACM001')", Date.Today, Value("SELECT [Id] FROM tbContacts WHERE [Account Number]='ACM001'"))
+                   Main.TSBInvoice.PerformClick()
+                   Dim inv = Forms.FrmInvoice
+                   inv.BtnNewInv.PerformClick()
+                   inv.BtnCustomers.PerformClick()
+                   Pick("ACM001")
+                   Assert.Equal("Acme Widgets", inv.TxtCustCompName.Text)
+                   Assert.Equal("CREDIT LIMIT REACHED", inv.LblInfo.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AccountInfoOpensTheContactOnItsAccount()
         Ui.Run(Sub()
                    StartFresh()

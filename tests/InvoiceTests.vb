@@ -113,6 +113,25 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub UnknownAccountNumberKeepsNothingOfThePreviousCustomer()
+        Ui.Run(Sub()
+                   Dim inv = SavedInvoice()
+                   ' ACME1 has paid something and is TAX exempt; the next account number typed is unknown.
+                   Sql("INSERT INTO tbPayments ([ContactId], [Amount]) VALUES (?, ?)", CInt(Value("SELECT [Id] FROM tbContacts")), 10)
+                   Sql("UPDATE tbContacts SET [TAX Exempt]=-1")
+                   inv.BtnNewInv.PerformClick()
+                   inv.TxtCustAccno.Text = "acme1"
+                   Invoke(inv, "TxtCustAccno_KeyUp", inv.TxtCustAccno, New KeyEventArgs(Keys.Enter))
+                   inv.TxtCustAccno.Text = "nope1"
+                   Invoke(inv, "TxtCustAccno_KeyUp", inv.TxtCustAccno, New KeyEventArgs(Keys.Enter))
+                   Assert.Equal(String.Format("{0:c}", 0.0), inv.LblAccBal.Text)
+                   Assert.Equal("", inv.TxtCustCompName.Text)
+                   EnterCell(inv, 0, "Stock Code", "HAM1")
+                   Assert.Equal(20.0, CDbl(inv.DtgInvDetails.Item("VAT Percent", 0).Value))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SavedInvoiceReopensUpdatesPostsAndDeletes()
         Ui.Run(Sub()
                    Dim inv = SavedInvoice()
@@ -264,6 +283,40 @@ Public Class InvoiceTests
                        Assert.Contains(shown, text)
                    Next
                    Assert.False(File.Exists(Path.Combine(Home, "Logo.bmp")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PdfExportLeavesTheUsersOwnLogoBmpAlone()
+        Ui.Run(Sub()
+                   Dim inv = SavedInvoice()
+                   Dim own = Path.Combine(Home, "Logo.bmp")
+                   File.WriteAllBytes(own, New Byte() {1, 2, 3})
+                   Dim pdfPrint = PrintForm(inv)
+                   pdfPrint.RadButPDF.Checked = True
+                   Dim pdf = Path.Combine(Home, "inv1.pdf")
+                   OnFileDialog(pdf)
+                   pdfPrint.BtnPrint.PerformClick()
+                   Assert.Contains("Claw hammer", PdfText(pdf))
+                   Assert.True(File.Exists(own), "Logo.bmp deleted")
+                   Assert.Equal(New Byte() {1, 2, 3}, File.ReadAllBytes(own))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PdfLineTotalIsWorkedFromTheStoredPrice()
+        Ui.Run(Sub()
+                   Dim inv = SavedInvoice()
+                   ' Ten at 0.125 make 1.25; the price shown is rounded to 0.13.
+                   Sql("INSERT INTO tbInvoicePart ([DocumentId], [Stock Code], [Description], [Quantity], [Sell], [VAT Percent]) VALUES (?, ?, ?, ?, ?, ?)", SeldeBex.FrmInvoice.InvIdNo, "WASH1", "Washer", 10, 0.125, 20)
+                   Dim pdfPrint = PrintForm(inv)
+                   pdfPrint.RadButPDF.Checked = True
+                   Dim pdf = Path.Combine(Home, "inv1.pdf")
+                   OnFileDialog(pdf)
+                   pdfPrint.BtnPrint.PerformClick()
+                   Dim text = PdfText(pdf)
+                   Assert.Contains("1.25", text)
+                   Assert.DoesNotContain("1.30", text)
                End Sub)
     End Sub
 

@@ -192,6 +192,21 @@ Public Class MoneyTests
     End Sub
 
     <Fact>
+    Public Sub EuropeanStatementSearchFindsThePickedDay()
+        Ui.Run(Sub()
+                   ' Europe's pickers show the day first: 05-03-2026 is 5 March.
+                   Open(Function(m) m.TSBBookKeeping, Sub() SeldeBex.Settings.Country = "Europe (€)")
+                   Db.Execute(Nothing, "INSERT INTO [tbAccountStatements] ([AccNoId], [Date], [Details], [Deposit], [Balance]) VALUES (1, ?, 'Extra Income', 10, 1010)", New Date(2026, 3, 5))
+                   Dim bk = Forms.FrmBookKeeping
+                   bk.TcInExp.SelectedIndex = 0 : bk.TcReports.SelectedTab = bk.TcpStatements
+                   bk.CmbBoxStatementAccName.SelectedItem = "Current"
+                   bk.DTPFromStatement.Value = New Date(2026, 3, 5) : bk.DTPToStatement.Value = New Date(2026, 3, 5)
+                   Click(bk.BtnSearch)
+                   Assert.Equal(1, bk.DtgStatement.Rows.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TransferMovesFundsBetweenAccounts()
         Ui.Run(Sub()
                    Open(Function(m) m.TSBBookKeeping)

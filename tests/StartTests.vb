@@ -51,4 +51,24 @@ Public Class StartTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub LoginIsRefusedWhenTheUsersCannotBeRead()
+        Ui.Run(Sub()
+                   FreshHome()
+                   OnDialog("FrmLogin", Sub(f)
+                                            Dim login = DirectCast(f, SeldeBex.FrmLogin)
+                                            ' The database file goes away while the login box is up.
+                                            File.Move(SeldeBex.Settings.Database, SeldeBex.Settings.Database & ".gone")
+                                            login.TxtUsername.Text = "nobody"
+                                            login.TxtPassword.Text = "x"
+                                            login.BtnLogin.PerformClick()
+                                            login.Close()
+                                        End Sub)
+                   Main.Show()
+                   Pump()
+                   Assert.Contains("Incorrect Username or Password", Messages)
+                   Assert.DoesNotContain("Last User = NOBODY", File.ReadAllText(Path.Combine(Home, "SI Settings.inf")))
+               End Sub)
+    End Sub
+
 End Class

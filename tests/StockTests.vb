@@ -278,6 +278,23 @@ Public Class StockTests
     End Sub
 
     <Fact>
+    Public Sub ItemStatisticsSayWhenTheDatabaseHasGone()
+        Ui.Run(Sub()
+                   Setup()
+                   AddItem("HS-1", "Hand saw", "TOOLS", "10", "15", "5")
+                   ' The database file goes away while the item is shown, as when a network share drops.
+                   Dim database = SeldeBex.Settings.Database
+                   File.Move(database, database & ".gone")
+                   Try
+                       ShowTab(2)
+                   Finally
+                       File.Move(database & ".gone", database)
+                   End Try
+                   Assert.Contains(Messages, Function(m) m.StartsWith("The item statistics could not be loaded"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LinkedItemsInsertViewAndDelete()
         Ui.Run(Sub()
                    Setup()
