@@ -6,7 +6,7 @@ Imports System.Net.Sockets
 Imports SeldeBex
 
 ''' <summary>
-''' Contacts screen (issue 6): list filters, new/save/show/delete, pickers, account info, payments,
+''' Contacts screen: list filters, new/save/show/delete, pickers, account info, payments,
 ''' extra contacts, prints, import/export, list editors and the e-mail and letter mail shots.
 ''' </summary>
 Public Class ContactsTests

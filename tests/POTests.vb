@@ -4,7 +4,7 @@ Imports System.Net.Sockets
 Imports System.Text
 
 ''' <summary>
-''' Purchase orders (issue 9): FrmPO from the toolbar, its print form FrmPrintPO, and the PO header
+''' Purchase orders: FrmPO from the toolbar, its print form FrmPrintPO, and the PO header
 ''' layout FrmCustPO. Each test starts fresh with a supplier SUP1, a customer CUS1 and three stock
 ''' items: W1 "Widget cable" 2.50 (stock-controlled, 5 in stock), W2 "Widget plug" 4.00
 ''' (stock-controlled, none in stock), W3 "Widget manual" 10.00 (zero rate, not stock-controlled).

@@ -1,6 +1,6 @@
 Imports System.Drawing.Printing
 
-''' <summary>The RMA screen and the fault screen (issue 11), each job as its user does it.</summary>
+''' <summary>The RMA screen and the fault screen, each job as its user does it.</summary>
 Public Class RmaTests
 
     ' A category with one item, for the pickers.

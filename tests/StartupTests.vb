@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Linq
 Imports System.Drawing
 
-''' <summary>Issue 4: the licence, users, settings screens, help screens and the main window's own jobs.</summary>
+''' <summary>The licence, users, settings screens, help screens and the main window's own jobs.</summary>
 Public Class StartupTests
 
     ''' <summary>Starts the program again on the files the last run left, with fresh program state.</summary>

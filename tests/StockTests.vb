@@ -5,7 +5,7 @@ Imports System.Linq
 Imports System.Reflection
 
 ''' <summary>
-''' Stock (issue 10): FrmStock from the toolbar, its prints, FrmPrintStock and FrmUpdatePrices.
+''' Stock: FrmStock from the toolbar, its prints, FrmPrintStock and FrmUpdatePrices.
 ''' Each test starts fresh with the categories TOOLS, TOOLS\SAWS and GARDEN typed in, and items
 ''' made through the Item Info tab.
 ''' </summary>
