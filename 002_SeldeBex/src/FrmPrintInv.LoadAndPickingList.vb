@@ -29,7 +29,7 @@ Partial Public Class FrmPrintInv
     Private DateDue As Object
     Private PCustPONo As Object
 
-    Public Shared PrintDPF = False
+    Public Shared PrintPDF = False
 
 #End Region
 

@@ -13,7 +13,7 @@ Partial Public Class FrmPrintInv
         PDF.StartEngine("licensee@vendor.example", "LICENSE_KEY")
         PDF.AutoLaunch = False
         Dim LogoImage
-        If PrintDPF = True Then
+        If PrintPDF = True Then
             Dim SaveResult As System.Windows.Forms.DialogResult
             SaveFileDialog1.Title = "Save Invoice as a PDF file"
             SaveFileDialog1.FileName = (Settings.UrCompanyName & " - " & " Invoice number " & InvNo)

@@ -42,12 +42,12 @@ Partial Public Class FrmPrintInv
             End If
         End If
 
-        ' PrintDPF is raised only while CreateInvoicePDF runs. The branch exits before the
+        ' PrintPDF is raised only while CreateInvoicePDF runs. The branch exits before the
         ' UPDATE, so a PDF never marks the invoice printed.
         If RadButPDF.Checked = True Then
-            PrintDPF = True
+            PrintPDF = True
             CreateInvoicePDF()
-            PrintDPF = False
+            PrintPDF = False
             Me.Close()
             Exit Sub
         End If

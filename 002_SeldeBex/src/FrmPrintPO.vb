@@ -8,7 +8,7 @@ Public Class FrmPrintPO
     ''' <summary>
     ''' True only while BtnPrint_Click runs CreatePOPDF, which then asks the user for a file name.
     ''' </summary>
-    Public Shared PrintDPF = False
+    Public Shared PrintPDF = False
     Private PDF As IpiPDFDocument2
     Public POForm As FrmPO
     Private QtyTotal As Integer
@@ -730,7 +730,7 @@ Public Class FrmPrintPO
         ' When the user picks the file name, Cancel returns before BeginDoc, so neither the PDF
         ' nor the logo image is written. Otherwise the file goes to My Documents as "PO number - "
         ' followed by the PO number.
-        If PrintDPF = True Then
+        If PrintPDF = True Then
             Dialog = New System.Windows.Forms.DialogResult
             SaveFileDialog1.Title = "Save PO as a PDF file"
             SaveFileDialog1.FileName = UrCompanyName & " - " & " PO number " & PONo
@@ -1052,9 +1052,9 @@ Public Class FrmPrintPO
         ' below. The PDF, delivery note and picking list branches close the form and exit before
         ' reaching them.
         If RadButPDF.Checked = True Then
-            PrintDPF = True
+            PrintPDF = True
             CreatePOPDF()
-            PrintDPF = False
+            PrintPDF = False
             Me.Close()
             Exit Sub
         End If

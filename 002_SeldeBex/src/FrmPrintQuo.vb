@@ -18,7 +18,7 @@ Public Class FrmPrintQuo
     ''' True sends CreateQuotePDF through a save dialog. False writes to a fixed file name in My
     ''' Documents.
     ''' </summary>
-    Public Shared PrintDPF = False
+    Public Shared PrintPDF = False
     Dim PDF As PDFCreatorPilot2.IpiPDFDocument2
     ''' <summary>
     ''' Must be set before Print is clicked, because the printed status is written to its label.
@@ -612,7 +612,7 @@ Public Class FrmPrintQuo
         PDF = New PDFCreatorPilot2.piPDFDocumentClass
         PDF.StartEngine("YOUR_LICENSE_NAME", "YOUR_LICENSE_KEY")
         PDF.AutoLaunch = False
-        If PrintDPF = True Then
+        If PrintPDF = True Then
             Dim strresult As DialogResult = Nothing
             SaveFileDialog1.Title = "Save Quote as a PDF file"
             SaveFileDialog1.FileName = UrCompanyName & " - " & " Quote number " & QuoNo
@@ -871,9 +871,9 @@ Public Class FrmPrintQuo
         ' This branch closes the form and returns before the Printed update, so saving a PDF never
         ' marks the quote printed.
         If RadButPDF.Checked Then
-            PrintDPF = True
+            PrintPDF = True
             CreateQuotePDF()
-            PrintDPF = False
+            PrintPDF = False
             Me.Close()
             Exit Sub
         End If
