@@ -88,10 +88,10 @@ Partial Public Class FrmInvoice
             End If
         End If
 
-        Dim TxtCol As String = ReadSettingsLine("Inv Results Text = ")
+        Dim ResultsText As String = ReadSettingsLine("Inv Results Text = ")
         ' When the returned text contains "=", the defaults "Last 1000" and 1000 are written and
         ' then read back. Both branches then read the same two lines.
-        If TxtCol.Contains("=") Then
+        If ResultsText.Contains("=") Then
             InsertSettingsLine("Inv Results Text = Last 1000")
             InsertSettingsLine("Inv Results X = 1000")
             CmbBoxViewList.Text = ReadSettingsLine("Inv Results Text = ")

@@ -31,11 +31,11 @@ Partial Public Class FrmPO
             LblTaxName.Text = Settings.TaxBand1Name + ":"
         End If
 
-        Dim Minus1000 As String = Settings.ReadSettingsLine("PO Results Text = ")
+        Dim ResultsText As String = Settings.ReadSettingsLine("PO Results Text = ")
 
         ' When the value read still contains "=", the defaults "Last 1000" and 1000 are written
         ' and then read back, so both keys exist before use.
-        If Minus1000.Contains("=") = True Then
+        If ResultsText.Contains("=") = True Then
 
             Settings.InsertSettingsLine("PO Results Text = Last 1000")
             Settings.InsertSettingsLine("PO Results X = 1000")

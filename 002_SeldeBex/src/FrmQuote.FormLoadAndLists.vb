@@ -90,18 +90,18 @@ Partial Public Class FrmQuote
         '******************************************************************************************
         ' View Results: Saves view choise when closing and opening the forms
         ' ReadSettingsLine will return a string if there is no value saved so use = as a trip
-        Dim quoResultsX As String = CType(Settings.ReadSettingsLine("Quo Results Text = "), String)
+        Dim ResultsText As String = Settings.ReadSettingsLine("Quo Results Text = ")
         ' On first run the two default lines are written before being read back, so both reads
         ' below find a value. A saved "Quo Results X" that is not a whole number makes the Integer
         ' conversion throw.
-        If quoResultsX.Contains("=") Then
+        If ResultsText.Contains("=") Then
             Settings.InsertSettingsLine("Quo Results Text = Last 1000")
             Settings.InsertSettingsLine("Quo Results X = 1000")
-            CmbBoxViewList.Text = CType(Settings.ReadSettingsLine("Quo Results Text = "), String)
-            ShowResultsX = CType(Settings.ReadSettingsLine("Quo Results X = "), Integer)
+            CmbBoxViewList.Text = Settings.ReadSettingsLine("Quo Results Text = ")
+            ShowResultsX = Settings.ReadSettingsLine("Quo Results X = ")
         Else
-            CmbBoxViewList.Text = CType(Settings.ReadSettingsLine("Quo Results Text = "), String)
-            ShowResultsX = CType(Settings.ReadSettingsLine("Quo Results X = "), Integer)
+            CmbBoxViewList.Text = Settings.ReadSettingsLine("Quo Results Text = ")
+            ShowResultsX = Settings.ReadSettingsLine("Quo Results X = ")
         End If
 
         '******************************************************************************************
