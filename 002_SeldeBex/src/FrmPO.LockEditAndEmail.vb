@@ -111,10 +111,10 @@ Partial Public Class FrmPO
     End Sub
 
     Private Sub BtnLockPO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnLockPO.Click
-        Dim YouCard = Settings.Restrictions
+        Dim UserRestrictions = Settings.Restrictions
         Dim riCountVar As Integer
-        For riCountVar = 0 To YouCard.Length - 1
-            Select Case YouCard(riCountVar)
+        For riCountVar = 0 To UserRestrictions.Length - 1
+            Select Case UserRestrictions(riCountVar)
                 Case "A"
                     If ChkBoxReceived.Checked = True Then
                         'Unlock 
@@ -200,10 +200,10 @@ Partial Public Class FrmPO
         LblInfo.ForeColor = Color.Red
         LblInfo.Text = "P O LOCKED"
 
-        Dim YouCard = Settings.Restrictions
+        Dim UserRestrictions = Settings.Restrictions
         Dim riCountVar As Integer
-        For riCountVar = 0 To YouCard.Length - 1
-            Select Case YouCard(riCountVar)
+        For riCountVar = 0 To UserRestrictions.Length - 1
+            Select Case UserRestrictions(riCountVar)
                 Case "A"
                     BtnLockPO.Enabled = True
             End Select
