@@ -233,18 +233,18 @@ Public Class FrmPrintQuo
             ' text "0" hides a band.
             If Country = "United States ($)" Then
                 Dim Taxinfo As String
-                Dim TaxCountyband As Integer = 1000
+                Dim TaxYPos As Integer = 1000
                 ' With no county rate, the state line moves down to 1020, the county slot, so it
                 ' sits beside the tax total.
                 If CustTax2 = "0" Then
-                    TaxCountyband = 1020
+                    TaxYPos = 1020
                 End If
                 TaxBand1 = TempTotal * (CustTax1 / 100)
                 TaxBand2 = TempTotal * (CustTax2 / 100)
                 TaxBand3 = TempTotal * (CustTax3 / 100)
                 If CustTax1 <> "0" Then
                     Taxinfo = USState & " TAX at " & CustTax1 & "% = " + String.Format("{0:c}", TaxBand1)
-                    e.Graphics.DrawString(Taxinfo, New Font("Arial", 10, FontStyle.Bold), Brushes.Blue, 350, TaxCountyband)
+                    e.Graphics.DrawString(Taxinfo, New Font("Arial", 10, FontStyle.Bold), Brushes.Blue, 350, TaxYPos)
                 End If
                 If Not CustTax2 = "0" Then
                     Taxinfo = "County TAX at " & CustTax2 & "% = " + String.Format("{0:c}", TaxBand2)
@@ -257,18 +257,18 @@ Public Class FrmPrintQuo
             End If
             If Country = "Canadian ($)" Then
                 Dim Taxinfo As String
-                Dim TaxCountyband As Integer = 1000
+                Dim TaxYPos As Integer = 1000
 
                 ' With no second band, the first band moves down to 1020, beside the tax total.
                 If CustTax2 = "0" Then
-                    TaxCountyband = 1020
+                    TaxYPos = 1020
                 End If
                 TaxBand1 = TempTotal * (CustTax1 / 100)
                 TaxBand2 = TempTotal * (CustTax2 / 100)
                 TaxBand3 = TempTotal * (CustTax3 / 100)
                 If CustTax1 <> "0" Then
                     Taxinfo = TaxBand1Name & " TAX at " & CustTax1 & "% = " + String.Format("{0:c}", TaxBand1)
-                    e.Graphics.DrawString(Taxinfo, New Font("Arial", 10, FontStyle.Bold), Brushes.Blue, 350, TaxCountyband)
+                    e.Graphics.DrawString(Taxinfo, New Font("Arial", 10, FontStyle.Bold), Brushes.Blue, 350, TaxYPos)
                 End If
                 If CustTax2 <> "0" Then
                     Taxinfo = TaxBand2Name & " TAX at " & CustTax2 & "% = " + String.Format("{0:c}", TaxBand2)
@@ -508,16 +508,16 @@ Public Class FrmPrintQuo
             Con.Close()
             If Country = "United States ($)" Then
                 Dim Taxinfo As String
-                Dim TaxCountyband As Integer = 1000
+                Dim TaxYPos As Integer = 1000
                 If CustTax2 = "0" Then
-                    TaxCountyband = 1020
+                    TaxYPos = 1020
                 End If
                 TaxBand1 = TempTotal * (CustTax1 / 100)
                 TaxBand2 = TempTotal * (CustTax2 / 100)
                 TaxBand3 = TempTotal * (CustTax3 / 100)
                 If CustTax1 <> "0" Then
                     Taxinfo = USState & " TAX at " & CustTax1 & "% = " + String.Format("{0:c}", TaxBand1)
-                    e.Graphics.DrawString(Taxinfo, New Font("Arial", 10, FontStyle.Bold), Brushes.Blue, 350, TaxCountyband)
+                    e.Graphics.DrawString(Taxinfo, New Font("Arial", 10, FontStyle.Bold), Brushes.Blue, 350, TaxYPos)
                 End If
                 If Not CustTax2 = "0" Then
                     Taxinfo = "County TAX at " & CustTax2 & "% = " + String.Format("{0:c}", TaxBand2)
@@ -530,16 +530,16 @@ Public Class FrmPrintQuo
             End If
             If Country = "Canadian ($)" Then
                 Dim Taxinfo As String
-                Dim TaxCountyband As Integer = 1000
+                Dim TaxYPos As Integer = 1000
                 If CustTax2 = "0" Then
-                    TaxCountyband = 1020
+                    TaxYPos = 1020
                 End If
                 TaxBand1 = TempTotal * (CustTax1 / 100)
                 TaxBand2 = TempTotal * (CustTax2 / 100)
                 TaxBand3 = TempTotal * (CustTax3 / 100)
                 If CustTax1 <> "0" Then
                     Taxinfo = TaxBand1Name & " TAX at " & CustTax1 & "% = " + String.Format("{0:c}", TaxBand1)
-                    e.Graphics.DrawString(Taxinfo, New Font("Arial", 10, FontStyle.Bold), Brushes.Blue, 350, TaxCountyband)
+                    e.Graphics.DrawString(Taxinfo, New Font("Arial", 10, FontStyle.Bold), Brushes.Blue, 350, TaxYPos)
                 End If
                 If Not CustTax2 = "0" Then
                     Taxinfo = TaxBand2Name & " TAX at " & CustTax2 & "% = " + String.Format("{0:c}", TaxBand2)
