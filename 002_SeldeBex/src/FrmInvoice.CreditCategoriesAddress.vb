@@ -331,7 +331,7 @@ Partial Public Class FrmInvoice
     ''' Only Enter triggers a lookup, but the tax group box is hidden on every key release.
     ''' </summary>
     Private Sub TxtCustAccno_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtCustAccno.KeyUp
-        Dim ACN As Object = False
+        Dim OnStop As Object = False
         '------------------------------------------------------------------------------------------------------
         'Creates Connection to the database and selects all datafrom tbContacts where account number is equal
         'to one typed into customer account number box and passes the data to the relevant text boxes
@@ -392,7 +392,7 @@ Partial Public Class FrmInvoice
                 USCanTax3 = Reader.Item("TAX RATE 3").ToString
                 ChkBoxTax3.Checked = USCanTax3
 
-                ACN = Reader.Item("On Stop").ToString  'check if account is on stop
+                OnStop = Reader.Item("On Stop").ToString  'check if account is on stop
 
                 TxtCustDelCompName.Text = Reader.Item("Delivery Company Name").ToString
                 TxtCustDelName.Text = Reader.Item("Delivery Contact Name").ToString
@@ -465,8 +465,8 @@ Partial Public Class FrmInvoice
                     CmbBoxBand.SelectedIndex = 2
             End Select
 
-            ' ACN holds the On Stop column as text, which is converted for this comparison.
-            If ACN = True Then 'if account is on stop, check label. If true change color.
+            ' OnStop holds the On Stop column as text, which is converted for this comparison.
+            If OnStop = True Then 'if account is on stop, check label. If true change color.
                 TxtCustAccno.BackColor = Color.Red  'highlight account number box
                 TxtCustCompName.BackColor = Color.Red
                 TxtCustName.BackColor = Color.Red
