@@ -370,8 +370,8 @@ UseCurrentRow:
                     Else
                         '20x2 Pole display ESC/POS version
 
-                        Dim DQuote As System.IO.Ports.SerialPort
-                        DQuote = Settings.EPoSCOMPort
+                        Dim PoleDisplay As System.IO.Ports.SerialPort
+                        PoleDisplay = Settings.EPoSCOMPort
                         ' Enter has already moved the current cell down one row, so the line just
                         ' entered is at RowIndex - 1. The description is first cut to 21
                         ' characters.
@@ -405,7 +405,7 @@ x:
                         For Counter = 1 To 20 - ItemLen - 1
                             Space = Space & " "
                         Next
-                        With DQuote
+                        With PoleDisplay
                             ' The port is opened and closed for each item, so it is not held
                             ' between lines. A failure to open is skipped by On Error Resume Next.
                             .Open()
@@ -415,7 +415,7 @@ x:
                             .Write(Chr(27) & Chr(31) & vbCr & Chr(2) & Space & "#" & DtgInvDetails.Item("IncVAT", DtgInvDetails.CurrentCell.RowIndex - 1).Value & vbCrLf)
                             .Close()
                         End With
-                        DQuote = Nothing
+                        PoleDisplay = Nothing
                     End If
                 End If
             End If
