@@ -302,11 +302,11 @@ Partial Public Class FrmInvoice
           SerialOut = Microsoft.VisualBasic.Left(SerialOut, StrLen)
         End If
 
-        Dim Cost1 As Integer = Len(DtgInvDetails.Item("IncVAT", DtgInvDetails.CurrentCell.RowIndex).Value)
-        Dim Cost2 As Object = Nothing
+        Dim ItemLen As Integer = Len(DtgInvDetails.Item("IncVAT", DtgInvDetails.CurrentCell.RowIndex).Value)
+        Dim Spaces As Object = Nothing
         Dim Q1 As Integer
-        For Q1 = 1 To 20 - Cost1 - 1
-          Cost2 = Cost2 & " "
+        For Q1 = 1 To 20 - ItemLen - 1
+          Spaces = Spaces & " "
         Next
 
         SerialPort = Settings.EPoSCOMPort
@@ -314,7 +314,7 @@ Partial Public Class FrmInvoice
 
         SerialPort.Write(Chr(12))
         SerialPort.Write(Chr(27) & "=" & Chr(2) & SerialOut & vbNewLine)
-        SerialPort.Write(Chr(27) & Chr(31) & Chr(13) & Chr(2) & Cost2 & "#" & DtgInvDetails.Item("IncVAT", DtgInvDetails.CurrentCell.RowIndex).Value & vbNewLine)
+        SerialPort.Write(Chr(27) & Chr(31) & Chr(13) & Chr(2) & Spaces & "#" & DtgInvDetails.Item("IncVAT", DtgInvDetails.CurrentCell.RowIndex).Value & vbNewLine)
         SerialPort.Close()
         SerialPort = Nothing
 
