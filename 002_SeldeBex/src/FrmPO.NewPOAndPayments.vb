@@ -252,10 +252,10 @@ Partial Public Class FrmPO
 
     Public Sub EnterPayment()
 
-        Dim sMessageString As String
-        sMessageString = LstBoxPaymentMethods.SelectedItem
+        Dim Method As String
+        Method = LstBoxPaymentMethods.SelectedItem
 
-        If sMessageString IsNot Nothing AndAlso sMessageString.EndsWith("(-)") Then
+        If Method IsNot Nothing AndAlso Method.EndsWith("(-)") Then
         Else
 
             If LblAmountDue.Text = 0.0 Or LblAmountDue.Text = String.Format("{0:c}", 0.0) Then
