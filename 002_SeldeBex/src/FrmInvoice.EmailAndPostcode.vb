@@ -562,8 +562,8 @@ Partial Public Class FrmInvoice
 
         Dim Sell As String = Nothing
 
-        Dim LblLueSell As String
-        LblLueSell = Nothing
+        Dim Price As String
+        Price = Nothing
 
         Dim StkCode As String = Nothing
 
@@ -600,16 +600,16 @@ Partial Public Class FrmInvoice
             Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
             ' A line whose stock code has no item (a text line) keeps its own price.
             If Settings.Reader.Read Then
-                LblLueSell = Settings.Reader("" & Sell & "").ToString
+                Price = Settings.Reader("" & Sell & "").ToString
             Else
-                LblLueSell = DtgInvDetails.Item("Sell", Loc).Value
+                Price = DtgInvDetails.Item("Sell", Loc).Value
             End If
 
             ' An empty stock code ends the whole refresh, so every row below it keeps its old
             ' price.
             If DtgInvDetails.Item("Stock Code", Loc).Value = vbNullString Then Exit While
 
-            DtgInvDetails.Item("Sell", Loc).Value = LblLueSell
+            DtgInvDetails.Item("Sell", Loc).Value = Price
 
             ' For example, quantity 3 at 4.50 gives 13.50.
             DtgInvDetails.Item("SellTotal", Loc).Value = (DtgInvDetails.Item("Quantity", Loc).Value) * (DtgInvDetails.Item("Sell", Loc).Value)
