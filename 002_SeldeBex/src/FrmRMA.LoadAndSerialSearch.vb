@@ -132,7 +132,7 @@ Partial Public Class FrmRMA
             Exit Sub
         End If
         'ITEM FROM PO
-        Dim PoSnStkCode As String = ""
+        Dim Serials As String = ""
         ' Clearing the ids first stops an earlier search's invoice or PO from surviving a search
         ' that finds nothing.
         InvIdNo = Nothing
@@ -145,12 +145,12 @@ Partial Public Class FrmRMA
         Con.Open()
         Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
         If Reader.Read Then
-            PoSnStkCode = Reader.Item("Serial Numbers").ToString
+            Serials = Reader.Item("Serial Numbers").ToString
         End If
         Con.Close()
         ' Serial numbers are stored in one field as bracketed entries, so a serial such as 12 only
         ' counts when "[12]" appears, not when it is part of "[123]".
-        If PoSnStkCode.Contains("[" & TxtSerialNo.Text & "]") Then
+        If Serials.Contains("[" & TxtSerialNo.Text & "]") Then
             Con.Open()
             ' This runs the same LIKE query again, because the first reader closed the connection
             ' when it finished.
@@ -184,18 +184,18 @@ Partial Public Class FrmRMA
         End If
 
         'ITEM FROM INVOICE
-        PoSnStkCode = ""
+        Serials = ""
         Sql = "SELECT * FROM [tbInvoice] WHERE [Serial Numbers] LIKE ?"
         Cmd = New OleDbCommand(Sql, Con)
         Cmd.Parameters.AddWithValue("?", "%[[]" & TxtSerialNo.Text & "]%")
         Con.Open()
         Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
         If Reader.Read Then
-            PoSnStkCode = Reader.Item("Serial Numbers").ToString
+            Serials = Reader.Item("Serial Numbers").ToString
         End If
         Con.Close()
 
-        If PoSnStkCode.Contains("[" & TxtSerialNo.Text & "]") Then
+        If Serials.Contains("[" & TxtSerialNo.Text & "]") Then
             Con.Open()
             Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
             If Reader.Read Then
