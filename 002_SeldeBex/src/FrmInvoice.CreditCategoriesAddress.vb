@@ -190,8 +190,8 @@ Partial Public Class FrmInvoice
     Public Sub Load_TVcategory() 'load TVcategories and subnodes from database
         Dim Result As String
         Dim Col As Integer = -1
-        Dim VbC1 As String = Nothing
-        Dim VbC2 As String = Nothing
+        Dim Cat As String = Nothing
+        Dim SubCat As String = Nothing
         Dim Main_Node As String = Nothing
         TvCategories.Nodes.Clear()
         Dim Count As Integer
@@ -210,34 +210,34 @@ Partial Public Class FrmInvoice
             Next
 
             ' When a category has no backslash, indexing (1) fails and this statement is skipped,
-            ' so VbC2 keeps whatever it held before; the resets at the end of each row keep that
+            ' so SubCat keeps whatever it held before; the resets at the end of each row keep that
             ' Nothing.
             On Error Resume Next
-            VbC1 = Split(Result, "\", -1, CompareMethod.Binary)(0)         'splits the result at \
-            VbC2 = Split(Result, "\", -1, CompareMethod.Binary)(1)
+            Cat = Split(Result, "\", -1, CompareMethod.Binary)(0)         'splits the result at \
+            SubCat = Split(Result, "\", -1, CompareMethod.Binary)(1)
 
-            If VbC2 = Nothing Then
-                TvCategories.Nodes.Add(VbC1)
-                Main_Node = VbC1
+            If SubCat = Nothing Then
+                TvCategories.Nodes.Add(Cat)
+                Main_Node = Cat
                 Col += 1
             Else
                 ' Only the last top-level node is compared, so subcategories attach correctly only
                 ' because the query sorts by Description. For example "Garden\Hoses", "Tools",
                 ' "Tools\Saws" give Garden with Hoses (Col 0), then Tools (Col 1) with Saws added
                 ' under node 1.
-                If VbC1 = Main_Node Then
-                    TvCategories.Nodes.Item(Col).Nodes.Add(VbC2).ToString  'adds subnode to node
+                If Cat = Main_Node Then
+                    TvCategories.Nodes.Item(Col).Nodes.Add(SubCat).ToString  'adds subnode to node
                 Else
-                    TvCategories.Nodes.Add(VbC1).Nodes.Add(VbC2).ToString  'adds main node
-                    Main_Node = VbC1
+                    TvCategories.Nodes.Add(Cat).Nodes.Add(SubCat).ToString  'adds main node
+                    Main_Node = Cat
                     Col += 1
                 End If
-                VbC2 = Nothing
+                SubCat = Nothing
             End If
             ' Both parts are cleared every row so a failed split cannot reuse the previous row's
             ' values.
-            VbC1 = Nothing
-            VbC2 = Nothing
+            Cat = Nothing
+            SubCat = Nothing
         End While
         Con.Close()
     End Sub
