@@ -472,7 +472,7 @@ ErrorHandle:
         Dim MonthInString As String = Nothing
         '-------------------------------------------
         '       DECLARES YEAR VALUE
-        Dim LblMonthValueYear As Object = LblYear.Text
+        Dim ChartYear As Object = LblYear.Text
         '-------------------------------------------
         '       DECLARES ARRAYS
         Dim Months() As Integer = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12}
@@ -499,12 +499,12 @@ ErrorHandle:
                 ' The string is converted to a Date by the current culture, so the day/month order
                 ' built here has to agree with it. For month 2 with 28 days, this branch builds
                 ' "2/01/yyyy" and "2/28/yyyy".
-                Filter1 = Month & "/01/" & LblMonthValueYear
-                Filter2 = Month & "/" & Days & "/" & LblMonthValueYear
+                Filter1 = Month & "/01/" & ChartYear
+                Filter2 = Month & "/" & Days & "/" & ChartYear
             Else
                 ' Day first for every other Country value, e.g. "01/2/yyyy" to "28/2/yyyy".
-                Filter2 = Days & "/" & Month & "/" & LblMonthValueYear
-                Filter1 = "01/" & Month & "/" & LblMonthValueYear
+                Filter2 = Days & "/" & Month & "/" & ChartYear
+                Filter1 = "01/" & Month & "/" & ChartYear
             End If
             '-------------------------------------------
             '       COMPUTE GIT INVOICE TOTALS
