@@ -307,8 +307,7 @@ Module Settings
         Rename(Replace(SISettingsFile, "\SI Settings.inf", "\SI Temp.inf"), SISettingsFile)
         'Hide file
         File.SetAttributes(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SI Settings.inf", FileAttributes.Hidden)
-        Dim WhatDone As String = "Done"
-        Return WhatDone
+        Return "Done"
     End Function
 
     '****************************************
@@ -319,8 +318,7 @@ Module Settings
         WriteFile = File.AppendText(SISettingsFile)
         WriteFile.WriteLine(SettingsLine)
         WriteFile.Close()
-        Dim WhatDone As String = "Done"
-        Return WhatDone
+        Return "Done"
     End Function
     '****************************************
     'READ SETTINGS LINE FROM SETTINGS FILE
@@ -336,8 +334,7 @@ Module Settings
             End If
         Loop
         ReadFile.Close()
-        Dim WhatLineINHasGot As String = LineIN
-        Return WhatLineINHasGot
+        Return LineIN
     End Function
 
     '****************************************
