@@ -261,9 +261,9 @@ Partial Public Class FrmFaults
             Exit Sub
         End If
 
-        Dim rowz As String()
-        rowz = New String() {"", "", "", "0", "0"}
-        DtgItemsList.Rows.Add(rowz)
+        Dim BlankRow As String()
+        BlankRow = New String() {"", "", "", "0", "0"}
+        DtgItemsList.Rows.Add(BlankRow)
     End Sub
 
     ' Shared, and given the tree to fill, so the RMA screen builds its category tree the same way.
