@@ -357,7 +357,7 @@ Partial Public Class FrmPrintInv
         Settings.Reader = Settings.Cmd.ExecuteReader(CommandBehavior.CloseConnection)
         ItemRowPending = False
 
-        Dim SellTotal1, Desc, Qty, Sell, LineTotal As Object
+        Dim StockCode, Desc, Qty, Sell, LineTotal As Object
 
         'PF continuation page, built in to save space
 Point1:
@@ -367,22 +367,22 @@ Point1:
 
             ' Stock code and description are cut to 10 and 60 characters to stay inside their
             ' columns.
-            SellTotal1 = CStr(Strings.Left(Settings.Reader.Item("Stock Code"), 10).ToString)
-            Desc = CStr(Strings.Left(Settings.Reader.Item("Description"), 60).ToString)
+            StockCode = Strings.Left(Settings.Reader.Item("Stock Code"), 10).ToString
+            Desc = Strings.Left(Settings.Reader.Item("Description"), 60).ToString
             Qty = Settings.Reader.Item("Quantity").ToString
             Sell = String.Format("{0:c}", Settings.Reader.Item("Sell")).ToString
             LineTotal = String.Format("{0:c}", Qty * Settings.Reader.Item("Sell")).ToString
 
             ' A "BLANK" stock code marks a text-only row, so only the description prints.
-            If SellTotal1 = "BLANK" Then
-                SellTotal1 = Nothing
+            If StockCode = "BLANK" Then
+                StockCode = Nothing
                 Qty = Nothing
                 Sell = Nothing
                 LineTotal = Nothing
             End If
 
             Using RowFont As New Font("Arial", 10, FontStyle.Regular)
-                e.Graphics.DrawString(SellTotal1, RowFont, Brushes.Black, 53, RowLocation)
+                e.Graphics.DrawString(StockCode, RowFont, Brushes.Black, 53, RowLocation)
                 e.Graphics.DrawString(Desc, RowFont, Brushes.Black, 156, RowLocation)
                 e.Graphics.DrawString(Qty, RowFont, Brushes.Black, 617, RowLocation, Settings.AlignText)
                 e.Graphics.DrawString(Sell, RowFont, Brushes.Black, 698, RowLocation, Settings.AlignText)
