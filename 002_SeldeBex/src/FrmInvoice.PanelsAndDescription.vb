@@ -81,8 +81,7 @@ Partial Public Class FrmInvoice
       If Restrictions = "" Then
       Else
 
-        Dim Restricted As String = Restrictions
-        For Each c As Char In Restricted
+        For Each c As Char In Restrictions
           If c = "J" Then
             MsgBox("Sorry " & Username & ". Insufficient Privileges.", MsgBoxStyle.Information, "Restricted Screen")
             Exit Sub

@@ -306,13 +306,11 @@ Partial Public Class FrmPO
             Cost = Settings.Reader("Cost").ToString
             VATPercent = Settings.Reader("VAT Percent").ToString
 
-            Dim ReceivedRebuild = Received
-
             ' Values are placed by position, so this array must follow the column order built
             ' above: tax rate, code, category, description, quantity, received, unit, net,
             ' minus-VAT, then StoreQty. The button column takes no value.
             Dim row As String() = New String() {VATPercent, StockCode, Category, _
-                Desc, Qty, Received, Cost, 0, 0, ReceivedRebuild}
+                Desc, Qty, Received, Cost, 0, 0, Received}
 
             With DtgPODetails.Rows
 
