@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 Imports System.Text
 Imports ATSMS.BulkSMS
 Imports System.Text.RegularExpressions
-Imports WaitCursor.WaitCursor
+Imports ConceptCave.WaitCursor
 Partial Public Class FrmContacts
     Inherits System.Windows.Forms.Form
 #Region "Contact Info"

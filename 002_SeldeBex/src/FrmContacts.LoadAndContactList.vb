@@ -2,7 +2,7 @@ Imports System.Runtime
 Imports System.Data.OleDb
 Imports System.Globalization.CultureInfo
 Imports System.Drawing.Printing
-Imports ATSMS_dotNet
+Imports ATSMS
 Partial Public Class FrmContacts
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 Imports ATSMS
-Imports SeldeBex.PostcodeWebService
+Imports WebServiceExample.PostcodeWebService
 
 Partial Public Class FrmPrintInv
     Inherits System.Windows.Forms.Form

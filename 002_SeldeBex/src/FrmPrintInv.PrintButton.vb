@@ -1,4 +1,4 @@
-Imports PDFCreatorPilot
+Imports PDFCreatorPilot2
 Imports System.Windows.Forms
 Partial Public Class FrmPrintInv
     Inherits System.Windows.Forms.Form
