@@ -352,7 +352,7 @@ Public Module Peers
         Dim port = CType(free.LocalEndpoint, Net.IPEndPoint).Port
         free.Stop()
         Dim built = Path.GetDirectoryName(New Uri(GetType(SeldeBex.FrmMain).Assembly.CodeBase).LocalPath)
-        Dim exe = Path.Combine(built, "..", "..", "..", "..", "002_SeldeBex", "src", "stubs", "PostcodeServer", "bin", "Debug", "net48", "PostcodeServer.exe")
+        Dim exe = Path.Combine(built, "..", "..", "..", "..", "SeldeBex", "src", "stubs", "PostcodeServer", "bin", "Debug", "net48", "PostcodeServer.exe")
         Dim server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         server.StandardOutput.ReadLine()
         Activator.CreateInstance(Type.GetType("WebServiceExample.PostcodeWebService.WebService, WebServiceExamplePostcodeWebServ"))
