@@ -445,41 +445,41 @@ Partial Public Class FrmPrintInv
         Dim PNet As Object
 
         While ItemRowPending OrElse Settings.Reader.Read
-            ' A row read once the page is full is held over and drawn first on the next page.
-            ItemRowPending = Row >= MaxRows
-            If Not ItemRowPending Then
-                ' Code and description are cut to 10 and 60 characters to fit their columns.
-                PCode = Microsoft.VisualBasic.Left(Settings.Reader("Stock Code"), 10).ToString
-                PDes = Microsoft.VisualBasic.Left(Settings.Reader("Description"), 60).ToString
-                Pqty = Settings.Reader("Quantity").ToString
-                PSell = String.Format("{0:c}", Settings.Reader("Sell")).ToString
-                ' Net is quantity times unit price, e.g. 3 at 2.50 gives 7.50.
-                PNet = String.Format("{0:c}", Pqty * Settings.Reader("Sell")).ToString
-                ' A BLANK stock code marks a text-only line, on which only the description is printed.
-                If PCode = "BLANK" Then
-                    PCode = Nothing
-                    Pqty = Nothing
-                    PSell = Nothing
-                    PNet = Nothing
-                End If
-                Using RowFont As New Font("Arial", 10, FontStyle.Regular)
-                    e.Graphics.DrawString(PCode, RowFont, Brushes.Black, 53, RowLocation)
-                    e.Graphics.DrawString(PDes, RowFont, Brushes.Black, 156, RowLocation)
-                    e.Graphics.DrawString(Pqty, RowFont, Brushes.Black, 617, RowLocation, Settings.AlignText)
-                    e.Graphics.DrawString(PSell, RowFont, Brushes.Black, 698, RowLocation, Settings.AlignText)
-                    e.Graphics.DrawString(PNet, RowFont, Brushes.Black, 778, RowLocation, Settings.AlignText)
-                End Using
-
-                ' Each item row is 16 units high.
-                RowLocation += 16
-                Row += 1
+            ItemRowPending = False
+            ' Code and description are cut to 10 and 60 characters to fit their columns.
+            PCode = Microsoft.VisualBasic.Left(Settings.Reader("Stock Code"), 10).ToString
+            PDes = Microsoft.VisualBasic.Left(Settings.Reader("Description"), 60).ToString
+            Pqty = Settings.Reader("Quantity").ToString
+            PSell = String.Format("{0:c}", Settings.Reader("Sell")).ToString
+            ' Net is quantity times unit price, e.g. 3 at 2.50 gives 7.50.
+            PNet = String.Format("{0:c}", Pqty * Settings.Reader("Sell")).ToString
+            ' A BLANK stock code marks a text-only line, on which only the description is printed.
+            If PCode = "BLANK" Then
+                PCode = Nothing
+                Pqty = Nothing
+                PSell = Nothing
+                PNet = Nothing
             End If
+            Using RowFont As New Font("Arial", 10, FontStyle.Regular)
+                e.Graphics.DrawString(PCode, RowFont, Brushes.Black, 53, RowLocation)
+                e.Graphics.DrawString(PDes, RowFont, Brushes.Black, 156, RowLocation)
+                e.Graphics.DrawString(Pqty, RowFont, Brushes.Black, 617, RowLocation, Settings.AlignText)
+                e.Graphics.DrawString(PSell, RowFont, Brushes.Black, 698, RowLocation, Settings.AlignText)
+                e.Graphics.DrawString(PNet, RowFont, Brushes.Black, 778, RowLocation, Settings.AlignText)
+            End Using
 
-            ' When another row is read after Row has reached MaxRows, the page ends without closing the reader. HasMorePages asks
+            ' Each item row is 16 units high.
+            RowLocation += 16
+            Row += 1
+
+            ' When Row reaches MaxRows the page ends without closing the reader. HasMorePages asks
             ' for another page, and ReloadPage False makes that page use the short continuation
             ' layout. On a continuation page rows start at 48, so the 63rd row sits at 1040 and
             ' the closing rule at 1058, above the footer rules at 1074.
-            If ItemRowPending Then
+            If Row >= MaxRows AndAlso Settings.Reader.Read Then
+                ' The page ends only when a row is left. That row, already read, is printed first
+                ' on the next page, so a list that just fills the page adds no empty one.
+                ItemRowPending = True
                 'bottom of the page
                 e.Graphics.DrawLine(Pens.Black, 50, RowLocation + 2, 778, RowLocation + 2)
                 e.HasMorePages = True
