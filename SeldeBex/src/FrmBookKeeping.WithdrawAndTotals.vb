@@ -156,20 +156,7 @@ Partial Public Class FrmBookKeeping
         Next
 
         'Put back the amount of payments that could not be marked withdrawn
-        If FailedCount > 0 Then
-            TxtExpensesOutBalance.Text = String.Format("{0:c}", CurrentBal - AmountWithdrawn + FailedAmount)
-            TxtPurchasedExpensesToWithdraw.Text = String.Format("{0:c}", AmountWithdrawn - FailedAmount)
-            Sql = "UPDATE [tbAccountNumbers] SET [Balance]=?, [Date]=? WHERE [Id]=?"
-            Cmd = New OleDbCommand(Sql, Con)
-            Cmd.Parameters.AddWithValue("?", TxtExpensesOutBalance.Text)
-            Cmd.Parameters.AddWithValue("?", DTPExpensesOutPayOut.Text)
-            Cmd.Parameters.AddWithValue("?", AccNoId)
-            Try
-                Cmd.ExecuteNonQuery()
-            Catch
-                MsgBox("Update balance failed", MsgBoxStyle.Critical)
-            End Try
-        End If
+        If FailedCount > 0 Then PutBackFailedAmount(TxtExpensesOutBalance, TxtPurchasedExpensesToWithdraw, DTPExpensesOutPayOut, CurrentBal, AmountWithdrawn, FailedAmount)
 
         'Clear sql data
         SqlBuilder = New StringBuilder
@@ -327,20 +314,7 @@ Partial Public Class FrmBookKeeping
         Next
 
         'Put back the amount of rows that could not be written
-        If FailedRows.Count > 0 Then
-            TxtExtraOutBalance.Text = String.Format("{0:c}", CurrentBal - AmountOut + FailedAmount)
-            TxtExtraExpensesToWithdraw.Text = String.Format("{0:c}", AmountOut - FailedAmount)
-            Sql = "UPDATE [tbAccountNumbers] SET [Balance]=?, [Date]=? WHERE [Id]=?"
-            Cmd = New OleDbCommand(Sql, Con)
-            Cmd.Parameters.AddWithValue("?", TxtExtraOutBalance.Text)
-            Cmd.Parameters.AddWithValue("?", DTPExtraOutPayOut.Text)
-            Cmd.Parameters.AddWithValue("?", AccNoId)
-            Try
-                Cmd.ExecuteNonQuery()
-            Catch
-                MsgBox("Update balance failed", MsgBoxStyle.Critical)
-            End Try
-        End If
+        If FailedRows.Count > 0 Then PutBackFailedAmount(TxtExtraOutBalance, TxtExtraExpensesToWithdraw, DTPExtraOutPayOut, CurrentBal, AmountOut, FailedAmount)
 
         SqlBuilder = New StringBuilder
         SqlData = New ArrayList
@@ -532,6 +506,25 @@ Partial Public Class FrmBookKeeping
             ' Print a preview of the report...
             PrintPreviewDialog1.ShowDialog()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' After a withdrawal, puts the amount of the payments that could not be written back on the
+    ''' account: the balance and amount-withdrawn boxes show it, and the stored balance is written again.
+    ''' </summary>
+    Private Sub PutBackFailedAmount(ByVal BalanceBox As TextBox, ByVal WithdrawnBox As TextBox, ByVal PayOutDate As DateTimePicker, ByVal Balance As Double, ByVal Withdrawn As Double, ByVal FailedAmount As Double)
+        BalanceBox.Text = String.Format("{0:c}", Balance - Withdrawn + FailedAmount)
+        WithdrawnBox.Text = String.Format("{0:c}", Withdrawn - FailedAmount)
+        Sql = "UPDATE [tbAccountNumbers] SET [Balance]=?, [Date]=? WHERE [Id]=?"
+        Cmd = New OleDbCommand(Sql, Con)
+        Cmd.Parameters.AddWithValue("?", BalanceBox.Text)
+        Cmd.Parameters.AddWithValue("?", PayOutDate.Text)
+        Cmd.Parameters.AddWithValue("?", AccNoId)
+        Try
+            Cmd.ExecuteNonQuery()
+        Catch
+            MsgBox("Update balance failed", MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     ''' <summary>
