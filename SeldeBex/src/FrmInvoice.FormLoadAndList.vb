@@ -53,10 +53,6 @@ Partial Public Class FrmInvoice
                 USCanTax3 = Reader.Item("Rate 3").ToString()
             End If
             Con.Close()
-            If Err.Number <> 0 Then
-                MsgBox("The tax rates could not be read from the database. " & Err.Description, MsgBoxStyle.Exclamation)
-                Err.Clear()
-            End If
         Else
             LblPostZip.Text = "Postcode:"
             LblPostZip2.Text = "Postcode:"
@@ -82,10 +78,10 @@ Partial Public Class FrmInvoice
                 USCanTax3 = Reader.Item("Rate 3").ToString()
             End If
             Con.Close()
-            If Err.Number <> 0 Then
-                MsgBox("The tax rates could not be read from the database. " & Err.Description, MsgBoxStyle.Exclamation)
-                Err.Clear()
-            End If
+        End If
+        If Err.Number <> 0 Then
+            MsgBox("The tax rates could not be read from the database. " & Err.Description, MsgBoxStyle.Exclamation)
+            Err.Clear()
         End If
 
         Dim ResultsText As String = ReadSettingsLine("Inv Results Text = ")
