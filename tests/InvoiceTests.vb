@@ -287,26 +287,11 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
-    Public Sub PdfExportLeavesTheUsersOwnLogoBmpAlone()
+    Public Sub PdfExportWorksFromTheStoredPriceAndLeavesTheUsersOwnLogoBmpAlone()
         Ui.Run(Sub()
                    Dim inv = SavedInvoice()
                    Dim own = Path.Combine(Home, "Logo.bmp")
                    File.WriteAllBytes(own, New Byte() {1, 2, 3})
-                   Dim pdfPrint = PrintForm(inv)
-                   pdfPrint.RadButPDF.Checked = True
-                   Dim pdf = Path.Combine(Home, "inv1.pdf")
-                   OnFileDialog(pdf)
-                   pdfPrint.BtnPrint.PerformClick()
-                   Assert.Contains("Claw hammer", PdfText(pdf))
-                   Assert.True(File.Exists(own), "Logo.bmp deleted")
-                   Assert.Equal(New Byte() {1, 2, 3}, File.ReadAllBytes(own))
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub PdfLineTotalIsWorkedFromTheStoredPrice()
-        Ui.Run(Sub()
-                   Dim inv = SavedInvoice()
                    ' Ten at 0.125 make 1.25; the price shown is rounded to 0.13.
                    Sql("INSERT INTO tbInvoicePart ([DocumentId], [Stock Code], [Description], [Quantity], [Sell], [VAT Percent]) VALUES (?, ?, ?, ?, ?, ?)", SeldeBex.FrmInvoice.InvIdNo, "WASH1", "Washer", 10, 0.125, 20)
                    Dim pdfPrint = PrintForm(inv)
@@ -315,8 +300,11 @@ Public Class InvoiceTests
                    OnFileDialog(pdf)
                    pdfPrint.BtnPrint.PerformClick()
                    Dim text = PdfText(pdf)
+                   Assert.Contains("Claw hammer", text)
                    Assert.Contains("1.25", text)
                    Assert.DoesNotContain("1.30", text)
+                   Assert.True(File.Exists(own), "Logo.bmp deleted")
+                   Assert.Equal(New Byte() {1, 2, 3}, File.ReadAllBytes(own))
                End Sub)
     End Sub
 
