@@ -189,6 +189,10 @@ Public Class InvoiceTests
                    OnInputBox("10")
                    inv.BtnDiscount.PerformClick()
                    Assert.Equal({"£2.55", "£22.95", "£27.54"}, {inv.TxtDiscount.Text, inv.TxtNetTotal.Text, inv.TxtTotal.Text})
+                   ' A changed line: the grand total is the new discounted net plus its tax, not the net before the change.
+                   EnterCell(inv, 0, "Quantity", "2")
+                   Assert.Equal({"£32.95", "£39.54"}, {inv.TxtNetTotal.Text, inv.TxtTotal.Text})
+                   EnterCell(inv, 0, "Quantity", "1")
                    inv.BtnTextSpace.PerformClick()
                    Assert.Equal("BLANK LINE", inv.DtgInvDetails.Item("Category", 3).Value)
                    inv.TxtSearchDescription.Text = "saw"

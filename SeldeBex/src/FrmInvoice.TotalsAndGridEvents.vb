@@ -185,9 +185,8 @@ Partial Public Class FrmInvoice
         TxtVAT.Text = ((Double.Parse(((Total - TotalDisc) * Double.Parse(Settings.TaxBand1)) / 100)).ToString - VATTotal) + ((VATTotal / 100) * Double.Parse(TxtDiscPercent.Text)).ToString
 
         Dim TotalVat As Double = TxtVAT.Text
-        ' NetTotal is read here, before TxtNetTotal is rewritten further down, so TxtTotal is
-        ' built from the value the box holds at this point.
-        Dim NetTotal As Double = TxtNetTotal.Text
+        ' The net after the discount, the same sum that TxtNetTotal is given further down.
+        Dim NetTotal As Double = Total - TotalDisc
 
         TxtDiscount.Text = String.Format("{0:c}", TotalDisc)
         TxtVAT.Text = String.Format("{0:c}", TotalVat)
