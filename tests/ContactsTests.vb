@@ -423,8 +423,8 @@ Public Class ContactsTests
                    Assert.Equal("Bolt Supplies", po.TxtSuppCompName.Text)
                    po.TcPODetails.SelectedTab = po.TcpDelAdd
                    po.BtnCustomers.PerformClick()
-                   ' The delivery picker opens on the suppliers (FrmPO's choice); the user switches the list to customers.
-                   Pick("ACM001", 1)
+                   ' The delivery picker opens on the customers.
+                   Pick("ACM001")
                    Assert.Equal("1 High Street", po.TxtCustDelAddress.Text)
                    Main.TSBRMA.PerformClick()
                    Dim rma = Forms.FrmRMA
@@ -487,6 +487,7 @@ Public Class ContactsTests
                    Assert.Equal(0, shown.TcContacts.SelectedIndex)
                    Assert.Equal("Acme Widgets", shown.TxtCustCompName.Text)
                    Assert.Equal("ACM001", shown.TxtCustAccNo.Text)
+                   Assert.Equal({"£", "Show All Contacts"}, {shown.BtnSetCredLim.Text, shown.CmbBoxContFilter.Text})
                    Main.TSBPO.PerformClick()
                    Dim po = Forms.FrmPO
                    po.BtnNewPO.PerformClick()

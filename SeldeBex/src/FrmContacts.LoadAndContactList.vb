@@ -143,9 +143,13 @@ Partial Public Class FrmContacts
         LblUserTitle6.Text = Settings.UserTitle6
         ChkboxUserInfo7.Text = Settings.UserTitle7
 
+        CmbBoxContFilter.SelectedIndex = 0
+        ' Formats zero as currency in the current culture and keeps the first character, e.g.
+        ' "£0.00" gives "£". A multi-character symbol is cut to its first character.
+        BtnSetCredLim.Text = Microsoft.VisualBasic.Left(String.Format("{0:c}", 0.0), 1)
+
         ' A waiting customer account number wins over a supplier one. It is cleared once used, so
-        ' later loads do not jump to it again. The search box lists that one account. Exiting here
-        ' skips the contact filter and credit-limit setup below.
+        ' later loads do not jump to it again. The search box lists that one account.
         If Not CustAccNo = Nothing Then
             TxtSearchAccNo.Text = CustAccNo
             CustAccNo = Nothing
@@ -157,11 +161,6 @@ Partial Public Class FrmContacts
             SuppAccno = Nothing
             Exit Sub
         End If
-
-        CmbBoxContFilter.SelectedIndex = 0
-        ' Formats zero as currency in the current culture and keeps the first character, e.g.
-        ' "£0.00" gives "£". A multi-character symbol is cut to its first character.
-        BtnSetCredLim.Text = Microsoft.VisualBasic.Left(String.Format("{0:c}", 0.0), 1)
 
     End Sub
 

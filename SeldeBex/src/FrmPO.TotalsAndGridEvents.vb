@@ -369,15 +369,15 @@ L0:
         Dim PSIBox As New FrmContacts 'Supplier BUTTON option (which loads a new frmCompany)
         PSIBox.MdiParent = FrmMain
         PSIBox.POForm = Me 'Mode = 1 is added to double click and rowheader click options in order to send Supplier details here instead of Search window
-        'Disable Customer Tab in SupDetails
-        PSIBox.TcContacts.TabPages.Remove(PSIBox.TpcCustomers)
+        'Disable Supplier Tab in SupDetails
+        PSIBox.TcContacts.TabPages.Remove(PSIBox.TpcSuppliers)
         PSIBox.TcContacts.TabPages.Remove(PSIBox.TpcOtherContacts)
-        PSIBox.TcContacts.SelectedIndex = 1 'Fire FrmContacts in Supplier TAB
+        PSIBox.TcContacts.SelectedIndex = 1 'Fire FrmContacts in Customer list TAB
 
         PSIBox.Show()
-        PSIBox.CmbBoxContFilter.SelectedIndex = 2
-        PSIBox.CmbBoxContFilter.Text = "Suppliers/Vendors"
-        PSIBox.TcContacts.TabPages(1).Text = "Supplier List"
+        PSIBox.CmbBoxContFilter.SelectedIndex = 1
+        PSIBox.CmbBoxContFilter.Text = "Customers"
+        PSIBox.TcContacts.TabPages(1).Text = "Contact List"
         ChangeToEdit()
     End Sub
 
