@@ -172,8 +172,11 @@ Public Class POTests
                    PO.BtnDelPO.PerformClick()
                    Assert.Contains("Sorry System Administrator. Insufficient Privileges.", Messages)
                    SeldeBex.Settings.Restrictions = "A"
+                   ' A blank stock figure on the next line's item does not take the line before's.
+                   Value("UPDATE [tbProdDesc] SET [In Stock]=NULL WHERE [Stock Code]='W2'")
                    PO.BtnDelPO.PerformClick()
                    Assert.Equal(5, CInt(Value("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W1'")))
+                   Assert.Equal(0, CInt(Value("SELECT [In Stock] FROM [tbProdDesc] WHERE [Stock Code]='W2'")))
                    Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM [tbPO]")))
                    Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM [tbPOPart]")))
                End Sub)

@@ -314,6 +314,7 @@ Partial Public Class FrmPO
                 TxtAmountPaid.Text = Nothing
             Catch
                 MsgBox("Payment failed", MsgBoxStyle.Critical)
+                Exit Sub
             Finally
                 Settings.Con.Close()
             End Try

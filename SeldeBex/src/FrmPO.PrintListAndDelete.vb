@@ -253,7 +253,10 @@ Start:  Dim CheckStock As Integer
             Cmd = New OleDbCommand(Sql, Con)
             Cmd.Parameters.AddWithValue("@StockCode", "" & DtgPODetails.Item("Stock Code", RowIndex).Value)
             Reader = Cmd.ExecuteReader
-            ' A product field that cannot be read does not abort the delete.
+            ' A product field that cannot be read does not abort the delete. Both values start
+            ' empty for each row, so a failed read never reuses the previous row's values.
+            CheckStock = 0
+            StockControlled = False
             On Error Resume Next
             If Reader.Read = True Then
                 CheckStock = Reader("In Stock")
