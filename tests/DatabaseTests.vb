@@ -49,6 +49,15 @@ Public Class DatabaseTests
                    StartFresh()
                    Dim db = SeldeBex.Settings.Database
                    Execute(db, "INSERT INTO [tbMessaging] ([From User], [To User], [Subject], [Message]) VALUES (?, ?, ?, ?)", "A", "B", "Kept", "x")
+                   ' A compacted copy left by an earlier run: the service fails, says so and leaves the database.
+                   Dim leftover = Path.Combine(Home, "SeldeBex DatabaseBackup.sid")
+                   File.WriteAllText(leftover, "")
+                   OnFileDialog(db)
+                   Main.TSMIRepCom.PerformClick()
+                   Pump()
+                   Assert.Contains(Messages, Function(m) m.StartsWith("Service database failed"))
+                   Assert.Equal(1, Query(db, "SELECT * FROM [tbMessaging] WHERE [Subject]=?", "Kept").Rows.Count)
+                   File.Delete(leftover)
                    OnFileDialog(db)
                    Main.TSMIRepCom.PerformClick()
                    Pump()

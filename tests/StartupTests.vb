@@ -357,14 +357,20 @@ Public Class StartupTests
                    Dim sent = Query(Nothing, "SELECT * FROM [tbMessaging]").Rows(0)
                    Assert.Equal("System Administrator", sent("To User"))
                    Assert.Equal("Count the shelves and bins", sent("Message"))
-                   ' The main window's timer shows the waiting message and deletes it; the banner goes after three ticks.
-                   For i = 1 To 3
+                   Execute(Nothing, "INSERT INTO [tbMessaging] ([From User], [To User], [Subject], [Message]) VALUES (?, ?, ?, ?)", "Bob", "System Administrator", "Till roll", "x")
+                   ' The main window's timer shows a waiting message and deletes only that one; the next waits until it is closed.
+                   For i = 1 To 2
                        Invoke(Main.TimerMain, "OnTick", EventArgs.Empty)
                    Next
                    m = Forms.FrmMessaging
                    Assert.True(m.Visible)
                    Assert.Equal("Stock take", m.TxtSubject.Text)
                    Assert.False(m.BtnSend.Visible)
+                   Assert.Equal("Till roll", Query(Nothing, "SELECT * FROM [tbMessaging]").Rows(0)("Subject"))
+                   m.Close()
+                   ' The banner goes after three ticks.
+                   Invoke(Main.TimerMain, "OnTick", EventArgs.Empty)
+                   Assert.Equal("Till roll", Forms.FrmMessaging.TxtSubject.Text)
                    Assert.Equal(0, Query(Nothing, "SELECT * FROM [tbMessaging]").Rows.Count)
                    Assert.False(Main.TSMITopInfo.Visible)
                End Sub)

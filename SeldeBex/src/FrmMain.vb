@@ -464,8 +464,8 @@ Public Class FrmMain
     End Sub
 
     Private Sub TSMIRepCom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMIRepCom.Click
-        ' Any error jumps to Ends and the sub returns without a message, whichever step it had
-        ' reached.
+        ' Any error jumps to Ends, which says which error stopped the service at whichever step it
+        ' had reached.
         On Error GoTo Ends
         Dim Database As String = Nothing
         Dim Sql As String = Nothing
@@ -478,7 +478,7 @@ Public Class FrmMain
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = "SeldeBex|*.sid"
         OpenFileDialog1.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
-        OpenFileDialog1.ShowDialog()
+        msg = OpenFileDialog1.ShowDialog()
         If msg = DialogResult.Cancel Then
             Exit Sub
         End If
@@ -506,6 +506,7 @@ Public Class FrmMain
         End If
         fs.Close()
 Ends:
+        If Err.Number <> 0 Then MsgBox("Service database failed" & vbNewLine & Err.Description, MsgBoxStyle.Critical)
     End Sub
     ''' <summary>
     ''' The user logs in again before the open screens are closed. DTStockLoaded is reset to "NO" so
@@ -759,6 +760,7 @@ Ends:
         Dim FromUser As String = Nothing
         Dim Subject As String = Nothing
         Dim Message As String = Nothing
+        Dim MessageId As String = Nothing
         If Settings.Username = Nothing Then
             Exit Sub
         End If
@@ -773,9 +775,11 @@ Ends:
             FromUser = Settings.Reader("From User").ToString
             Subject = Settings.Reader("Subject").ToString
             Message = Settings.Reader("Message").ToString
+            MessageId = Settings.Reader("Id").ToString
         End If
         Settings.Con.Close()
-        If ToUser = Settings.Username Then
+        ' A message still on screen is not replaced; the next one waits for a later tick.
+        If ToUser = Settings.Username And Not FrmMessaging.Visible Then
             FrmMessaging.LblToUser.Text = Settings.Username
             FrmMessaging.LblFromUser.Text = FromUser
             FrmMessaging.TxtSubject.Text = Subject
@@ -783,11 +787,10 @@ Ends:
             FrmMessaging.BtnSend.Visible = False
             FrmMessaging.CmbBoxUsers.Visible = False
             FrmMessaging.Show()
-            ' Deletes every message addressed to this user, so if several are waiting, only the
-            ' first one read is shown.
-            Settings.Sql = "DELETE FROM [tbMessaging] WHERE [To User]=?"
+            ' Deletes only the message shown, so others waiting are shown on later ticks.
+            Settings.Sql = "DELETE FROM [tbMessaging] WHERE [Id]=?"
             Settings.Cmd = New OleDbCommand(Settings.Sql, Settings.Con)
-            Settings.Cmd.Parameters.AddWithValue("@ToUser", Settings.Username)
+            Settings.Cmd.Parameters.AddWithValue("@Id", MessageId)
             Settings.Con.Open()
             Settings.Cmd.ExecuteNonQuery()
             Settings.Con.Close()
