@@ -272,7 +272,10 @@ Public Class RmaTests
                    Assert.Equal(2, PrintPages(f.PrnFaultList, f.BtnPrnFauList))
                    f.DtgFaultList.CurrentCell = f.DtgFaultList.Item("Fault Number", 0)
                    Invoke(f, "DtgFaultList_CellDoubleClick", f.DtgFaultList, New DataGridViewCellEventArgs(1, 0))
+                   ' A report of one paragraph that wraps onto four printed lines: the conclusion starts below them.
+                   f.RTBFault.Text = String.Join(" ", Enumerable.Repeat("The pump hums but moves no water.", 14))
                    Assert.Equal(1, PrintPages(f.PrnFault, f.BtnPrnFault))
+                   Assert.True(SeldeBex.RichTextBoxEx.StartPrinting >= 320 + 4 * 20 + 20 - 80, SeldeBex.RichTextBoxEx.StartPrinting.ToString)
                End Sub)
     End Sub
 

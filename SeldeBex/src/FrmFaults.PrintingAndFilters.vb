@@ -330,12 +330,12 @@ Partial Public Class FrmFaults
         'Count lines in fault
         Dim noLns As Object = Nothing
         Dim RowNum As Object = Nothing
-        ' Counts entries in Lines, which split only on hard line breaks. A wrapped paragraph
-        ' counts as one line.
-        For Each element As String In RTBFault.Lines
+        ' Counts the lines as the box wraps them, so a wrapped paragraph counts each of its lines
+        ' (the box is narrower than the printed page, so it never counts fewer than print).
+        For element As Integer = 0 To RTBFault.GetLineFromCharIndex(RTBFault.TextLength)
             noLns = element
             ' RowNum starts as Nothing, and late-bound addition treats it as 0, so the first line
-            ' gives 1. With no lines it stays Nothing, and the product below evaluates to 0.
+            ' gives 1.
             RowNum = RowNum + 1
         Next
 
@@ -343,7 +343,7 @@ Partial Public Class FrmFaults
         Dim My_StartB = (((RowNum * 20)) + 20) + My_Start
         Dim My_EndB As Integer
         ' The conclusion starts 20 px per counted line plus 20 below the fault heading. For
-        ' example, 3 lines give 3*20 + 20 + 320 = 400, and an empty fault gives 340.
+        ' example, 3 lines give 3*20 + 20 + 320 = 400, and an empty fault gives 360.
         RichTextBoxEx.StartPrinting = My_StartB - 80
         e.Graphics.DrawString("Fault Conclusion:", New Font("Arial", 12, FontStyle.Bold), Brushes.Black, 15, My_StartB)
         My_EndB = RTBConclusion.FormatRange(False, e, My_EndB, RTBConclusion.TextLength)
