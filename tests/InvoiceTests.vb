@@ -198,6 +198,10 @@ Public Class InvoiceTests
                    inv.TxtSearchDescription.Text = "saw"
                    Invoke(inv, "TimerSearch_Tick", inv.TimerSearch, EventArgs.Empty)
                    Assert.Equal("SAW1", inv.DtgDescription.Item("Stock Code", 0).Value)
+                   ' With no band (as typing over the band's name leaves it) nothing is repriced and nothing is left showing.
+                   inv.CmbBoxBand.SelectedIndex = -1
+                   inv.BtnRefreshRate.PerformClick()
+                   Assert.False(Main.PBarMain.Visible)
                    ' Band 2 prices for the items; the text lines keep theirs.
                    inv.CmbBoxBand.SelectedIndex = 1
                    inv.BtnRefreshRate.PerformClick()
@@ -412,6 +416,17 @@ Public Class InvoiceTests
                        Assert.Equal(1, again.GetPreviewPageInfo().Length)
                        list.Close()
                    Next
+                   ' An invoice with more parts than a page holds goes on over the pages that follow.
+                   For part = 1 To 120
+                       Sql("INSERT INTO tbInvoicePart ([DocumentId], [Stock Code], [Description], [Quantity], [Sell]) VALUES (?, ?, 'Washer', 1, 1)", SeldeBex.FrmInvoice.InvIdNo, "W" & part)
+                   Next
+                   inv.BtnPrnInvList.PerformClick()
+                   Dim longList = Application.OpenForms.OfType(Of SeldeBex.FrmPrintInvList)().Last()
+                   longList.RadButProdList.Checked = True
+                   Dim sheets = OnPrintAndPreview()
+                   longList.BtnPrint.PerformClick()
+                   Pump(200)
+                   Assert.Equal(3, sheets.Single())
                End Sub)
     End Sub
 

@@ -384,6 +384,8 @@ Public Class QuoteTests
                    Dim q = SavedQuote()
                    ' Re-pricing at band 2 changes the items, not the text line.
                    Click(q, 4, 0)
+                   q.CmbBoxBand.SelectedIndex = -1
+                   q.BtnRefreshRate.PerformClick()
                    q.CmbBoxBand.SelectedIndex = 1
                    q.BtnRefreshRate.PerformClick()
                    Assert.Equal(9.0, CDbl(q.DtgQuoDetails.Item("Sell", 0).Value))

@@ -570,7 +570,8 @@ Partial Public Class FrmInvoice
         Dim CmbBoxIndex As Integer
         CmbBoxIndex = CmbBoxBand.SelectedIndex
         ' The band index picks the price column name, which is concatenated into the SQL. Index -1
-        ' (nothing selected) matches no case and leaves Sell as Nothing.
+        ' (nothing selected) matches no case and leaves Sell as Nothing: there is no price to
+        ' refresh to, so nothing is done.
         Select Case CmbBoxIndex
             Case Is = "0"
                 Sell = "Sell"
@@ -580,6 +581,7 @@ Partial Public Class FrmInvoice
                 Sell = "Sell3"
 
         End Select
+        If Sell = Nothing Then Exit Sub
 
         FrmMain.PBarMain.Maximum = Loc3
 

@@ -271,9 +271,10 @@ Public Class FrmPrintInvList
     'Print product list
     Private Sub PrnProdList_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrnProdList.PrintPage
 
-        ' Count and dtGet1 are Static so a continuation page resumes at the next unprinted invoice
-        ' in the same table.
+        ' Count, dtGet1 and PartsPrinted are Static so a continuation page resumes at the next
+        ' unprinted part of the same invoice in the same table.
         Static Count As Integer
+        Static PartsPrinted As Integer
         Dim Count2 As Integer
         Static dtGet1 As DataTable
         Dim dtGet2 As DataTable
@@ -325,6 +326,7 @@ Public Class FrmPrintInvList
             e.Graphics.DrawLine(Pens.Black, 10, 270, 820, 270)
 
             Count = 0
+            PartsPrinted = 0
             Count2 = 0
 
             dtGet3 = New DataTable
@@ -366,8 +368,13 @@ Public Class FrmPrintInvList
             Cmd = New OleDbCommand(Sql, Con)
             Reader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
 
+            Dim Part As Integer = 0
             'Execute until there are no more records to read
             While Reader.Read
+
+                ' Parts already printed on the page before are skipped.
+                Part = Part + 1
+                If Part <= PartsPrinted Then Continue While
 
                 'Read records  
                 StkCode = Reader.Item("Stock Code").ToString
@@ -384,22 +391,24 @@ Public Class FrmPrintInvList
 
                 RowLocation += 16 'Increment by line spacing
                 Row = Row + 1
+                PartsPrinted = Part
+
+                ' The page break is tested after each part, so a full page goes on at the
+                ' invoice's next part.
+                If Row >= MaxRows Then
+                    e.HasMorePages = True
+                    RowLocation = 50
+                    MaxRows = 55
+                    Row = 0
+                    ReloadPage = False
+                    PageNo = PageNo + 1
+                    Exit Sub
+                End If
 
             End While
 
+            PartsPrinted = 0
             Count = Count + 1
-
-            ' The page break is tested only after all of an invoice's parts are drawn, so a page
-            ' can hold more than MaxRows lines.
-            If Row >= MaxRows Then
-                e.HasMorePages = True
-                RowLocation = 50
-                MaxRows = 55
-                Row = 0
-                ReloadPage = False
-                PageNo = PageNo + 1
-                Exit Sub
-            End If
 
         End While
 

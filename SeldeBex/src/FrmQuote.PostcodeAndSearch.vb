@@ -207,7 +207,8 @@ L0:
         Dim sCode As String = Nothing
         Dim DtgCounter As Object = DtgQuoDetails.RowCount - 1
         ' Maps the band to a column name. Column names cannot be parameters, so only these three
-        ' fixed names reach the SQL text. With no band selected, CurrencyBand stays Nothing.
+        ' fixed names reach the SQL text. With no band selected, CurrencyBand stays Nothing and
+        ' nothing is refreshed.
         Select Case CmbBoxBand.SelectedIndex
             Case "0"
                 CurrencyBand = "Sell"
@@ -216,6 +217,7 @@ L0:
             Case "2"
                 CurrencyBand = "Sell3"
         End Select
+        If CurrencyBand = Nothing Then Exit Sub
 
         ' The bar ends at RowCount - 1, the same value that ends the loop, so it reads full when
         ' every row is done.
