@@ -10,15 +10,27 @@ Public Class StartTests
         Dim start As New ProcessStartInfo("mono", """" & Path.Combine(ExeFolder, "SeldeBex.exe") & """") With {.UseShellExecute = False}
         start.EnvironmentVariables("HOME") = home
         start.EnvironmentVariables("MONO_IOMAP") = "all"
-        Using p = Process.Start(start)
-            Dim until = Date.Now.AddSeconds(60)
-            Do Until File.Exists(Path.Combine(home, "SI Settings.inf")) OrElse Date.Now > until
-                Threading.Thread.Sleep(200)
-            Loop
-            If Not p.HasExited Then p.Kill()
-        End Using
+        ' Starts the program and stops it once the file is there (and the copies beside it are done).
+        Dim run = Sub(ByVal file As String)
+                      Using p = Process.Start(start)
+                          Dim until = Date.Now.AddSeconds(60)
+                          Do Until IO.File.Exists(Path.Combine(home, file)) OrElse Date.Now > until
+                              Threading.Thread.Sleep(200)
+                          Loop
+                          Threading.Thread.Sleep(3000)
+                          If Not p.HasExited Then p.Kill()
+                      End Using
+                  End Sub
+        run("SI Settings.inf")
         Assert.True(File.Exists(Path.Combine(home, "SeldeBex Database.sid")))
         Assert.Contains("Database = -", File.ReadAllText(Path.Combine(home, "SI Settings.inf")))
+        ' The demo database deleted later comes back; the user's settings beside it stay.
+        Dim settings = Path.Combine(home, "SI Settings.inf")
+        File.Delete(Path.Combine(home, "SeldeBex Database.sid"))
+        File.WriteAllText(settings, File.ReadAllText(settings).Replace("Inv Results X = 1000", "Inv Results X = 50"))
+        run("SeldeBex Database.sid")
+        Assert.True(File.Exists(Path.Combine(home, "SeldeBex Database.sid")))
+        Assert.Contains("Inv Results X = 50", File.ReadAllText(settings))
     End Sub
 
     <Fact>

@@ -18,13 +18,15 @@ Public Class FrmMain
 
     Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' First run only. When no demo database exists in My Documents, it and the settings file
-        ' are copied there from the program folder, and the settings file is hidden. The settings
-        ' file is only copied along with the database.
+        ' First run only. When no demo database exists in My Documents, it is copied there from
+        ' the program folder, and so is the settings file (then hidden) unless the user's is
+        ' there already.
         If Not System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SeldeBex Database.sid") Then
             FileCopy(Application.StartupPath & "\SeldeBex Database.sid", Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SeldeBex Database.sid")
-            FileCopy(Application.StartupPath & "\SI Settings.inf", Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SI Settings.inf")
-            System.IO.File.SetAttributes(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SI Settings.inf", IO.FileAttributes.Hidden)
+            If Not System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SI Settings.inf") Then
+                FileCopy(Application.StartupPath & "\SI Settings.inf", Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SI Settings.inf")
+                System.IO.File.SetAttributes(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SI Settings.inf", IO.FileAttributes.Hidden)
+            End If
         End If
 
         ApplicationWaitCursor.Cursor = Cursors.WaitCursor
