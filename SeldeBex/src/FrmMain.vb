@@ -23,7 +23,7 @@ Public Class FrmMain
         ' there already.
         If Not System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SeldeBex Database.sid") Then
             FileCopy(Application.StartupPath & "\SeldeBex Database.sid", Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SeldeBex Database.sid")
-            If Not System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SI Settings.inf") Then
+            If Not System.IO.File.Exists(Settings.SISettingsFile) Then
                 FileCopy(Application.StartupPath & "\SI Settings.inf", Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SI Settings.inf")
                 System.IO.File.SetAttributes(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SI Settings.inf", IO.FileAttributes.Hidden)
             End If
